@@ -1,0 +1,55 @@
+Partial Class frm_Mesures_Affaire
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents PanelLeft As Windows.Forms.Panel
+    Friend WithEvents PanelFill As Windows.Forms.Panel
+    Friend WithEvents GridControlPrincipal As DevExpress.XtraGrid.GridControl
+    Friend WithEvents TileView_Principal As DevExpress.XtraGrid.Views.Tile.TileView
+    Friend WithEvents col_Image As DevExpress.XtraGrid.Columns.TileViewColumn
+    Friend WithEvents col_Nom As DevExpress.XtraGrid.Columns.TileViewColumn
+    Friend WithEvents rep_Apercu As DevExpress.XtraEditors.Repository.RepositoryItemPictureEdit
+    Friend WithEvents PanelMesure As Windows.Forms.Panel
+    Friend WithEvents PanelContent As Windows.Forms.Panel
+    Friend WithEvents tree_Annexe As DevExpress.XtraTreeList.TreeList
+    Friend WithEvents treecol_Apercu_annexe As DevExpress.XtraTreeList.Columns.TreeListColumn
+    Friend WithEvents rep_tree_Apercu As DevExpress.XtraEditors.Repository.RepositoryItemPictureEdit
+    Friend WithEvents treecol_Libelle_annexe As DevExpress.XtraTreeList.Columns.TreeListColumn
+    Friend WithEvents SplitContent As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents tree_Details As DevExpress.XtraTreeList.TreeList
+    Friend WithEvents treecol_surface_annexe As DevExpress.XtraTreeList.Columns.TreeListColumn
+    Friend WithEvents treecol_perimetre_annexe As DevExpress.XtraTreeList.Columns.TreeListColumn
+    Friend WithEvents rep_surface_annexe As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents rep_perimetre_annexe As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents treecol_Apercu_detail As DevExpress.XtraTreeList.Columns.TreeListColumn
+    Friend WithEvents treecol_Libelle_detail As DevExpress.XtraTreeList.Columns.TreeListColumn
+    Friend WithEvents treecol_Surface_detail As DevExpress.XtraTreeList.Columns.TreeListColumn
+    Friend WithEvents treecol_Perimetre_detail As DevExpress.XtraTreeList.Columns.TreeListColumn
+    Friend WithEvents rep_Apercu_Calques As DevExpress.XtraEditors.Repository.RepositoryItemPictureEdit
+    Friend WithEvents lbl_echelle_detail As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents rep_surface_detail As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents rep_Perimetre_detail As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents RibbonControlGeneral As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents RibbonPagePrincipal As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents RibbonPageGroupGeneral As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonStatusBar1 As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Friend WithEvents RibbonPage2 As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents bt_fermer As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rep_Tri As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents bt_Mesures As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bt_Plans As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bt_calques As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bt_localisation As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents PanelGeneral As Windows.Forms.Panel
+    Friend WithEvents txt_info As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents lbl_echelle_annexe As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents PanelDetails As Windows.Forms.Panel
+    Friend WithEvents PanelAnnexes As Windows.Forms.Panel
+    Friend WithEvents ToolTipGeneral As Windows.Forms.ToolTip
+    Friend WithEvents treecol_qt_annexe As DevExpress.XtraTreeList.Columns.TreeListColumn
+    Friend WithEvents rep_qt_annexe As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents treecol_qt_detail As DevExpress.XtraTreeList.Columns.TreeListColumn
+    Friend WithEvents rep_qt_detail As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents TabControlAffichage As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents TabPageTri As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents TabPageListe As DevExpress.XtraTab.XtraTabPage
+End Class

@@ -1,0 +1,49 @@
+Partial Class frm_Principal
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents explorer_list_surf As DevExpress.XtraGrid.Views.WinExplorer.WinExplorerView
+    Friend WithEvents col_NomSurface As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents col_Miniature As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents bt_Ajouter_Plan As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bt_Perimetre As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents popup_liste_perimetre As DevExpress.XtraBars.PopupControlContainer
+    Friend WithEvents GridControl_ListePerimetres As DevExpress.XtraGrid.GridControl
+    Friend WithEvents explorer_list_peri As DevExpress.XtraGrid.Views.WinExplorer.WinExplorerView
+    Friend WithEvents col_NomPerimetre As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents col_ApercuPerimetre As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents txt_InfoPage As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents txt_enregistrement_en_cours As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents pe_image_wait As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents RepositoryItemPictureEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemPictureEdit
+    Friend WithEvents txt_outils_selectionne As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents pe_img_tool As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents RepositoryItemPictureEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemPictureEdit
+    Friend WithEvents PanelProgress As System.Windows.Forms.Panel
+    Friend WithEvents ProgressBarGeneral As DevExpress.XtraEditors.ProgressBarControl
+    Friend WithEvents lbl_action_progress As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents bt_distance As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents popup_liste_distances As DevExpress.XtraBars.PopupControlContainer
+    Friend WithEvents GridControl_ListeDistances As DevExpress.XtraGrid.GridControl
+    Friend WithEvents explorer_list_dist As DevExpress.XtraGrid.Views.WinExplorer.WinExplorerView
+    Friend WithEvents col_Nom As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents col_Apercu As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents back_bt_quitter As DevExpress.XtraBars.Ribbon.BackstageViewButtonItem
+    Friend WithEvents BackstageViewItemSeparator1 As DevExpress.XtraBars.Ribbon.BackstageViewItemSeparator
+    Friend WithEvents bt_Exclure_plan As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bt_ModifierPlan As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bt_group_echelle As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents PopupMenuEchelle As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents bt_indiquer_echelle As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents RibbonPageGroupPressePapier As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bt_Group_Coller As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bt_Couper As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bt_Copier As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bt_Supprimer_Selection As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents PopupMenuColler As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents bt_Coller_Special As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents barEdit_Precision As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents rep_Precision As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents back_bt_fermer As DevExpress.XtraBars.Ribbon.BackstageViewButtonItem
+    Friend WithEvents txt_time_to_live As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BackstageViewClientControlAccueil As DevExpress.XtraBars.Ribbon.BackstageViewClientControl
+End Class

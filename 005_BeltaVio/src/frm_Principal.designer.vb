@@ -1,0 +1,50 @@
+Partial Class frm_Principal
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents g_RibbonControl As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents RibbonPageOutils As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents RibbonPageGroupOutils As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonPageGroupTheme As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonStatusBar1 As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Friend WithEvents RibbonPage2 As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents g_DefaultLookAndFeel As DevExpress.LookAndFeel.DefaultLookAndFeel
+    Friend WithEvents menu_Fichier As DevExpress.XtraBars.Ribbon.BackstageViewControl
+    Friend WithEvents g_Accueil As Accueil
+    Friend WithEvents bt_quitter As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents g_SRGBI As DevExpress.XtraBars.SkinRibbonGalleryBarItem
+    Friend WithEvents bt_aide_en_ligne As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents RibbonPageGroupAide As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bt_licence As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents RibbonPageGroupAutres As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonPageAffaire As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents RibbonPageGroupPlans As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonPageEsquisse As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents RibbonPageGroupOutilsDessin As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents PanelContainer As Panel
+    Friend WithEvents bt_souris As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bt_surface As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bt_echelle As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents RibbonPageGroupAffaire As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bt_fermer_affaire As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bt_enregistrer As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents RibbonPageCategoryWorkSpace As DevExpress.XtraBars.Ribbon.RibbonPageCategory
+    Friend WithEvents RibbonPageGroupDisposition As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rgbi_Disposition As DevExpress.XtraBars.RibbonGalleryBarItem
+    Friend WithEvents ImageCollection_DispositionPlans As DevExpress.Utils.ImageCollection
+    Friend WithEvents PopupMenuEnregistrer As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents bt_save_as As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bar_txt_version As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents lbl_action As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents ImageCollection_Actions As DevExpress.Utils.ImageCollection
+    Friend WithEvents lbl_Verr_Maj As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents lbl_Verr_Num As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents PopupMenuFermer As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents RibbonPageGroupAffichageZoneEdition As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bt_fit_editzone_width As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bt_fit_editzone_height As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bt_editzone_cadrer As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bt_editzone_zoom As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bt_editzone_reduire As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents popup_liste_surfaces As DevExpress.XtraBars.PopupControlContainer
+    Friend WithEvents GridControl_ListeSurfaces As DevExpress.XtraGrid.GridControl
+End Class
