@@ -13,7 +13,7 @@ Public Class UnikeyStd
             ' Both passwords are passed ByRef, so the call overwrites them. On success Password_1
             ' is read back as the hardware identifier and Password_2 as the return value.
             Erreur = API.UniKey_Find(Handle, Password_1, Password_2)
-            If (Erreur = tErreurCode.UNIKEY_ERR_NO_ERROR) Then
+            If (Erreur = tErreurCode.SUCCESS) Then
                 IdHardware = Password_1
                 m_str_Erreur = ""
                 m_int_Erreur = Erreur
@@ -40,7 +40,7 @@ Public Class UnikeyStd
             Dim Password_2 As UInt32 = 2
             Dim Erreur As tErreurCode
             Erreur = API.UniKey_Find_Next(Handle, Password_1, Password_2)
-            If (Erreur = tErreurCode.UNIKEY_ERR_NO_ERROR) Then
+            If (Erreur = tErreurCode.SUCCESS) Then
                 IdHardware = Password_1
                 m_str_Erreur = ""
                 m_int_Erreur = Erreur

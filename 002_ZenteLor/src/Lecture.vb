@@ -634,6 +634,96 @@ Public Class Lecture
 
     End Function
 
+    ''' <summary>
+    ''' Copie champ par champ des paramètres ZenteLor vers ceux de la protection logicielle.
+    ''' </summary>
+    Private Function TransformerTypeZenteLor(MesParametres As sParametresZenteLor) As ObvoNex.Protection.sParametres
+
+        Dim Param As New ObvoNex.Protection.sParametres()
+
+        With MesParametres
+            Param.Nom = .Nom
+            Param.Prenom = .Prenom
+            Param.Entreprise = .Entreprise
+            Param.Adresse1 = .Adresse1
+            Param.Adresse2 = .Adresse2
+            Param.CodePostal = .CodePostal
+            Param.Ville = .Ville
+            Param.Pays = .Pays
+            Param.Tel = .Tel
+            Param.Fax = .Fax
+            Param.Mail = .Mail
+            Param.Version = .Version
+            Param.CodeProduit = .CodeProduit
+            Param.NumSerie = .NumSerie
+            Param.NumMAJ = .NumMAJ
+            Param.DateLimite = .DateLimite
+            Param.NbsJourRestant = .NbsJourRestant
+            Param.NbsUtilisation = .NbsUtilisation
+            Param.EtatJeton = .EtatJeton
+            Param.JetonMaster = .JetonMaster
+            Param.ModeFonctionnement = .ModeFonctionnement
+            Param.PathDossierAppli = .PathDossierAppli
+            Param.CodeModification = .CodeModification
+            Param.Valeur = .Valeur
+            Param.Message1 = .Message1
+            Param.Message2 = .Message2
+            Param.Message3 = .Message3
+            Param.ErreurNum = .ErreurNum
+            Param.ErreurDescription = .ErreurDescription
+            Param.Modules_Presents = .Modules_Presents
+            Param.Path = .Path
+        End With
+
+        Return Param
+
+    End Function
+
+    ''' <summary>
+    ''' Copie champ par champ des paramètres de la protection logicielle vers ceux de ZenteLor.
+    ''' </summary>
+    Private Function TransformerTypeObvoNex(MesParametres As ObvoNex.Protection.sParametres) As sParametresZenteLor
+
+        Dim Param As New sParametresZenteLor()
+
+        With MesParametres
+            Param.Nom = .Nom
+            Param.Prenom = .Prenom
+            Param.Entreprise = .Entreprise
+            Param.Adresse1 = .Adresse1
+            Param.Adresse2 = .Adresse2
+            Param.CodePostal = .CodePostal
+            Param.Ville = .Ville
+            Param.Pays = .Pays
+            Param.Tel = .Tel
+            Param.Fax = .Fax
+            Param.Mail = .Mail
+            Param.Version = .Version
+            Param.CodeProduit = .CodeProduit
+            Param.NumSerie = .NumSerie
+            Param.NumMAJ = .NumMAJ
+            Param.DateLimite = .DateLimite
+            Param.NbsJourRestant = .NbsJourRestant
+            Param.NbsUtilisation = .NbsUtilisation
+            Param.EtatJeton = .EtatJeton
+            Param.JetonMaster = .JetonMaster
+            Param.ModeFonctionnement = .ModeFonctionnement
+            Param.PathDossierAppli = .PathDossierAppli
+            Param.CodeModification = .CodeModification
+            Param.Valeur = .Valeur
+            Param.Message1 = .Message1
+            Param.Message2 = .Message2
+            Param.Message3 = .Message3
+            Param.ErreurNum = .ErreurNum
+            Param.ErreurDescription = .ErreurDescription
+            Param.Modules_Presents = .Modules_Presents
+            Param.Path = .Path
+        End With
+
+        Return Param
+
+    End Function
+
     Public Function LireCleUNIKEYSTD() As RetourLectureClef
 
 
@@ -699,7 +789,7 @@ Public Class Lecture
                 If m_o_unikey_std.Somme_Module = 0 Then
                     m_o_unikey_std.Somme_Module = m_o_unikey_std.Lire_Valeur
                     'Qu'on utilise la CMT ou m_o_unikey_std.TypeModuleTeste peu importe. Une clé TIME ne peut pas avoir une valeure différente de 8 dans un point !!!
-                    If m_o_unikey_std.TypeClef = ReadUnikey.Unikey.tTypeCle.TypeCleSTDTIME Then
+                    If m_o_unikey_std.TypeClef = ReadUnikey.Unikey.tTypeCle.Time Then
                         'Faire les 2 modifications ici....car aussi utilisé dans CreationEcibatINI
                         RetourCleReseau.DateLimite = m_o_unikey_std.Lire_Date_limite
                         RetourCleReseau.DateNow = m_o_unikey_std.Lire_Date_Now_limite
@@ -723,7 +813,7 @@ Public Class Lecture
                         End If
 
 
-                    ElseIf m_o_unikey_std.TypeClef = ReadUnikey.Unikey.tTypeCle.TypeCleSTDSocledoc Then
+                    ElseIf m_o_unikey_std.TypeClef = ReadUnikey.Unikey.tTypeCle.Monoposte Then
                         ' Socledoc keys get DateLimite = MinValue, which makes them unlimited.
                         RetourCleReseau.DateLimite = DateTime.MinValue
                         RetourCleReseau.DateNow = Now.Date
@@ -735,7 +825,7 @@ Public Class Lecture
                     ' skipped; every other type is merged.
                     Dim int_Modules_CleSTD As Double = m_o_unikey_std.Lire_Valeur
 
-                    If m_o_unikey_std.TypeClef = ReadUnikey.Unikey.tTypeCle.TypeCleSTDTIME Then
+                    If m_o_unikey_std.TypeClef = ReadUnikey.Unikey.tTypeCle.Time Then
                         'Faire les 2 modifications ici....car aussi utilisé dans CreationEcibatINI
                         RetourCleReseau.DateLimite = m_o_unikey_std.Lire_Date_limite
                         RetourCleReseau.DateNow = m_o_unikey_std.Lire_Date_Now_limite
@@ -750,7 +840,7 @@ Public Class Lecture
                             End If
                         End If
 
-                    ElseIf m_o_unikey_std.TypeClef = ReadUnikey.Unikey.tTypeCle.TypeCleSTDSocledoc Then
+                    ElseIf m_o_unikey_std.TypeClef = ReadUnikey.Unikey.tTypeCle.Monoposte Then
                         RetourCleReseau.DateLimite = DateTime.MinValue
                         RetourCleReseau.DateNow = Now.Date
                         TraiterLicencesDejaPresentes(int_Modules_CleSTD, m_o_unikey_std.Somme_Module)
@@ -1331,6 +1421,9 @@ Erreur:
         tCLE_PHYSIQUE_UNIKEY_MONOPOSTE = 4
         tCLE_PHYSIQUE_UNIKEY_RESEAU = 5
         tCLE_PHYSIQUE_UNIKEY_MONOPOSTE_TIME = 6
+        ' Read by the callers for a 10 s re-check interval. Lire does not handle it: a registry
+        ' value of 7 gets the "n'est pas prévu" refusal.
+        RD = 7
 
     End Enum
 

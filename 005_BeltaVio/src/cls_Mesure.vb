@@ -203,13 +203,13 @@ Public MustInherit Class cls_Mesure
         End Get
     End Property
     ''' <summary>
-    ''' This sums FormeNbOuvertures, the same source NbOuvertures uses.
+    ''' This sums FormeNbDeductions, the deductions of each shape.
     ''' </summary>
     Public ReadOnly Property NbDeductions As Integer
         Get
             Dim nbded As Integer = 0
             For Each m As cls_Forme In Shapes
-                nbded += m.FormeNbOuvertures
+                nbded += m.FormeNbDeductions
             Next
             Return nbded
         End Get

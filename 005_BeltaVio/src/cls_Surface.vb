@@ -66,7 +66,7 @@ Public Class cls_Surface
             Next
             ' Sums the unrounded zone values, then rounds once. With precision 1, zones of 12.3
             ' and 4.56 give 16.86, returned as 16.9.
-            Return Math.Round(tailleperimetres, g_Options.Calcul.Precision())
+            Return Math.Round(tailleperimetres, g_Options.Calcul.Precision)
         End Get
     End Property
 
@@ -77,7 +77,7 @@ Public Class cls_Surface
             For Each poly In Zones
                 tailleperimetres += poly.FormeSurface
             Next
-            Return Math.Round(tailleperimetres, g_Options.Calcul.Precision())
+            Return Math.Round(tailleperimetres, g_Options.Calcul.Precision)
         End Get
     End Property
 

@@ -117,7 +117,7 @@ Partial Public Class frm_Mesures_Affaire
         Dim res As Single
         Dim ceci As String
         res = Math.Round(tree_Details.Selection(0)(treecol_qt_detail), g_Options.Calcul.Precision)
-        ceci = tree_Details.Selection(0)(treecol_qt_detail)
+        ceci = tree_Details.Selection(0)(treecol_Libelle_detail)
         Select Case e.Button.Index
             Case 0
                 CopierDonnees(res)
@@ -131,7 +131,7 @@ Partial Public Class frm_Mesures_Affaire
         Dim res As Single
         Dim ceci As String
         res = Math.Round(tree_Annexe.Selection(0)(treecol_qt_annexe), g_Options.Calcul.Precision)
-        ceci = tree_Annexe.Selection(0)(treecol_qt_annexe)
+        ceci = tree_Annexe.Selection(0)(treecol_Libelle_annexe)
 
         Select Case e.Button.Index
             Case 0
@@ -151,7 +151,7 @@ Partial Public Class frm_Mesures_Affaire
             Case 0
                 CopierDonnees(res)
             Case 1
-                ExportMultidoc(res, ceci, TypeEnvoi.Surface)
+                ExportMultidoc(res, ceci, TypeEnvoi.Lineaire)
         End Select
 
     End Sub

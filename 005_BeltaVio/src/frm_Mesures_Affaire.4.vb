@@ -5,12 +5,6 @@ Imports DevExpress.XtraTreeList.Nodes
 Partial Public Class frm_Mesures_Affaire
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    Public Property Affaire As cls_Sauvegarde
-    Public Property SourceMesures As List(Of cls_Custom_Row)
-    Public Property SourceDescription As List(Of cls_Custom_Row)
-    Public Property MonTri As Tri
-    Public Property SelectionPrincipale As String
-
     Public Sub GererTri(type As Tri)
         ' Any exception here is caught without a message.
         Try
@@ -207,7 +201,7 @@ Partial Public Class frm_Mesures_Affaire
                 Dim justificatif = False
 
                 p.Calques.ForEach(Sub(c As cls_Calque)
-                                      For Each shape In c.Formes.FindAll(Function(f) f.Mesure Is mesure)
+                                      For Each shape In c.Formes.FindAll(Function(f) f.MesureParent Is mesure)
                                           perim += shape.FormePerimetre
                                           surf += shape.FormeSurface
                                           qt += 1
@@ -256,7 +250,7 @@ Partial Public Class frm_Mesures_Affaire
                                                           ' appearance. Shapes without a measure are skipped,
                                                           ' so they count in neither the rows nor the plan
                                                           ' totals.
-                                                          If shape.Mesure IsNot Nothing AndAlso Not mesureList.Contains(shape.Mesure) Then mesureList.Add(shape.Mesure)
+                                                          If shape.MesureParent IsNot Nothing AndAlso Not mesureList.Contains(shape.MesureParent) Then mesureList.Add(shape.MesureParent)
                                                       End Sub)
                                  End Sub)
 
@@ -265,7 +259,7 @@ Partial Public Class frm_Mesures_Affaire
                 Dim surface As Single = 0F
                 Dim qt = 0
                 plan.Calques.ForEach(Sub(c As cls_Calque)
-                                         For Each shape In c.Formes.FindAll(Function(f) f.Mesure Is mesure)
+                                         For Each shape In c.Formes.FindAll(Function(f) f.MesureParent Is mesure)
                                              perimetre += shape.FormePerimetre
                                              surface += shape.FormeSurface
                                              qt += 1
@@ -443,7 +437,7 @@ Partial Public Class frm_Mesures_Affaire
 
             Dim index = 0
             For Each calque In plan.Calques
-                If calque.Formes.Any(Function(sh) sh.Mesure Is mesure) Then
+                If calque.Formes.Any(Function(sh) sh.MesureParent Is mesure) Then
                     Dim perimetre As Single = 0F
                     Dim surface As Single = 0F
                     Dim qt = 0
@@ -451,7 +445,7 @@ Partial Public Class frm_Mesures_Affaire
                     ' shape IDs, and the layer row is appended after them.
                     Dim indexParent = index
                     index += 1
-                    For Each Shape In calque.Formes.FindAll(Function(sh) sh.Mesure Is mesure)
+                    For Each Shape In calque.Formes.FindAll(Function(sh) sh.MesureParent Is mesure)
                         perimetre += Shape.FormePerimetre
                         surface += Shape.FormeSurface
                         qt += 1

@@ -1,4 +1,4 @@
-Imports DevExpress.XtraTreeList
+﻿Imports DevExpress.XtraTreeList
 Imports DevExpress.XtraTreeList.Nodes
 Imports System.Runtime.InteropServices
 Imports DevExpress.XtraEditors.Repository
@@ -85,9 +85,8 @@ Partial Public Class frm_Mesures_Affaire
             Dim idIncrement As Integer = 0
             Dim listeMesures As New List(Of cls_Mesure)
 
-            ' Only measures that are the parent of some layer get a group. A shape whose measure
-            ' is not among them is not listed.
-            plan.Calques.ForEach(Sub(sh) If Not listeMesures.Contains(sh.MesureParent) Then listeMesures.Add(sh.MesureParent))
+            ' Each measure of the plan's shapes at the selected location gets a group, in the order first seen.
+            plan.Calques.ForEach(Sub(c) c.Formes.ForEach(Sub(sh) If sh.Localisation = SelectionPrincipale AndAlso Not listeMesures.Contains(sh.MesureParent) Then listeMesures.Add(sh.MesureParent)))
 
             For Each m In listeMesures
                 Dim idMesure = idIncrement
@@ -96,7 +95,7 @@ Partial Public Class frm_Mesures_Affaire
                 Dim tot_s As Single = 0
                 Dim totQt As Integer = 0
                 For Each c In plan.Calques
-                    For Each f In c.Formes.FindAll(Function(s) s.MesureParent Is m)
+                    For Each f In c.Formes.FindAll(Function(s) s.MesureParent Is m AndAlso s.Localisation = SelectionPrincipale)
                         tot_p += f.FormePerimetre
                         tot_s += f.FormeSurface
                         totQt += 1
@@ -285,15 +284,15 @@ Suite:
                     Dim tot_p As Single = 0
                     Dim totalQt As Integer = 0
                     For Each p As cls_Plan In Affaire.Plans
-                        ' A plan appears under a measure only when one of its layers has that
-                        ' measure as parent.
-                        If p.Calques.Any(Function(c) c.MesureParent Is _mesure) Then
+                        ' A plan appears under a measure only when one of its layers holds a
+                        ' shape of that measure.
+                        If p.Calques.Any(Function(c) c.Formes.Any(Function(sh) sh.MesureParent Is _mesure)) Then
                             Dim idPlan = idIncrement
                             idIncrement += 1
                             Dim totSPlan As Single = 0
                             Dim totPPlan As Single = 0
                             Dim qtPlan As Integer = 0
-                            For Each calc In p.Calques.FindAll(Function(c) c.MesureParent Is _mesure)
+                            For Each calc In p.Calques.FindAll(Function(c) c.Formes.Any(Function(sh) sh.MesureParent Is _mesure))
                                 ' Inside those layers, only shapes whose own measure is the same
                                 ' one are counted.
                                 For Each shape In calc.Formes.FindAll(Function(sh) sh.MesureParent Is _mesure)
@@ -386,9 +385,8 @@ Suite:
                     Dim tot_p As Single = 0
                     Dim totqt As Integer = 0
                     Dim listeMesures As New List(Of cls_Mesure)
-                    ' Measures are taken from the layers' MesureParent. The shapes of each
-                    ' measure, however, are then gathered from every layer of the plan.
-                    _p.Calques.ForEach(Sub(sh) If Not listeMesures.Contains(sh.MesureParent) Then listeMesures.Add(sh.MesureParent))
+                    ' Measures are taken from the shapes of every layer of the plan.
+                    _p.Calques.ForEach(Sub(c) c.Formes.ForEach(Sub(sh) If Not listeMesures.Contains(sh.MesureParent) Then listeMesures.Add(sh.MesureParent)))
                     For Each mesure In listeMesures
                         Dim idMesure = idIncrement
                         idIncrement += 1
@@ -409,6 +407,7 @@ Suite:
                                                                                                                                        .ParentID = idMesure,
                                                                                                                                        .Libelle = sh.Description,
                                                                                                                                        .Localisation = sh.Localisation,
+                                                                                                                                       .ID_Selection = sh.FormeID,
                                                                                                                                        .Qt = 1,
                                                                                                                                        .Surface = sh.FormeSurface,
                                                                                                                                        .Perimetre = sh.FormePerimetre})
@@ -451,12 +450,85 @@ Suite:
 
     Sub PeuplerListeCalques(ByVal triChanged As Boolean)
         Try
+            Dim area_principale As Boolean = True
+            Dim listeCalques As New List(Of String)
+            If GenererAffaireComplete Then
+                ' This follows the same keep-or-rebuild rule as the measure view.
+                If Not triChanged Then
+                    If Me.SourceListe.FindAll(Function(cr) cr.ParentID = -1).Count > 1 Then
+                        area_principale = False
+                        GoTo Suite
+                    End If
+                End If
+                Me.SourceListe = New List(Of cls_Custom_Row)
+                ' Layers are merged by name across all plans, as in ListerCalques.
+                Affaire.Plans.ForEach(Sub(p) p.Calques.ForEach(Sub(c) If Not listeCalques.Contains(c.Nom) Then listeCalques.Add(c.Nom)))
+            Else
+                Me.SourceListe = New List(Of cls_Custom_Row)
+                If SelectionPrincipale <> "" AndAlso Affaire.Plans.Any(Function(p) p.Calques.Any(Function(c) c.Nom = SelectionPrincipale)) Then listeCalques.Add(SelectionPrincipale)
+            End If
+Suite:
+            If area_principale Then
+                Dim idIncrement As Integer = 0
+                For Each nomCalque In listeCalques
+                    Dim idCalque = idIncrement
+                    idIncrement += 1
+                    Dim tot_s As Single = 0
+                    Dim tot_p As Single = 0
+                    Dim totalQt As Integer = 0
+                    ' Each plan holding a layer of that name gets a row, as in ListerAnnexesCalques,
+                    ' with the shapes of all its layers of that name.
+                    For Each p As cls_Plan In Affaire.Plans.FindAll(Function(pl) pl.Calques.Any(Function(c) c.Nom = nomCalque))
+                        Dim idPlan = idIncrement
+                        idIncrement += 1
+                        Dim totSPlan As Single = 0
+                        Dim totPPlan As Single = 0
+                        Dim qtPlan As Integer = 0
+                        For Each calc In p.Calques.FindAll(Function(c) c.Nom = nomCalque)
+                            For Each shape In calc.Formes
+                                ' Rounded before summing, as in the measure view.
+                                Dim surface As Single = Math.Round(shape.FormeSurface, g_Options.Calcul.Precision)
+                                Dim perimetre As Single = Math.Round(shape.FormePerimetre, g_Options.Calcul.Precision)
+                                Me.SourceListe.Add(New cls_Custom_Row With {
+                                                   .Libelle = shape.Description,
+                                                   .Localisation = shape.Localisation,
+                                                   .ID = idIncrement,
+                                                   .ID_Selection = shape.FormeID,
+                                                   .ParentID = idPlan,
+                                                   .Qt = 1,
+                                                   .Perimetre = perimetre,
+                                                   .Surface = surface})
+                                idIncrement += 1
+                                totSPlan += surface
+                                qtPlan += 1
+                                totPPlan += perimetre
+                            Next
+                        Next
+                        tot_s += totSPlan
+                        tot_p += totPPlan
+                        totalQt += qtPlan
+                        Me.SourceListe.Add(New cls_Custom_Row With {.Libelle = p.Nom,
+                                           .ID = idPlan,
+                                           .ParentID = idCalque,
+                                           .Qt = qtPlan,
+                                           .Surface = totSPlan,
+                                           .Perimetre = totPPlan})
+                    Next
+                    Me.SourceListe.Add(New cls_Custom_Row With {.Libelle = nomCalque,
+                                       .ID = idCalque,
+                                       .ParentID = -1,
+                                       .Qt = totalQt,
+                                       .Surface = tot_s,
+                                       .Perimetre = tot_p})
+                Next
+                tree_Liste.DataSource = Me.SourceListe
+                tree_Liste.CollapseAll()
+            End If
 
-            Me.SourceListe = New List(Of cls_Custom_Row)
-            tree_Liste.DataSource = Me.SourceListe
-
-            If SelectionPrincipale IsNot Nothing Then
-
+            If SelectionPrincipale IsNot Nothing AndAlso Not triChanged Then
+                ' Same lookup as the measure view.
+                tree_Liste.FocusedNode = tree_Liste.FindNodeByID(Me.SourceListe.IndexOf(Me.SourceListe.Find(Function(cr) cr.Libelle = SelectionPrincipale AndAlso cr.ParentID = -1)))
+                If Not tree_Liste.FocusedNode Is Nothing Then tree_Liste.FocusedNode.ExpandAll()
             End If
         Catch ex As Exception
             MessageErreur(ex.Message, "frm_mesures_Affaire", "PeuplerListeCalques", MessageBoxIcon.Hand, Nothing)
@@ -465,11 +537,84 @@ Suite:
 
     Sub PeuplerListeLocalisations(ByVal triChanged As Boolean)
         Try
-            Me.SourceListe = New List(Of cls_Custom_Row)
-            tree_Liste.DataSource = Me.SourceListe
+            Dim area_principale As Boolean = True
+            Dim listeLocalisations As New List(Of String)
+            If GenererAffaireComplete Then
+                ' This follows the same keep-or-rebuild rule as the measure view.
+                If Not triChanged Then
+                    If Me.SourceListe.FindAll(Function(cr) cr.ParentID = -1).Count > 1 Then
+                        area_principale = False
+                        GoTo Suite
+                    End If
+                End If
+                Me.SourceListe = New List(Of cls_Custom_Row)
+                listeLocalisations = Affaire.Localisations
+            Else
+                Me.SourceListe = New List(Of cls_Custom_Row)
+                If SelectionPrincipale <> "" AndAlso Affaire.Localisations.Contains(SelectionPrincipale) Then listeLocalisations.Add(SelectionPrincipale)
+            End If
+Suite:
+            If area_principale Then
+                Dim idIncrement As Integer = 0
+                For Each _localisation In listeLocalisations
+                    Dim idLocalisation = idIncrement
+                    idIncrement += 1
+                    Dim tot_s As Single = 0
+                    Dim tot_p As Single = 0
+                    Dim totalQt As Integer = 0
+                    ' Only plans holding a shape at this location get a row, as in
+                    ' ListerAnnexesLocalisation.
+                    For Each p As cls_Plan In Affaire.Plans.FindAll(Function(pl) pl.Calques.Any(Function(c) c.Formes.Any(Function(sh) sh.Localisation = _localisation)))
+                        Dim idPlan = idIncrement
+                        idIncrement += 1
+                        Dim totSPlan As Single = 0
+                        Dim totPPlan As Single = 0
+                        Dim qtPlan As Integer = 0
+                        For Each calc In p.Calques
+                            For Each shape In calc.Formes.FindAll(Function(sh) sh.Localisation = _localisation)
+                                ' Rounded before summing, as in the measure view.
+                                Dim surface As Single = Math.Round(shape.FormeSurface, g_Options.Calcul.Precision)
+                                Dim perimetre As Single = Math.Round(shape.FormePerimetre, g_Options.Calcul.Precision)
+                                Me.SourceListe.Add(New cls_Custom_Row With {
+                                                   .Libelle = shape.Description,
+                                                   .Localisation = shape.Localisation,
+                                                   .ID = idIncrement,
+                                                   .ID_Selection = shape.FormeID,
+                                                   .ParentID = idPlan,
+                                                   .Qt = 1,
+                                                   .Perimetre = perimetre,
+                                                   .Surface = surface})
+                                idIncrement += 1
+                                totSPlan += surface
+                                qtPlan += 1
+                                totPPlan += perimetre
+                            Next
+                        Next
+                        tot_s += totSPlan
+                        tot_p += totPPlan
+                        totalQt += qtPlan
+                        Me.SourceListe.Add(New cls_Custom_Row With {.Libelle = p.Nom,
+                                           .ID = idPlan,
+                                           .ParentID = idLocalisation,
+                                           .Qt = qtPlan,
+                                           .Surface = totSPlan,
+                                           .Perimetre = totPPlan})
+                    Next
+                    Me.SourceListe.Add(New cls_Custom_Row With {.Libelle = _localisation,
+                                       .ID = idLocalisation,
+                                       .ParentID = -1,
+                                       .Qt = totalQt,
+                                       .Surface = tot_s,
+                                       .Perimetre = tot_p})
+                Next
+                tree_Liste.DataSource = Me.SourceListe
+                tree_Liste.CollapseAll()
+            End If
 
-            If SelectionPrincipale IsNot Nothing Then
-
+            If SelectionPrincipale IsNot Nothing AndAlso Not triChanged Then
+                ' Same lookup as the measure view.
+                tree_Liste.FocusedNode = tree_Liste.FindNodeByID(Me.SourceListe.IndexOf(Me.SourceListe.Find(Function(cr) cr.Libelle = SelectionPrincipale AndAlso cr.ParentID = -1)))
+                If Not tree_Liste.FocusedNode Is Nothing Then tree_Liste.FocusedNode.ExpandAll()
             End If
         Catch ex As Exception
             MessageErreur(ex.Message, "frm_mesures_Affaire", "PeuplerListeLocalisations", MessageBoxIcon.Hand, Nothing)

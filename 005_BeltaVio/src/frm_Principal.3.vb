@@ -96,7 +96,7 @@ Partial Public Class frm_Principal
         End If
     End Sub
 
-    Private Sub frm_Principal_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub frm_Principal_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         DoKeyDown(sender, e)
     End Sub
 
@@ -202,43 +202,43 @@ Partial Public Class frm_Principal
         Fonctions.EnvoyerUnEmail("developpement@editeur.example")
     End Sub
 
-    Private Sub bt_reduire_calques_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bt_reduire_calques_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bt_reduire_calques.ItemClick
         If AffaireEnCours Then zEdition.NiveauCalque()
     End Sub
 
-    Private Sub bt_reduire_detail_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bt_reduire_detail_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bt_reduire_detail.ItemClick
         If AffaireEnCours Then zEdition.NiveauDetail()
     End Sub
 
-    Private Sub bt_reduire_mesures_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bt_reduire_mesures_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bt_reduire_mesures.ItemClick
         If AffaireEnCours Then zEdition.NiveauMesures()
     End Sub
 
-    Private Sub bt_masquer_calques_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bt_masquer_calques_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bt_masquer_calques.ItemClick
         If AffaireEnCours Then zEdition.MasquerCalques()
     End Sub
 
-    Private Sub bt_ajouter_calque_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bt_ajouter_calque_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bt_ajouter_calque.ItemClick
         If AffaireEnCours Then zEdition.AjouterUnCalque()
     End Sub
 
-    Private Sub bt_afficher_tout_calque_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bt_afficher_tout_calque_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bt_afficher_tout_calque.ItemClick
         If AffaireEnCours Then zEdition.VisibleTousCalques()
     End Sub
 
-    Private Sub bt_refresh_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bt_refresh_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bt_refresh.ItemClick
         If AffaireEnCours Then zEdition.RefreshArbreMesures()
     End Sub
 
-    Private Sub bt_print_arbre_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bt_print_arbre_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bt_print_arbre.ItemClick
         If AffaireEnCours Then zEdition.ImprimerArbre()
     End Sub
 
-    Private Sub bt_show_findpanel_arbre_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bt_show_findpanel_arbre_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bt_show_findpanel_arbre.ItemClick
         If AffaireEnCours Then zEdition.AfficherFindPanelArbre()
     End Sub
 
-    Private Sub PrincipalDragDrop(sender As Object, e As DragEventArgs)
+    Private Sub PrincipalDragDrop(sender As Object, e As DragEventArgs) Handles Me.DragDrop
         Try
             If zEdition Is Nothing Then
                 ' Drops are accepted only when no workspace exists. Only the first file is
@@ -257,7 +257,7 @@ Partial Public Class frm_Principal
         End Try
     End Sub
 
-    Private Sub PrincipalDragEnter(sender As Object, e As DragEventArgs)
+    Private Sub PrincipalDragEnter(sender As Object, e As DragEventArgs) Handles Me.DragEnter
         Try
             ' The Copy effect is set only when no workspace exists. Otherwise the effect stays
             ' unchanged and PrincipalDragDrop ignores the drop anyway.
@@ -701,7 +701,7 @@ Partial Public Class frm_Principal
         End If
     End Sub
 
-    Private Sub explorer_list_compteurs_ItemClick(sender As Object, e As DevExpress.XtraGrid.Views.WinExplorer.WinExplorerViewItemClickEventArgs)
+    Private Sub explorer_list_compteurs_ItemClick(sender As Object, e As DevExpress.XtraGrid.Views.WinExplorer.WinExplorerViewItemClickEventArgs) Handles explorer_list_compteurs.ItemClick
         ' Left click takes the counter. Any other button opens its properties. Unlike the other
         ' lists, there is no AffaireEnCours check here.
         If e.MouseInfo.Button = Windows.Forms.MouseButtons.Left Then

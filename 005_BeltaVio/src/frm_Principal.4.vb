@@ -5,7 +5,7 @@ Imports System.Drawing.Text
 Partial Public Class frm_Principal
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    Friend Delegate Sub AffichageMessage(ByVal str_message As String, ByVal str_Titre As String, ByVal icone As MessageBoxIcon)
+    Friend Delegate Sub AffichageMessage(ByVal str_message As String, ByVal str_Fenetre As String, ByVal str_Titre As String, ByVal icone As MessageBoxIcon)
 
     ''' <summary>
     ''' Saves only while a project is open, otherwise does nothing. An error is shown to the user
