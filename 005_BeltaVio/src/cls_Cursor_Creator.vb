@@ -91,7 +91,7 @@ Public Class cls_Cursor_Creator
                 System.Runtime.InteropServices.Marshal.StructureToPtr(tmp, pTmp, True)
                 Dim cPtr As IntPtr = CreateIconIndirect(pTmp)
 
-                DestroyIcon(pTmp)
+                System.Runtime.InteropServices.Marshal.FreeHGlobal(pTmp)
 
                 ' CreateIconIndirect copies the bitmaps, so the handles can go once the cursor
                 ' handle exists.

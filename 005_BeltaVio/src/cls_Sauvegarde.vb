@@ -91,7 +91,7 @@ Public Class cls_Sauvegarde
    ''' </summary>
    Public ReadOnly Property PathDossierPlans As String
       Get
-         Return PathWorkSpace & "\Plans"
+         Return IO.Path.Combine(PathWorkSpace, "Plans")
       End Get
    End Property
 
@@ -547,7 +547,7 @@ Public Class cls_Sauvegarde
                End While
                nom &= "(" & i & ")"
             End If
-            Dim newpath As String = PathDossierPlans & "\" & nom & extJpg
+            Dim newpath As String = IO.Path.Combine(PathDossierPlans, nom & extJpg)
             ' Every image is re-encoded as JPEG whatever its source format. The source file is
             ' released when the Using block ends.
             img.Save(newpath, ImageFormat.Jpeg)

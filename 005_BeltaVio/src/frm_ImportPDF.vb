@@ -196,7 +196,7 @@ Public Class frm_ImportPDF
                                 Loop
                                 NomPlan = NomPlan + "(" + CStr(i) + ")"
                             End If
-                            Dim Pathfile As String = (PathfilePlans + "\" + NomPlan + ".jpg").Replace("\", IO.Path.DirectorySeparatorChar)
+                            Dim Pathfile As String = IO.Path.Combine(PathfilePlans, NomPlan + ".jpg")
                             mThumbBmp.Save(Pathfile, ImageFormat.Jpeg)
                             Me.ListePlansImport.Add(New cls_Plan(System.IO.Path.GetFileName(Pathfile), PathfilePlans))
                         Else

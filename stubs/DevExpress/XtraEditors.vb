@@ -166,6 +166,10 @@ Namespace DevExpress.XtraEditors
             If ButtonStyle = BorderStyles.NoBorder Then FlatStyle = FlatStyle.Flat : FlatAppearance.BorderSize = 0
             If Not AllowFocus Then SetStyle(ControlStyles.Selectable, False)
         End Sub
+        ''' <summary>Does what a click does, also when the button takes no focus (Button's own asks CanSelect).</summary>
+        Public Shadows Sub PerformClick()
+            If Enabled Then OnClick(EventArgs.Empty)
+        End Sub
         Protected Overrides Sub OnMouseEnter(e As EventArgs)
             If AppearanceHovered.Options.UseBackColor Then FlatAppearance.MouseOverBackColor = AppearanceHovered.BackColor
             If AppearancePressed.Options.UseBackColor Then FlatAppearance.MouseDownBackColor = AppearancePressed.BackColor

@@ -1,0 +1,250 @@
+Imports System.IO
+Imports System.Reflection
+Imports DevExpress.XtraBars.Docking2010
+
+''' <summary>
+''' The drawing jobs through the main window: ribbon commands (PerformClick), the program's dialogs answered from a
+''' timer, and mouse presses raised on the plan viewer at document points of a plan the test makes (800 x 600 px).
+''' </summary>
+Public Class DessinTests
+
+    ''' <summary>Raises OnMouse&lt;quoi&gt; (Down, Move, Up, DoubleClick) on a control, as Windows does for the user.</summary>
+    Private Shared Sub Souris(c As Control, quoi As String, p As Point, Optional b As MouseButtons = MouseButtons.Left)
+        c.GetType().GetMethod("OnMouse" & quoi, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New MouseEventArgs(b, If(quoi = "DoubleClick", 2, 1), p.X, p.Y, 0)})
+    End Sub
+
+    ''' <summary>The viewer point of a document (plan pixel) point.</summary>
+    Private Shared Function Vue(x As Integer, y As Integer) As Point
+        Dim xv, yv As Integer
+        g_MonPictureEdit.CoordDocumentToViewer(x, y, xv, yv)
+        Return New Point(xv, yv)
+    End Function
+
+    ''' <summary>A click on the plan: the pointer comes over the point, then presses and releases there.</summary>
+    Private Shared Sub Clic(x As Integer, y As Integer)
+        Dim p = Vue(x, y)
+        Souris(g_MonPictureEdit, "Move", p, MouseButtons.None)
+        Souris(g_MonPictureEdit, "Down", p)
+        Souris(g_MonPictureEdit, "Up", p)
+    End Sub
+
+    ''' <summary>A press at (x1, y1), a drag to (x2, y2) and the release there.</summary>
+    Private Shared Sub Glisser(x1 As Integer, y1 As Integer, x2 As Integer, y2 As Integer)
+        Souris(g_MonPictureEdit, "Down", Vue(x1, y1))
+        Souris(g_MonPictureEdit, "Move", Vue((x1 + x2) \ 2, (y1 + y2) \ 2))
+        Souris(g_MonPictureEdit, "Move", Vue(x2, y2))
+        Souris(g_MonPictureEdit, "Up", Vue(x2, y2))
+    End Sub
+
+    ''' <summary>Clicks the dialog button whose tag (or caption) is "valider".</summary>
+    Private Shared Sub Valider(p As WindowsUIButtonPanel)
+        p.PerformClick(p.Buttons.First(Function(b) CStr(b.Properties.Tag) = "valider" OrElse b.Properties.Caption = "valider"))
+    End Sub
+
+    ''' <summary>A new job with the test's plan dropped on the plan list and opened by a double-click, at 100 %.</summary>
+    Private Shared Function AffaireAvecPlan(f As frm_Principal) As ZoneEdition
+        Dim z = NouvelleAffaire(f)
+        Dim fichier = PlanImage(800, 600)
+        Dim donnees As New DataObject(DataFormats.FileDrop, New String() {fichier})
+        z.GridControl_Plans.GetType().GetMethod("OnDragDrop", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(z.GridControl_Plans, {New DragEventArgs(donnees, 0, 10, 10, DragDropEffects.Copy, DragDropEffects.Copy)})
+        Attendre()
+        Souris(z.GridControl_Plans, "DoubleClick", New Point(20, 20))
+        Attendre()
+        f.BarEditZoom.EditValue = 100
+        Attendre()
+        Return z
+    End Function
+
+    ''' <summary>The scale taken with the ribbon's tool: a line dragged from (100,100) to (500,100) (400 px), said to be
+    ''' 4000 mm in frm_Echelle, so 10 mm per px. Returns the length in px the dialog showed.</summary>
+    Private Shared Function Echelle(f As frm_Principal) As String
+        Dim montre As String = Nothing
+        f.bt_echelle.PerformClick()
+        Using Repondre(Of frm_Echelle)(Sub(d)
+                                           montre = d.txt_info_distance.Text
+                                           d.txt_size_echelle.Text = "4000"
+                                           Valider(d.buttons)
+                                       End Sub)
+            Glisser(100, 100, 500, 100)
+        End Using
+        Return montre
+    End Function
+
+    ''' <summary>A new measure named nom through the ribbon button and frm_Nouvelle_Mesure.</summary>
+    Private Shared Sub NouvelleMesure(bouton As DevExpress.XtraBars.BarButtonItem, nom As String)
+        Using Repondre(Of frm_Nouvelle_Mesure)(Sub(d)
+                                                   d.txt_nom.Text = nom
+                                                   Valider(d.ui_buttons)
+                                               End Sub)
+            bouton.PerformClick()
+        End Using
+    End Sub
+
+    ''' <summary>A scaled plan with the surface "Dalle" drawn as a rectangle dragged from (100,100) to (500,300).</summary>
+    Private Shared Function Dalle(f As frm_Principal) As cls_Polygone
+        Dim z = AffaireAvecPlan(f)
+        Echelle(f)
+        NouvelleMesure(f.bt_surface, "Dalle")
+        Glisser(100, 100, 500, 300)
+        Return Assert.IsType(Of cls_Polygone)(Assert.Single(z.CalqueEnCours.Formes))
+    End Function
+
+    <Fact>
+    Public Sub NouvelleAffaire_CreeLEspaceDeTravail()
+        Dim f = Principal()
+        Try
+            Dim z = NouvelleAffaire(f)
+            Assert.True(f.AffaireEnCours)
+            Assert.True(Directory.Exists(Path.Combine(z.Affaire.PathWorkSpace, "Plans")))
+            Assert.Empty(z.Affaire.Plans)
+            Assert.Empty(Messages)
+        Finally
+            Fermer(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AjouterPlan_ImporteEnJpegEtLAffiche()
+        Dim f = Principal()
+        Try
+            Dim z = AffaireAvecPlan(f)
+            Dim plan = Assert.Single(z.Affaire.Plans)
+            Assert.Equal("plan", plan.Nom)
+            Assert.Same(plan, z.PlanEnCours)
+            Using img = Image.FromFile(Path.Combine(z.Affaire.PathWorkSpace, "Plans", "plan.jpg"))
+                Assert.Equal(Imaging.ImageFormat.Jpeg.Guid, img.RawFormat.Guid)
+                Assert.Equal(New Size(800, 600), img.Size)
+            End Using
+            Assert.Equal(800, g_MonPictureEdit.PageWidth)
+            Assert.Equal(1.0, g_MonPictureEdit.Zoom)
+            Assert.Empty(Messages)
+        Finally
+            Fermer(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Echelle_ParDeuxPointsEtLongueurReelle()
+        Dim f = Principal()
+        Try
+            Dim z = AffaireAvecPlan(f)
+            Assert.Equal("400", Echelle(f))
+            ' 4000 mm / 400 px = 10 mm per px: 400 px are 4 m.
+            Assert.Equal(10.0!, z.PlanEnCours.Echelle.Echelle)
+            Assert.Same(z.PlanEnCours.Echelle, g_Echelle)
+            Assert.Equal(4.0!, g_Echelle.ConvertToMetres(400))
+            Assert.Equal(ModeDessin.Null, z.ModeDessinEnCours)
+            Assert.Empty(Messages)
+        Finally
+            Fermer(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Surface_RectangleDe400Sur200px()
+        Dim f = Principal()
+        Try
+            Dim poly = Dalle(f)
+            ' 400 x 200 px at 10 mm/px: 4 m x 2 m = 8 m², perimeter 2 x (4 + 2) = 12 m.
+            Assert.Equal({100, 500, 500, 100}, poly.MesPts.Select(Function(p) p.x_Position_Document))
+            Assert.Equal({100, 100, 300, 300}, poly.MesPts.Select(Function(p) p.y_Position_Document))
+            Assert.Equal(8.0!, poly.SurfaceBrute)
+            Assert.Equal(12.0!, poly.FormePerimetre)
+            Dim s = Assert.Single(f.zEdition.Affaire.Surfaces)
+            Assert.Equal("Dalle", s.Nom)
+            Assert.Equal(8.0, s.MesurePrincipale)
+            Assert.Empty(Messages)
+        Finally
+            Fermer(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Deduction_CarreDe1m2DansLaSurface()
+        Dim f = Principal()
+        Try
+            Dim poly = Dalle(f)
+            f.zEdition.ZoneEsquisseAffaire.bt_add_deduction.PerformClick()
+            ' A 100 x 100 px square inside, closed by a click on its first point: 1 m x 1 m = 1 m², net 8 - 1 = 7 m².
+            For Each p In {New Point(200, 150), New Point(300, 150), New Point(300, 250), New Point(200, 250), New Point(200, 150)}
+                Clic(p.X, p.Y)
+            Next
+            Dim d = Assert.Single(poly.Deductions)
+            Assert.Equal(4, d.MesPts.Count)
+            Assert.Equal(1.0!, d.Surface)
+            Assert.Equal(8.0!, poly.SurfaceBrute)
+            Assert.Equal(7.0!, poly.SurfaceNette)
+            Assert.Equal(7.0, f.zEdition.Affaire.Surfaces(0).MesurePrincipale)
+            Assert.Equal(ModeDessin.Null, f.zEdition.ModeDessinEnCours)
+            Assert.Empty(Messages)
+        Finally
+            Fermer(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Perimetre_ContourFermeParClics()
+        Dim f = Principal()
+        Try
+            Dim z = AffaireAvecPlan(f)
+            Echelle(f)
+            NouvelleMesure(f.bt_Perimetre, "Plinthe")
+            ' The 400 x 200 px rectangle clicked corner by corner, closed on its first point: 4 + 2 + 4 + 2 = 12 m.
+            For Each p In {New Point(100, 100), New Point(500, 100), New Point(500, 300), New Point(100, 300), New Point(100, 100)}
+                Clic(p.X, p.Y)
+            Next
+            Dim c = Assert.IsType(Of cls_Contour)(Assert.Single(z.CalqueEnCours.Formes))
+            Assert.True(c.ContourClos)
+            Assert.Equal(4, c.MesPts.Count)
+            Assert.Equal(12.0!, c.PerimetreBrut)
+            Assert.Equal(12.0, Assert.Single(z.Affaire.Perimetres).MesurePrincipale)
+            Assert.Empty(Messages)
+        Finally
+            Fermer(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Distance_SegmentDe500px()
+        Dim f = Principal()
+        Try
+            Dim z = AffaireAvecPlan(f)
+            Echelle(f)
+            NouvelleMesure(f.bt_distance, "Cote")
+            ' From (100,100) to (400,500): 300 and 400 px apart, so 500 px = 5 m.
+            Glisser(100, 100, 400, 500)
+            Dim seg = Assert.IsType(Of cls_Segment)(Assert.Single(z.CalqueEnCours.Formes))
+            Assert.Equal(500.0!, seg.DistancePx)
+            Assert.Equal(5.0!, seg.DistanceReelle)
+            Assert.Equal(5.0, Assert.Single(z.Affaire.Distances).MesurePrincipale)
+            Assert.Empty(Messages)
+        Finally
+            Fermer(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Compteur_TroisTampons()
+        Dim f = Principal()
+        Try
+            Dim z = AffaireAvecPlan(f)
+            Using Repondre(Of frm_Nouveau_Compteur)(Sub(d)
+                                                        d.txt_nom.Text = "Prises"
+                                                        Valider(d.ui_buttons)
+                                                    End Sub)
+                f.bt_Compteur.PerformClick()
+            End Using
+            ' Three clicks put three stamps: the counter counts 3.
+            Clic(150, 150) : Clic(300, 200) : Clic(450, 250)
+            Dim cpt = Assert.Single(z.Affaire.Compteurs)
+            Assert.Equal("Prises", cpt.Nom)
+            Assert.Equal(3, cpt.NbFormes)
+            Assert.Equal(3.0, cpt.MesurePrincipale)
+            Assert.Equal(3, z.CalqueEnCours.Formes.OfType(Of cls_Tampon)().Count())
+            Assert.Empty(Messages)
+        Finally
+            Fermer(f)
+        End Try
+    End Sub
+
+End Class
