@@ -41,20 +41,6 @@ Public Class DessinTests
         p.PerformClick(p.Buttons.First(Function(b) CStr(b.Properties.Tag) = "valider" OrElse b.Properties.Caption = "valider"))
     End Sub
 
-    ''' <summary>A new job with the test's plan dropped on the plan list and opened by a double-click, at 100 %.</summary>
-    Private Shared Function AffaireAvecPlan(f As frm_Principal) As ZoneEdition
-        Dim z = NouvelleAffaire(f)
-        Dim fichier = PlanImage(800, 600)
-        Dim donnees As New DataObject(DataFormats.FileDrop, New String() {fichier})
-        z.GridControl_Plans.GetType().GetMethod("OnDragDrop", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(z.GridControl_Plans, {New DragEventArgs(donnees, 0, 10, 10, DragDropEffects.Copy, DragDropEffects.Copy)})
-        Attendre()
-        Souris(z.GridControl_Plans, "DoubleClick", New Point(20, 20))
-        Attendre()
-        f.BarEditZoom.EditValue = 100
-        Attendre()
-        Return z
-    End Function
-
     ''' <summary>The scale taken with the ribbon's tool: a line dragged from (100,100) to (500,100) (400 px), said to be
     ''' 4000 mm in frm_Echelle, so 10 mm per px. Returns the length in px the dialog showed.</summary>
     Private Shared Function Echelle(f As frm_Principal) As String
