@@ -65,10 +65,6 @@ namespace ObvoNex
             public string Path;
         }
 
-        public Protection()
-        {
-        }
-
         /// <summary>
         /// No modification code is defined in the project: none is valid.
         /// </summary>

@@ -3,18 +3,10 @@
 ''' </summary>
 Public Class InformationsAffaire
 
-    Private m_Affaire As cls_Sauvegarde
     ''' <summary>
     ''' L'affaire affichée, Nothing quand aucune affaire n'est ouverte.
     ''' </summary>
     Public Property Affaire As cls_Sauvegarde
-        Get
-            Return m_Affaire
-        End Get
-        Set(value As cls_Sauvegarde)
-            m_Affaire = value
-        End Set
-    End Property
 
     ''' <summary>
     ''' Relit l'affaire et met à jour les renseignements affichés.

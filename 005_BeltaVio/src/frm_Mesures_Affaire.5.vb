@@ -1,4 +1,4 @@
-﻿Imports DevExpress.XtraTreeList
+Imports DevExpress.XtraTreeList
 Imports DevExpress.XtraTreeList.Nodes
 Imports System.Runtime.InteropServices
 Imports DevExpress.XtraEditors.Repository

@@ -24,24 +24,19 @@ Namespace GdPicture9
 
     ' Only the values below 2 draw without smoothing.
     Public Enum DisplayQuality
-        DisplayQualityLow = 0
-        DisplayQualityNormal = 1
         DisplayQualityBilinear = 2
-        DisplayQualityHigh = 3
         DisplayQualityBicubicHQ = 4
     End Enum
 
     ' Where a page smaller than the viewer stands.
     Public Enum ViewerDocumentAlignment
         DocumentAlignmentTopLeft = 0
-        DocumentAlignmentTopCenter = 1
         DocumentAlignmentMiddleCenter = 2
     End Enum
 
     ' Which part of a page larger than the viewer is shown first.
     Public Enum ViewerDocumentPosition
         DocumentPositionTopLeft = 0
-        DocumentPositionTopCenter = 1
         DocumentPositionMiddleCenter = 2
     End Enum
 
@@ -54,7 +49,6 @@ Namespace GdPicture9
 
     Public Enum ViewerMouseMode
         MouseModeDefault = 0
-        MouseModeAreaSelection = 1
         MouseModePan = 2
     End Enum
 
@@ -73,7 +67,7 @@ Namespace GdPicture9
     ''' <summary>A PDF file whose pages a GdViewer shows (DisplayFromGdPicturePDF).</summary>
     Public Class GdPicturePDF
         ''' <summary>Resolution of the rendered pages, in dots per inch.</summary>
-        Public Const Resolution As Integer = 150
+        Private Const Resolution As Integer = 150
 
         Private mChemin As String
         Public ReadOnly Property PageCount As Integer

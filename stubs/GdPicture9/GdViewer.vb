@@ -369,7 +369,6 @@ Namespace GdPicture9
             Dim maxX As Integer = Math.Max(0, l - v.Width), maxY As Integer = Math.Max(0, h - v.Height)
             If Not scroll.HasValue Then
                 Select Case DocumentPosition
-                    Case ViewerDocumentPosition.DocumentPositionTopCenter : scroll = New Point(maxX \ 2, 0)
                     Case ViewerDocumentPosition.DocumentPositionMiddleCenter : scroll = New Point(maxX \ 2, maxY \ 2)
                     Case Else : scroll = Point.Empty
                 End Select

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 
 ''' <summary>Issue 7 item 5, the job file and editing: save as .plex and reopen, the recent jobs, the options,
 ''' undo / redo and the quantities copied to the clipboard, each driven through frm_Principal's ribbon.</summary>
@@ -23,9 +22,7 @@ Public Class AffaireTests
     End Function
 
     Private Shared Function NouveauPlex(nom As String) As String
-        Dim dossier = Path.Combine(Path.GetTempPath(), "BeltaVio.Tests", Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dossier)
-        Return Path.Combine(dossier, nom & ".plex")
+        Return Path.Combine(Dossier(), nom & ".plex")
     End Function
 
     ''' <summary>A job with one plan (scale 10: 100 px = 1 m) and the surface "Dalle", a 250 x 100 px rectangle
@@ -53,10 +50,8 @@ Public Class AffaireTests
     ''' <summary>A left click (press and release) on the first tile of the home screen's recent jobs.</summary>
     Private Shared Sub ClicPremiereTuile(f As frm_Principal)
         Dim grille = f.g_Accueil.g_AffairesRecentes.GridControl_AffairesRecentes
-        Dim e As New MouseEventArgs(MouseButtons.Left, 1, 30, 30, 0)
-        For Each nom In {"OnMouseDown", "OnMouseUp"}
-            GetType(Control).GetMethod(nom, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grille, {e})
-        Next
+        Souris(grille, "Down", New Point(30, 30))
+        Souris(grille, "Up", New Point(30, 30))
         Attendre()
     End Sub
 
@@ -168,7 +163,7 @@ Public Class AffaireTests
                                                o.chk_Msg_Suppression.Checked = Not avant.AffichageMessage.Suppression
                                                o.check_CopierVersExcel.Checked = Not avant.Export.CopierVersExcel
                                                o.txt_societe.Text = "Bâtiments Essai"
-                                               o.buttons.PerformClick(o.buttons.Buttons.Cast(Of DevExpress.XtraEditors.ButtonPanel.IBaseButton)().First(Function(b) b.Properties.Caption = "Valider"))
+                                               Appuyer(o.buttons, "Valider")
                                            End Sub)
                 f.bt_options.PerformClick()
                 Attendre()
@@ -186,7 +181,7 @@ Public Class AffaireTests
             Dim vu As Boolean
             Using Repondre(Of frm_Options)(Sub(o)
                                                vu = o.check_CopierVersExcel.Checked
-                                               o.buttons.PerformClick(o.buttons.Buttons.Cast(Of DevExpress.XtraEditors.ButtonPanel.IBaseButton)().First(Function(b) b.Properties.Caption = "Annuler"))
+                                               Appuyer(o.buttons, "Annuler")
                                            End Sub)
                 f.bt_options.PerformClick()
                 Attendre()
@@ -224,9 +219,7 @@ Public Class AffaireTests
             Assert.False(f.bt_ReDO.Enabled)
             Assert.Empty(Messages)
         Finally
-            Using Repondre(Of frm_Enregistrer_Affaire)(Sub(d) d.bt_annuler.PerformClick())
-                Fermer(f)
-            End Using
+            Fermer(f)
         End Try
     End Sub
 
@@ -250,9 +243,7 @@ Public Class AffaireTests
             Assert.Empty(Messages)
         Finally
             g_Options.Export.CopierVersExcel = excel
-            Using Repondre(Of frm_Enregistrer_Affaire)(Sub(d) d.bt_annuler.PerformClick())
-                Fermer(f)
-            End Using
+            Fermer(f)
         End Try
     End Sub
 

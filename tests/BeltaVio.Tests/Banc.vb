@@ -62,11 +62,11 @@ Friend Module Banc
     ''' <summary>A new job with a PlanImage(800, 600) dropped on the plan list and opened by a double-click, at 100 %.</summary>
     Friend Function AffaireAvecPlan(f As frm_Principal) As ZoneEdition
         Dim z = NouvelleAffaire(f)
-        Dim g = z.GridControl_Plans, prive = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim g = z.GridControl_Plans
         Dim donnees As New DataObject(DataFormats.FileDrop, New String() {PlanImage(800, 600)})
-        g.GetType().GetMethod("OnDragDrop", prive).Invoke(g, {New DragEventArgs(donnees, 0, 10, 10, DragDropEffects.Copy, DragDropEffects.Copy)})
+        g.GetType().GetMethod("OnDragDrop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(g, {New DragEventArgs(donnees, 0, 10, 10, DragDropEffects.Copy, DragDropEffects.Copy)})
         Attendre()
-        g.GetType().GetMethod("OnMouseDoubleClick", prive).Invoke(g, {New MouseEventArgs(MouseButtons.Left, 2, 20, 20, 0)})
+        Souris(g, "DoubleClick", New Point(20, 20))
         Attendre()
         f.BarEditZoom.EditValue = 100
         Attendre()
@@ -76,9 +76,7 @@ Friend Module Banc
     ''' <summary>For import jobs: writes a plan the test makes (white, a black rectangle from (largeur/4, hauteur/4)
     ''' of size largeur/2 x hauteur/2) into a new temp folder; extension ".png" or ".jpg". Returns its path.</summary>
     Friend Function PlanImage(largeur As Integer, hauteur As Integer, Optional extension As String = ".png") As String
-        Dim dossier = Path.Combine(Path.GetTempPath(), "BeltaVio.Tests", Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dossier)
-        Dim fichier = Path.Combine(dossier, "plan" & extension)
+        Dim fichier = Path.Combine(Dossier(), "plan" & extension)
         Using b As New Bitmap(largeur, hauteur), g = Graphics.FromImage(b)
             g.Clear(Color.White)
             g.FillRectangle(Brushes.Black, largeur \ 4, hauteur \ 4, largeur \ 2, hauteur \ 2)
@@ -86,6 +84,30 @@ Friend Module Banc
         End Using
         Return fichier
     End Function
+
+    ''' <summary>A new empty temp folder for the test's files. Returns its path.</summary>
+    Friend Function Dossier() As String
+        Dim chemin = Path.Combine(Path.GetTempPath(), "BeltaVio.Tests", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(chemin)
+        Return chemin
+    End Function
+
+    ''' <summary>Raises OnMouse&lt;quoi&gt; (Down, Move, Up, DoubleClick) on a control, as Windows does for the user.</summary>
+    Friend Sub Souris(c As Control, quoi As String, p As Point, Optional b As MouseButtons = MouseButtons.Left)
+        c.GetType().GetMethod("OnMouse" & quoi, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {New MouseEventArgs(b, If(quoi = "DoubleClick", 2, 1), p.X, p.Y, 0)})
+    End Sub
+
+    ''' <summary>The plan viewer's point of a document (plan pixel) point.</summary>
+    Friend Function Vue(x As Integer, y As Integer) As Point
+        Dim xv, yv As Integer
+        g_MonPictureEdit.CoordDocumentToViewer(x, y, xv, yv)
+        Return New Point(xv, yv)
+    End Function
+
+    ''' <summary>Clicks the dialog button whose tag or caption is nom (e.g. "valider").</summary>
+    Friend Sub Appuyer(p As DevExpress.XtraBars.Docking2010.WindowsUIButtonPanel, nom As String)
+        p.PerformClick(p.Buttons.First(Function(b) CStr(b.Properties.Tag) = nom OrElse b.Properties.Caption = nom))
+    End Sub
 
     ''' <summary>For any modal form the program opens (ShowDialog): once a visible form of that type is open, runs
     ''' the action on it once (fill fields, click OK). Dispose the returned timer when done (Using).

@@ -1,24 +1,10 @@
 Imports System.IO
-Imports System.Reflection
-Imports DevExpress.XtraBars.Docking2010
 
 ''' <summary>
 ''' The drawing jobs through the main window: ribbon commands (PerformClick), the program's dialogs answered from a
 ''' timer, and mouse presses raised on the plan viewer at document points of a plan the test makes (800 x 600 px).
 ''' </summary>
 Public Class DessinTests
-
-    ''' <summary>Raises OnMouse&lt;quoi&gt; (Down, Move, Up, DoubleClick) on a control, as Windows does for the user.</summary>
-    Private Shared Sub Souris(c As Control, quoi As String, p As Point, Optional b As MouseButtons = MouseButtons.Left)
-        c.GetType().GetMethod("OnMouse" & quoi, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New MouseEventArgs(b, If(quoi = "DoubleClick", 2, 1), p.X, p.Y, 0)})
-    End Sub
-
-    ''' <summary>The viewer point of a document (plan pixel) point.</summary>
-    Private Shared Function Vue(x As Integer, y As Integer) As Point
-        Dim xv, yv As Integer
-        g_MonPictureEdit.CoordDocumentToViewer(x, y, xv, yv)
-        Return New Point(xv, yv)
-    End Function
 
     ''' <summary>A click on the plan: the pointer comes over the point, then presses and releases there.</summary>
     Private Shared Sub Clic(x As Integer, y As Integer)
@@ -36,11 +22,6 @@ Public Class DessinTests
         Souris(g_MonPictureEdit, "Up", Vue(x2, y2))
     End Sub
 
-    ''' <summary>Clicks the dialog button whose tag (or caption) is "valider".</summary>
-    Private Shared Sub Valider(p As WindowsUIButtonPanel)
-        p.PerformClick(p.Buttons.First(Function(b) CStr(b.Properties.Tag) = "valider" OrElse b.Properties.Caption = "valider"))
-    End Sub
-
     ''' <summary>The scale taken with the ribbon's tool: a line dragged from (100,100) to (500,100) (400 px), said to be
     ''' 4000 mm in frm_Echelle, so 10 mm per px. Returns the length in px the dialog showed.</summary>
     Private Shared Function Echelle(f As frm_Principal) As String
@@ -49,28 +30,30 @@ Public Class DessinTests
         Using Repondre(Of frm_Echelle)(Sub(d)
                                            montre = d.txt_info_distance.Text
                                            d.txt_size_echelle.Text = "4000"
-                                           Valider(d.buttons)
+                                           Appuyer(d.buttons, "valider")
                                        End Sub)
             Glisser(100, 100, 500, 100)
         End Using
         Return montre
     End Function
 
-    ''' <summary>A new measure named nom through the ribbon button and frm_Nouvelle_Mesure.</summary>
-    Private Shared Sub NouvelleMesure(bouton As DevExpress.XtraBars.BarButtonItem, nom As String)
+    ''' <summary>A scaled plan (AffaireAvecPlan, Echelle) and a new measure named nom through the ribbon button and
+    ''' frm_Nouvelle_Mesure. Returns the job's drawing zone.</summary>
+    Private Shared Function NouvelleMesure(f As frm_Principal, bouton As DevExpress.XtraBars.BarButtonItem, nom As String) As ZoneEdition
+        Dim z = AffaireAvecPlan(f)
+        Echelle(f)
         Using Repondre(Of frm_Nouvelle_Mesure)(Sub(d)
                                                    d.txt_nom.Text = nom
-                                                   Valider(d.ui_buttons)
+                                                   Appuyer(d.ui_buttons, "valider")
                                                End Sub)
             bouton.PerformClick()
         End Using
-    End Sub
+        Return z
+    End Function
 
     ''' <summary>A scaled plan with the surface "Dalle" drawn as a rectangle dragged from (100,100) to (500,300).</summary>
     Private Shared Function Dalle(f As frm_Principal) As cls_Polygone
-        Dim z = AffaireAvecPlan(f)
-        Echelle(f)
-        NouvelleMesure(f.bt_surface, "Dalle")
+        Dim z = NouvelleMesure(f, f.bt_surface, "Dalle")
         Glisser(100, 100, 500, 300)
         Return Assert.IsType(Of cls_Polygone)(Assert.Single(z.CalqueEnCours.Formes))
     End Function
@@ -172,9 +155,7 @@ Public Class DessinTests
     Public Sub Perimetre_ContourFermeParClics()
         Dim f = Principal()
         Try
-            Dim z = AffaireAvecPlan(f)
-            Echelle(f)
-            NouvelleMesure(f.bt_Perimetre, "Plinthe")
+            Dim z = NouvelleMesure(f, f.bt_Perimetre, "Plinthe")
             ' The 400 x 200 px rectangle clicked corner by corner, closed on its first point: 4 + 2 + 4 + 2 = 12 m.
             For Each p In {New Point(100, 100), New Point(500, 100), New Point(500, 300), New Point(100, 300), New Point(100, 100)}
                 Clic(p.X, p.Y)
@@ -194,9 +175,7 @@ Public Class DessinTests
     Public Sub Distance_SegmentDe500px()
         Dim f = Principal()
         Try
-            Dim z = AffaireAvecPlan(f)
-            Echelle(f)
-            NouvelleMesure(f.bt_distance, "Cote")
+            Dim z = NouvelleMesure(f, f.bt_distance, "Cote")
             ' From (100,100) to (400,500): 300 and 400 px apart, so 500 px = 5 m.
             Glisser(100, 100, 400, 500)
             Dim seg = Assert.IsType(Of cls_Segment)(Assert.Single(z.CalqueEnCours.Formes))
@@ -216,7 +195,7 @@ Public Class DessinTests
             Dim z = AffaireAvecPlan(f)
             Using Repondre(Of frm_Nouveau_Compteur)(Sub(d)
                                                         d.txt_nom.Text = "Prises"
-                                                        Valider(d.ui_buttons)
+                                                        Appuyer(d.ui_buttons, "valider")
                                                     End Sub)
                 f.bt_Compteur.PerformClick()
             End Using

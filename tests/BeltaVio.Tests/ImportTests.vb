@@ -8,7 +8,7 @@ Public Class ImportTests
         Dim f = Principal()
         Try
             Dim ze = NouvelleAffaire(f)
-            Dim pdf = Path.Combine(Path.GetDirectoryName(PlanImage(10, 10)), "Coupe.pdf")
+            Dim pdf = Path.Combine(Dossier(), "Coupe.pdf")
             EcrirePDF(pdf)
             Dim listees As List(Of PagePDF) = Nothing
             ' Page 2 is ticked, as a click on its tile does.
@@ -46,12 +46,12 @@ Public Class ImportTests
         Dim f = Principal()
         Try
             Dim ze = NouvelleAffaire(f)
-            Dim dwg = Path.ChangeExtension(PlanImage(10, 10), ".dwg")
+            Dim dwg = Path.Combine(Dossier(), "plan.dwg")
             File.WriteAllText(dwg, "AC1015")
             Dim pages = 0
             Using Importer(Sub(d)
                                pages = d.MesPagesPdf.MesPages.Count
-                               Bouton(d, "selectall")
+                               Appuyer(d.buttons, "selectall")
                            End Sub)
                 ze.AjouterPlans({dwg})
             End Using
@@ -76,14 +76,10 @@ Public Class ImportTests
                                                Return
                                            End If
                                            action(d)
-                                           Bouton(d, "valider")
+                                           Appuyer(d.buttons, "valider")
                                        End Sub)
         Return t
     End Function
-
-    Private Sub Bouton(d As frm_ImportPDF, tag As String)
-        d.buttons.PerformClick(d.buttons.Buttons.First(Function(b) tag.Equals(b.Properties.Tag)))
-    End Sub
 
     ''' <summary>A two-page PDF: page 1 portrait 200 x 300 pt, blank; page 2 landscape 300 x 200 pt with a black
     ''' 150 x 100 square in its lower left corner.</summary>

@@ -99,9 +99,8 @@ Public Class MesuresAffaireTests
                                                                   End Function) + 3
         Cursor.Position = arbre.PointToScreen(New Point(60, y))
         Attendre(50)
-        For Each quoi In {"OnMouseDown", "OnMouseUp"}
-            arbre.GetType().GetMethod(quoi, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(arbre, {New MouseEventArgs(MouseButtons.Left, 1, 60, y, 0)})
-        Next
+        Souris(arbre, "Down", New Point(60, y))
+        Souris(arbre, "Up", New Point(60, y))
     End Sub
 
     <Fact>

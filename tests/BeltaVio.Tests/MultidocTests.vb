@@ -1,5 +1,4 @@
 Imports System.Reflection
-Imports DevExpress.XtraBars.Docking2010
 
 ''' <summary>
 ''' Issue 8 item 3, the exchange with MultiDoc: the orders it posts to frm_Demarrage (message &amp;H750, one character a
@@ -11,15 +10,12 @@ Public Class MultidocTests
     ''' clicks on the plan), as the user does; the last mark stays selected.</summary>
     Private Shared Function TroisTampons(f As frm_Principal) As List(Of cls_Forme)
         Dim z = AffaireAvecPlan(f)
-        Using Repondre(Of frm_Nouveau_Compteur)(Sub(d) d.ui_buttons.PerformClick(d.ui_buttons.Buttons.First(Function(b) CStr(b.Properties.Tag) = "valider")))
+        Using Repondre(Of frm_Nouveau_Compteur)(Sub(d) Appuyer(d.ui_buttons, "valider"))
             f.bt_Compteur.PerformClick()
         End Using
         For Each x In {100, 200, 300}
-            Dim xv, yv As Integer
-            g_MonPictureEdit.CoordDocumentToViewer(x, 300, xv, yv)
-            For Each quoi In {"OnMouseDown", "OnMouseUp"}
-                g_MonPictureEdit.GetType().GetMethod(quoi, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g_MonPictureEdit, {New MouseEventArgs(MouseButtons.Left, 1, xv, yv, 0)})
-            Next
+            Souris(g_MonPictureEdit, "Down", Vue(x, 300))
+            Souris(g_MonPictureEdit, "Up", Vue(x, 300))
         Next
         Return z.CalqueEnCours.Formes
     End Function
