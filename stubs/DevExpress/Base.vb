@@ -5,8 +5,6 @@ Namespace DevExpress.Utils
     Public Enum DefaultBoolean : [True] : [False] : [Default] : End Enum
     Public Enum HorzAlignment : [Default] : Near : Center : Far : End Enum
     Public Enum VertAlignment : [Default] : Top : Center : Bottom : End Enum
-    Public Enum WordWrap : [Default] : Wrap : NoWrap : End Enum
-    Public Enum Trimming : [Default] : None : EllipsisCharacter : End Enum
     Public Enum ToolTipAnchor : [Default] : [Object] : Cursor : End Enum
     Public Enum ToolTipIconType : None : Hand : Information : End Enum
     Public Enum ContextItemVisibility : Auto : Visible : Hidden : End Enum
@@ -29,6 +27,16 @@ Namespace DevExpress.Utils
         End Sub
     End Class
 
+    ''' <summary>A collection the designers fill with AddRange (base of the stand-ins' item collections).</summary>
+    Public Class CollectionDX(Of T)
+        Inherits System.Collections.ObjectModel.Collection(Of T)
+        Public Sub AddRange(items As T())
+            For Each i In items
+                Add(i)
+            Next
+        End Sub
+    End Class
+
     Public Class AppearanceOptions
         Public Property UseBackColor As Boolean
         Public Property UseBorderColor As Boolean
@@ -42,14 +50,11 @@ Namespace DevExpress.Utils
     Public Class TextOptions
         Public Property HAlignment As HorzAlignment
         Public Property VAlignment As VertAlignment
-        Public Property WordWrap As WordWrap
-        Public Property Trimming As Trimming
         ''' <summary>The StringFormat these options describe, for painting.</summary>
-        Public Function GetStringFormat() As StringFormat
+        Friend Function GetStringFormat() As StringFormat
             Dim f As New StringFormat()
             f.Alignment = If(HAlignment = HorzAlignment.Center, StringAlignment.Center, If(HAlignment = HorzAlignment.Far, StringAlignment.Far, StringAlignment.Near))
             f.LineAlignment = If(VAlignment = VertAlignment.Top, StringAlignment.Near, If(VAlignment = VertAlignment.Bottom, StringAlignment.Far, StringAlignment.Center))
-            If WordWrap = WordWrap.NoWrap Then f.FormatFlags = StringFormatFlags.NoWrap
             Return f
         End Function
     End Class
@@ -58,7 +63,6 @@ Namespace DevExpress.Utils
     Public Class AppearanceObject
         Private mFont As Font
         Public Property BackColor As Color = Color.Empty
-        Public Property BackColor2 As Color = Color.Empty
         Public Property BorderColor As Color = Color.Empty
         Public Property ForeColor As Color = Color.Empty
         Public Property Image As Image
@@ -88,8 +92,6 @@ Namespace DevExpress.Utils
     ''' <summary>Appearance per state (ItemAppearance, AppearanceCaption, element Appearance).</summary>
     Public Class StateAppearances
         Public ReadOnly Property Normal As New AppearanceObject()
-        Public ReadOnly Property Hovered As New AppearanceObject()
-        Public ReadOnly Property Pressed As New AppearanceObject()
     End Class
 
     ''' <summary>One shared class for every ImageOptions path (items, buttons, labels, gallery, tile elements).</summary>
@@ -109,19 +111,16 @@ Namespace DevExpress.Utils
         Public Property ImageUnchecked As Image
     End Class
 
+    ''' <summary>A button's shortcut, as the designers write it; nothing here reads it.</summary>
     Public Class KeyShortcut
-        Public Sub New() : End Sub
         Public Sub New(key As Keys)
-            Me.Key = key
         End Sub
-        Public Property Key As Keys
     End Class
 
     ' Super tooltips
     Public MustInherit Class BaseToolTipItem
         Public Property Text As String
         Public Property LeftIndent As Integer
-        Public Property Appearance As New AppearanceObject()
         Public ReadOnly Property ImageOptions As New ImageOptions()
     End Class
     Public Class ToolTipItem
@@ -190,7 +189,6 @@ Namespace DevExpress.Utils
 
     Public Class ImageCollection
         Inherits DXComponent
-        Public Sub New() : End Sub
         Public Sub New(container As IContainer)
             MyBase.New(container)
         End Sub
@@ -232,7 +230,6 @@ Namespace DevExpress.Utils
         Public Property Padding As Padding
         Public Property SuperTip As SuperToolTip
         Public Property Visibility As ContextItemVisibility
-        Public Property Tag As Object
         Public ReadOnly Property AlignmentOptions As New ContextItemAlignmentOptions()
         Public ReadOnly Property ImageOptionsCollection As New ContextItemImageOptionsCollection()
         Public Function Clone() As ContextItem
@@ -264,9 +261,6 @@ Namespace DevExpress.Utils
         Inherits MouseEventArgs
         Public Sub New(e As MouseEventArgs)
             MyBase.New(e.Button, e.Clicks, e.X, e.Y, e.Delta)
-        End Sub
-        Public Sub New(button As MouseButtons, clicks As Integer, x As Integer, y As Integer, delta As Integer)
-            MyBase.New(button, clicks, x, y, delta)
         End Sub
         Public Property Handled As Boolean
     End Class
@@ -305,30 +299,20 @@ Namespace DevExpress.XtraEditors.Controls
     End Class
 
     Public Class EditorButton
-        Public Sub New() : End Sub
         Public Sub New(kind As ButtonPredefines)
-            Me.Kind = kind
         End Sub
         Public Sub New(kind As ButtonPredefines, caption As String, width As Integer, enabled As Boolean, visible As Boolean, isLeft As Boolean,
                        imageOptions As EditorButtonImageOptions, shortcut As DevExpress.Utils.KeyShortcut,
                        appearance As DevExpress.Utils.AppearanceObject, appearanceHovered As DevExpress.Utils.AppearanceObject,
                        appearancePressed As DevExpress.Utils.AppearanceObject, appearanceDisabled As DevExpress.Utils.AppearanceObject,
                        toolTip As String, tag As Object, superTip As DevExpress.Utils.SuperToolTip, toolTipAnchor As DevExpress.Utils.ToolTipAnchor)
-            Me.Kind = kind : Me.Caption = caption : Me.Width = width : Me.Enabled = enabled : Me.Visible = visible : Me.IsLeft = isLeft
+            Me.Caption = caption : Me.Width = width : Me.Visible = visible
             If imageOptions IsNot Nothing Then Me.ImageOptions = imageOptions
-            Me.Shortcut = shortcut : Me.ToolTip = toolTip : Me.Tag = tag : Me.SuperTip = superTip
         End Sub
-        Public Property Kind As ButtonPredefines
         Public Property Caption As String
         Public Property Width As Integer = -1
-        Public Property Enabled As Boolean = True
         Public Property Visible As Boolean = True
-        Public Property IsLeft As Boolean
         Public Property ImageOptions As New EditorButtonImageOptions()
-        Public Property Shortcut As DevExpress.Utils.KeyShortcut
-        Public Property ToolTip As String
-        Public Property Tag As Object
-        Public Property SuperTip As DevExpress.Utils.SuperToolTip
         Friend Property Owner As EditorButtonCollection
         ''' <summary>Position in the owner's Buttons.</summary>
         Public ReadOnly Property Index As Integer
@@ -339,12 +323,7 @@ Namespace DevExpress.XtraEditors.Controls
     End Class
 
     Public Class EditorButtonCollection
-        Inherits System.Collections.ObjectModel.Collection(Of EditorButton)
-        Public Sub AddRange(buttons As EditorButton())
-            For Each b In buttons
-                Add(b)
-            Next
-        End Sub
+        Inherits DevExpress.Utils.CollectionDX(Of EditorButton)
         Protected Overrides Sub InsertItem(index As Integer, item As EditorButton)
             item.Owner = Me
             MyBase.InsertItem(index, item)
@@ -370,13 +349,10 @@ Namespace DevExpress.XtraEditors.Controls
     End Class
 
     Public Class ImageComboBoxItem
-        Public Sub New() : End Sub
         Public Sub New(description As String, value As Object, imageIndex As Integer)
-            Me.Description = description : Me.Value = value : Me.ImageIndex = imageIndex
+            Me.Description = description
         End Sub
         Public Property Description As String
-        Public Property Value As Object
-        Public Property ImageIndex As Integer = -1
         Public Overrides Function ToString() As String
             Return Description
         End Function
@@ -400,32 +376,16 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property [ReadOnly] As Boolean
         Public Property AllowFocused As Boolean = True
         Public Property UseReadOnlyAppearance As Boolean = True
-        Public Property Caption As String
         Public Property NullText As String
-        Public Property Tag As Object
         Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject()
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel()
-        Public Event EditValueChanged As EventHandler
         Public Event Click As EventHandler
         Public Event Enter As EventHandler
         Public Event Leave As EventHandler
-        ''' <summary>Raise the editor events from the control (grid cell, bar item) that hosts the editor.</summary>
-        Public Sub RaiseEditValueChanged(sender As Object, e As EventArgs)
-            RaiseEvent EditValueChanged(sender, e)
-        End Sub
-        Public Sub RaiseClick(sender As Object, e As EventArgs)
-            RaiseEvent Click(sender, e)
-        End Sub
-        Public Sub RaiseEnter(sender As Object, e As EventArgs)
-            RaiseEvent Enter(sender, e)
-        End Sub
-        Public Sub RaiseLeave(sender As Object, e As EventArgs)
-            RaiseEvent Leave(sender, e)
-        End Sub
     End Class
 
     Public Class RepositoryItemCollection
-        Inherits System.Collections.ObjectModel.Collection(Of RepositoryItem)
+        Inherits DevExpress.Utils.CollectionDX(Of RepositoryItem)
         ''' <summary>Creates, adds and returns the item of an editor name ("ImageComboBoxEdit" gives a RepositoryItemImageComboBox).</summary>
         Public Overloads Function Add(editorName As String) As RepositoryItem
             Dim t = If(GetType(RepositoryItem).Assembly.GetType(GetType(RepositoryItem).FullName & editorName), GetType(RepositoryItem).Assembly.GetType(GetType(RepositoryItem).FullName & editorName.Substring(0, Math.Max(0, editorName.Length - 4))))
@@ -433,11 +393,6 @@ Namespace DevExpress.XtraEditors.Repository
             Add(item)
             Return item
         End Function
-        Public Sub AddRange(items As RepositoryItem())
-            For Each i In items
-                Add(i)
-            Next
-        End Sub
     End Class
 
     Public Class RepositoryItemTextEdit
@@ -458,7 +413,7 @@ Namespace DevExpress.XtraEditors.Repository
         Public Event ButtonClick As DevExpress.XtraEditors.Controls.ButtonPressedEventHandler
         Public Event ButtonPressed As DevExpress.XtraEditors.Controls.ButtonPressedEventHandler
         ''' <summary>A press then a click of the button, as a mouse click on it gives.</summary>
-        Public Sub PerformButtonClick(sender As Object, button As DevExpress.XtraEditors.Controls.EditorButton)
+        Friend Sub PerformButtonClick(sender As Object, button As DevExpress.XtraEditors.Controls.EditorButton)
             Dim e As New DevExpress.XtraEditors.Controls.ButtonPressedEventArgs(button)
             RaiseEvent ButtonPressed(sender, e)
             RaiseEvent ButtonClick(sender, e)
@@ -469,7 +424,7 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItemButtonEdit
         Public ReadOnly Property Items As New DevExpress.XtraEditors.Controls.ComboBoxItemCollection()
         Public Event SelectedValueChanged As EventHandler
-        Public Sub RaiseSelectedValueChanged(sender As Object, e As EventArgs)
+        Friend Sub RaiseSelectedValueChanged(sender As Object, e As EventArgs)
             RaiseEvent SelectedValueChanged(sender, e)
         End Sub
     End Class
@@ -503,7 +458,7 @@ Namespace DevExpress.XtraEditors.Repository
         Public ReadOnly Property CheckBoxOptions As New CheckBoxOptions()
         Public ReadOnly Property ImageOptions As New DevExpress.Utils.ImageOptions()
         Public Event CheckedChanged As EventHandler
-        Public Sub RaiseCheckedChanged(sender As Object, e As EventArgs)
+        Friend Sub RaiseCheckedChanged(sender As Object, e As EventArgs)
             RaiseEvent CheckedChanged(sender, e)
         End Sub
     End Class
@@ -531,8 +486,6 @@ Namespace DevExpress.XtraEditors.Repository
 
     Public Class RepositoryItemProgressBar
         Inherits RepositoryItem
-        Public Property Minimum As Integer
-        Public Property Maximum As Integer = 100
         Public Property ShowTitle As Boolean
         Public Property StartColor As Color
         Public Property EndColor As Color
@@ -551,13 +504,8 @@ Namespace DevExpress.XtraEditors.ButtonPanel
         Public Property Tag As Object
         Public Property Enabled As Boolean = True
         Public Property Visible As Boolean = True
-        Public Property Checked As Boolean
         Public Property ToolTip As String
-        Public Property UseCaption As Boolean = True
         Public Property UseImage As Boolean = True
-        Public Property IsLeft As Boolean
-        Public Property GroupIndex As Integer = -1
-        Public Property VisibleIndex As Integer = -1
     End Class
     ''' <summary>A button of a button panel (WindowsUIButton, WindowsUISeparator).</summary>
     Public Interface IBaseButton

@@ -8,7 +8,6 @@ Namespace DevExpress.LookAndFeel
         Public Property SkinName As String
         Public Property Style As LookAndFeelStyle = LookAndFeelStyle.Skin
         Public Property UseDefaultLookAndFeel As Boolean = True
-        Public Property SkinMaskColor As Color
         Public Property SkinMaskColor2 As Color
         ''' <summary>The look and feel in force: the default one unless this one is set apart.</summary>
         Public ReadOnly Property ActiveLookAndFeel As UserLookAndFeel
@@ -24,7 +23,6 @@ Namespace DevExpress.LookAndFeel
 
     Public Class DefaultLookAndFeel
         Inherits Component
-        Public Sub New() : End Sub
         Public Sub New(container As IContainer)
             If container IsNot Nothing Then container.Add(Me)
         End Sub
@@ -105,7 +103,7 @@ Namespace DevExpress.XtraSplashScreen
         Private Shared mForm As Form
         Private Shared WithEvents mTimer As Timer
         ''' <summary>How long a splash stays up when nothing calls CloseForm.</summary>
-        Public Shared Property AutoCloseDelay As Integer = 3000
+        Private Const AutoCloseDelay As Integer = 3000
 
         Public Shared Sub ShowForm(splashFormType As Type, Optional useFadeIn As Boolean = False, Optional useFadeOut As Boolean = False)
             CloseForm()
@@ -121,10 +119,6 @@ Namespace DevExpress.XtraSplashScreen
         End Sub
         Private Shared Sub mTimer_Tick(sender As Object, e As EventArgs) Handles mTimer.Tick
             CloseForm()
-        End Sub
-        Public Shared Sub SendCommand(cmd As System.Enum, arg As Object)
-            Dim s = TryCast(mForm, SplashScreen)
-            If s IsNot Nothing Then s.ProcessCommand(cmd, arg)
         End Sub
         Public Shared Function ShowOverlayForm(owner As Control) As IOverlaySplashScreenHandle
             Return New OverlayHandle()

@@ -71,10 +71,9 @@ Namespace DevExpress.XtraBars
     End Class
     Public Class ItemClickEventArgs
         Inherits EventArgs
-        Public Sub New(item As BarItem, link As BarItemLink)
-            Me.Item = item : Me.Link = link
+        Public Sub New(link As BarItemLink)
+            Me.Link = link
         End Sub
-        Public ReadOnly Property Item As BarItem
         Public ReadOnly Property Link As BarItemLink
     End Class
     Public Delegate Sub ItemClickEventHandler(sender As Object, e As ItemClickEventArgs)
@@ -146,7 +145,6 @@ Namespace DevExpress.XtraBars
         End Property
         Public Property Id As Integer
         Public Property Name As String
-        Public Property Tag As Object
         Public Property SuperTip As SuperToolTip
         Public Property PaintStyle As BarItemPaintStyle
         Public Property Alignment As BarItemLinkAlignment
@@ -162,7 +160,7 @@ Namespace DevExpress.XtraBars
         End Sub
         Friend Overridable Sub OnClick(link As BarItemLink)
             If Not Enabled Then Return
-            RaiseEvent ItemClick(Me, New ItemClickEventArgs(Me, link))
+            RaiseEvent ItemClick(Me, New ItemClickEventArgs(link))
         End Sub
         Friend Function CreerVue(link As BarItemLink, dansMenu As Boolean) As ToolStripItem
             Dim v = NouvelleVue(link, dansMenu)
@@ -378,8 +376,7 @@ Namespace DevExpress.XtraBars
         Private Sub Poster(valeur As Object)
             If mMaj Then Return
             mItem.EditValue = valeur
-            mItem.Edit?.RaiseEditValueChanged(mEditeur, EventArgs.Empty)
-        End Sub
+            End Sub
         Friend Sub Maj()
             mMaj = True
             Try
@@ -418,12 +415,8 @@ Namespace DevExpress.XtraBars
     ''' <summary>A sub-menu: GetItemData is raised before it opens, then its links are listed.</summary>
     Public Class BarSubItem
         Inherits BarItem
-        Public Sub New()
-            ItemLinks = New BarItemLinkCollection()
-            LinksPersistInfo = New LinkPersistInfoCollection(ItemLinks)
-        End Sub
-        Public ReadOnly Property ItemLinks As BarItemLinkCollection
-        Public ReadOnly Property LinksPersistInfo As LinkPersistInfoCollection
+        Public ReadOnly Property ItemLinks As New BarItemLinkCollection()
+        Public ReadOnly Property LinksPersistInfo As New LinkPersistInfoCollection(ItemLinks)
         Public Event GetItemData As EventHandler
         Friend Overrides Function NouvelleVue(link As BarItemLink, dansMenu As Boolean) As ToolStripItem
             Dim d As ToolStripDropDownItem = If(dansMenu, New ToolStripMenuItem(), CType(New ToolStripDropDownButton(), ToolStripDropDownItem))
@@ -471,7 +464,7 @@ Namespace DevExpress.XtraBars
         Public Property ShowItemShortcut As DefaultBoolean = DefaultBoolean.Default
         Public Event GalleryItemClick As DevExpress.XtraBars.Ribbon.GalleryItemClickEventHandler
         Friend Sub OnGalleryItemClick(item As DevExpress.XtraBars.Ribbon.GalleryItem)
-            RaiseEvent GalleryItemClick(Me, New DevExpress.XtraBars.Ribbon.GalleryItemClickEventArgs(item, Gallery))
+            RaiseEvent GalleryItemClick(Me, New DevExpress.XtraBars.Ribbon.GalleryItemClickEventArgs(item))
         End Sub
         Friend Overrides Function NouvelleVue(link As BarItemLink, dansMenu As Boolean) As ToolStripItem
             Dim d As ToolStripDropDownItem = If(dansMenu, New ToolStripMenuItem(), CType(New ToolStripDropDownButton(), ToolStripDropDownItem))
@@ -491,17 +484,11 @@ Namespace DevExpress.XtraBars
         Inherits DXComponent
         Private mMenu As ContextMenuStrip
         Private mOuvert As ToolStripDropDown
-        Public Sub New()
-            ItemLinks = New BarItemLinkCollection()
-            LinksPersistInfo = New LinkPersistInfoCollection(ItemLinks)
-        End Sub
         Public Sub New(container As IContainer)
             MyBase.New(container)
-            ItemLinks = New BarItemLinkCollection()
-            LinksPersistInfo = New LinkPersistInfoCollection(ItemLinks)
         End Sub
-        Public ReadOnly Property ItemLinks As BarItemLinkCollection
-        Public ReadOnly Property LinksPersistInfo As LinkPersistInfoCollection
+        Public ReadOnly Property ItemLinks As New BarItemLinkCollection()
+        Public ReadOnly Property LinksPersistInfo As New LinkPersistInfoCollection(ItemLinks)
         Public Property Manager As BarManager
         Public Property Ribbon As DevExpress.XtraBars.Ribbon.RibbonControl
         Public Property Name As String
@@ -530,14 +517,11 @@ Namespace DevExpress.XtraBars
         Inherits Panel
         Implements ISupportInitialize
         Private mDeroulant As DeroulantConteneur
-        Public Sub New()
-        End Sub
         Public Sub New(container As IContainer)
             container?.Add(Me)
         End Sub
         Public Shadows Property BorderStyle As DevExpress.XtraEditors.Controls.BorderStyles
         Public Property Ribbon As DevExpress.XtraBars.Ribbon.RibbonControl
-        Public Property Manager As BarManager
         Public Property ShowCloseButton As Boolean
         Public Property ShowSizeGrip As Boolean
         Friend ReadOnly Property Deroulant As DeroulantConteneur
@@ -568,12 +552,8 @@ Namespace DevExpress.XtraBars
     End Class
     ''' <summary>A toolbar of a BarManager, shown by the BarDockControl on its DockStyle side.</summary>
     Public Class Bar
-        Public Sub New()
-            ItemLinks = New BarItemLinkCollection()
-            LinksPersistInfo = New LinkPersistInfoCollection(ItemLinks)
-        End Sub
-        Public ReadOnly Property ItemLinks As BarItemLinkCollection
-        Public ReadOnly Property LinksPersistInfo As LinkPersistInfoCollection
+        Public ReadOnly Property ItemLinks As New BarItemLinkCollection()
+        Public ReadOnly Property LinksPersistInfo As New LinkPersistInfoCollection(ItemLinks)
         Public ReadOnly Property OptionsBar As New OptionsBar()
         Public Property BarName As String
         Public Property Text As String
@@ -581,12 +561,9 @@ Namespace DevExpress.XtraBars
         Public Property DockCol As Integer
         Public Property DockRow As Integer
         Public Property DockStyle As BarDockStyle
-        Public Property Visible As Boolean = True
     End Class
     Public Class BarManager
         Inherits DXComponent
-        Public Sub New()
-        End Sub
         Public Sub New(container As IContainer)
             MyBase.New(container)
         End Sub
@@ -626,7 +603,7 @@ Namespace DevExpress.XtraBars
             Dim cote = If(Dock = DockStyle.Top, BarDockStyle.Top, If(Dock = DockStyle.Bottom, BarDockStyle.Bottom, If(Dock = DockStyle.Left, BarDockStyle.Left, If(Dock = DockStyle.Right, BarDockStyle.Right, BarDockStyle.None))))
             Dim vertical = cote = BarDockStyle.Left OrElse cote = BarDockStyle.Right
             Dim taille = 0
-            For Each b In mManager.Bars.Where(Function(x) x.DockStyle = cote AndAlso x.Visible)
+            For Each b In mManager.Bars.Where(Function(x) x.DockStyle = cote)
                 Dim ts As New ToolStrip With {.GripStyle = ToolStripGripStyle.Hidden, .Dock = If(vertical, DockStyle.Left, DockStyle.Top)}
                 If vertical Then ts.LayoutStyle = ToolStripLayoutStyle.VerticalStackWithOverflow
                 Vues.Remplir(ts.Items, b.ItemLinks, False)
@@ -653,42 +630,19 @@ Namespace DevExpress.XtraBars.Ribbon
     Public Enum BackstageViewStyle : [Default] : Office2010 : Office2013 : End Enum
     Public Class GalleryItem
         Public Property Caption As String
-        Public Property Visible As Boolean = True
-        Public Property Enabled As Boolean = True
         Public Property Checked As Boolean
         Public ReadOnly Property ImageOptions As New ImageOptions()
         Public ReadOnly Property AppearanceCaption As New StateAppearances()
-        Friend Group As GalleryItemGroup
     End Class
     Public Class GalleryItemCollection
-        Inherits System.Collections.ObjectModel.Collection(Of GalleryItem)
-        Private ReadOnly mGroupe As GalleryItemGroup
-        Friend Sub New(groupe As GalleryItemGroup)
-            mGroupe = groupe
-        End Sub
-        Public Sub AddRange(items As GalleryItem())
-            For Each i In items
-                Add(i)
-            Next
-        End Sub
-        Protected Overrides Sub InsertItem(index As Integer, item As GalleryItem)
-            item.Group = mGroupe
-            MyBase.InsertItem(index, item)
-        End Sub
+        Inherits DevExpress.Utils.CollectionDX(Of GalleryItem)
     End Class
     Public Class GalleryItemGroup
-        Public Sub New()
-            Items = New GalleryItemCollection(Me)
-        End Sub
         Public Property Caption As String
-        Public Property Visible As Boolean = True
-        Public ReadOnly Property Items As GalleryItemCollection
+        Public ReadOnly Property Items As New GalleryItemCollection()
     End Class
     Public Class GalleryItemGroupCollection
         Inherits List(Of GalleryItemGroup)
-        Public Overloads Sub AddRange(groups As GalleryItemGroup())
-            MyBase.AddRange(groups)
-        End Sub
     End Class
     ''' <summary>The gallery of a RibbonGalleryBarItem: its groups and items, with the checking rule.</summary>
     Public Class InRibbonGallery
@@ -705,7 +659,7 @@ Namespace DevExpress.XtraBars.Ribbon
         Public Property ItemImageLocation As Locations
         Public Property ShowItemText As Boolean
         ''' <summary>A click on an item: checks it as ItemCheckMode says, then raises GalleryItemClick.</summary>
-        Public Sub PerformItemClick(item As GalleryItem)
+        Private Sub PerformItemClick(item As GalleryItem)
             Select Case ItemCheckMode
                 Case Global.DevExpress.XtraBars.Ribbon.Gallery.ItemCheckMode.SingleRadio, Global.DevExpress.XtraBars.Ribbon.Gallery.ItemCheckMode.SingleCheck
                     Dim etait = item.Checked
@@ -729,11 +683,11 @@ Namespace DevExpress.XtraBars.Ribbon
             Return Nothing
         End Function
         Friend Sub Remplir(dest As ToolStripItemCollection)
-            For Each g In Groups.Where(Function(x) x.Visible)
+            For Each g In Groups
                 If Not String.IsNullOrEmpty(g.Caption) Then dest.Add(New ToolStripLabel(g.Caption) With {.Font = New Font(Control.DefaultFont, FontStyle.Bold)})
-                For Each i In g.Items.Where(Function(x) x.Visible)
+                For Each i In g.Items
                     Dim item = i
-                    Dim mi As New ToolStripMenuItem(i.Caption, If(i.ImageOptions.Image, ImageDe(i.ImageOptions.ImageIndex))) With {.Checked = i.Checked, .Enabled = i.Enabled AndAlso mItem.Enabled}
+                    Dim mi As New ToolStripMenuItem(i.Caption, If(i.ImageOptions.Image, ImageDe(i.ImageOptions.ImageIndex))) With {.Checked = i.Checked, .Enabled = mItem.Enabled}
                     AddHandler mi.Click, Sub(s, e) PerformItemClick(item)
                     dest.Add(mi)
                 Next
@@ -749,11 +703,9 @@ Namespace DevExpress.XtraBars.Ribbon
     End Class
     Public Class GalleryItemClickEventArgs
         Inherits GalleryItemEventArgs
-        Public Sub New(item As GalleryItem, gallery As InRibbonGallery)
+        Public Sub New(item As GalleryItem)
             MyBase.New(item)
-            Me.Gallery = gallery
         End Sub
-        Public ReadOnly Property Gallery As InRibbonGallery
     End Class
     Public Delegate Sub GalleryItemClickEventHandler(sender As Object, e As GalleryItemClickEventArgs)
     ''' <summary>Category, page and group of a ribbon: a change is shown by the ribbon they belong to.</summary>
@@ -763,7 +715,6 @@ Namespace DevExpress.XtraBars.Ribbon
         Private mVisible As Boolean = True
         Friend Parent As Object
         Public Property Name As String
-        Public Property Tag As Object
         Public Property Text As String
             Get
                 Return mText
@@ -794,15 +745,10 @@ Namespace DevExpress.XtraBars.Ribbon
         End Sub
     End Class
     Public Class CollectionRibbon(Of T As ElementRibbon)
-        Inherits System.Collections.ObjectModel.Collection(Of T)
+        Inherits DevExpress.Utils.CollectionDX(Of T)
         Private ReadOnly mParent As Object
         Friend Sub New(parent As Object)
             mParent = parent
-        End Sub
-        Public Sub AddRange(items As T())
-            For Each i In items
-                Add(i)
-            Next
         End Sub
         Protected Overrides Sub InsertItem(index As Integer, item As T)
             item.Parent = mParent
@@ -861,7 +807,6 @@ Namespace DevExpress.XtraBars.Ribbon
     Public Delegate Sub RibbonPageChangingEventHandler(sender As Object, e As RibbonPageChangingEventArgs)
     Public Class RibbonQuickAccessToolbar
         Public Property ShowCustomizeItem As Boolean = True
-        Public ReadOnly Property ItemLinks As New BarItemLinkCollection()
     End Class
     ''' <summary>
     ''' The ribbon: a strip of page tabs (with the application button), and for the selected page a row of group boxes holding
@@ -901,7 +846,6 @@ Namespace DevExpress.XtraBars.Ribbon
         Public Property PageHeaderMinWidth As Integer
         Public Property RibbonStyle As RibbonControlStyle
         Public Property StatusBar As RibbonStatusBar
-        Public Property Minimized As Boolean
         Public Event SelectedPageChanging As RibbonPageChangingEventHandler
         Public Event SelectedPageChanged As EventHandler
         ''' <summary>Setting it raises SelectedPageChanging, which may cancel, then SelectedPageChanged.</summary>
@@ -923,7 +867,7 @@ Namespace DevExpress.XtraBars.Ribbon
             End Set
         End Property
         ''' <summary>The pages shown as tabs: the ribbon's own, then those of the visible categories.</summary>
-        Public Function GetVisiblePages() As List(Of RibbonPage)
+        Friend Function GetVisiblePages() As List(Of RibbonPage)
             Dim l = Pages.Where(Function(p) p.Visible).ToList()
             For Each c In PageCategories.Where(Function(x) x.Visible)
                 l.AddRange(c.Pages.Where(Function(p) p.Visible))
@@ -1040,17 +984,13 @@ Namespace DevExpress.XtraBars.Ribbon
     ' Backstage view
     Public Class BackstageViewItemImageOptions
         Public ReadOnly Property ItemNormal As New ImageOptions()
-        Public ReadOnly Property ItemHovered As New ImageOptions()
-        Public ReadOnly Property ItemPressed As New ImageOptions()
     End Class
     Public MustInherit Class BackstageViewItemBase
         Inherits Component
         Private mCaption As String
         Private mEnabled As Boolean = True
-        Private mVisible As Boolean = True
         Friend Owner As BackstageViewControl
         Public Property Name As String
-        Public Property Tag As Object
         Public ReadOnly Property ImageOptions As New BackstageViewItemImageOptions()
         Public ReadOnly Property Appearance As New AppearanceObject()
         Public ReadOnly Property AppearanceSelected As New AppearanceObject()
@@ -1070,23 +1010,11 @@ Namespace DevExpress.XtraBars.Ribbon
                 mEnabled = value : Owner?.MajBoutons()
             End Set
         End Property
-        Public Property Visible As Boolean
-            Get
-                Return mVisible
-            End Get
-            Set(value As Boolean)
-                mVisible = value : Owner?.MajBoutons()
-            End Set
-        End Property
         ''' <summary>Does what a click on the item does.</summary>
         Public MustOverride Sub PerformClick()
     End Class
     Public Class BackstageViewItemEventArgs
         Inherits EventArgs
-        Public Sub New(item As BackstageViewItemBase)
-            Me.Item = item
-        End Sub
-        Public ReadOnly Property Item As BackstageViewItemBase
     End Class
     Public Delegate Sub BackstageViewItemEventHandler(sender As Object, e As BackstageViewItemEventArgs)
     ''' <summary>A tab: a click selects it (showing its ContentControl) and raises ItemPressed.</summary>
@@ -1107,7 +1035,7 @@ Namespace DevExpress.XtraBars.Ribbon
         Public Overrides Sub PerformClick()
             If Not Enabled Then Return
             If Owner IsNot Nothing Then Owner.SelectedTab = Me
-            RaiseEvent ItemPressed(Me, New BackstageViewItemEventArgs(Me))
+            RaiseEvent ItemPressed(Me, New BackstageViewItemEventArgs())
         End Sub
     End Class
     ''' <summary>A command: a click closes the backstage view and raises ItemClick.</summary>
@@ -1117,7 +1045,7 @@ Namespace DevExpress.XtraBars.Ribbon
         Public Overrides Sub PerformClick()
             If Not Enabled Then Return
             Owner?.Close()
-            RaiseEvent ItemClick(Me, New BackstageViewItemEventArgs(Me))
+            RaiseEvent ItemClick(Me, New BackstageViewItemEventArgs())
         End Sub
     End Class
     Public Class BackstageViewItemSeparator
@@ -1129,15 +1057,10 @@ Namespace DevExpress.XtraBars.Ribbon
         Inherits Panel
     End Class
     Public Class BackstageViewItemCollection
-        Inherits System.Collections.ObjectModel.Collection(Of BackstageViewItemBase)
+        Inherits DevExpress.Utils.CollectionDX(Of BackstageViewItemBase)
         Private ReadOnly mOwner As BackstageViewControl
         Friend Sub New(owner As BackstageViewControl)
             mOwner = owner
-        End Sub
-        Public Sub AddRange(items As BackstageViewItemBase())
-            For Each i In items
-                Add(i)
-            Next
         End Sub
         Protected Overrides Sub InsertItem(index As Integer, item As BackstageViewItemBase)
             item.Owner = mOwner
@@ -1238,7 +1161,6 @@ Namespace DevExpress.XtraBars.Ribbon
             For Each c In mMenu.Controls.Cast(Of Control)()
                 Dim i = TryCast(c.Tag, BackstageViewItemBase)
                 If i Is Nothing Then Continue For
-                c.Visible = i.Visible
                 c.Enabled = i.Enabled
                 If TypeOf i Is BackstageViewItemSeparator Then Continue For
                 c.Text = If(i.Caption, "").Trim()
@@ -1263,8 +1185,6 @@ Namespace DevExpress.XtraBars.Docking
     ''' <summary>Lists the panels (the designer places them on the form); the layout is not saved here.</summary>
     Public Class DockManager
         Inherits DXComponent
-        Public Sub New()
-        End Sub
         Public Sub New(container As IContainer)
             MyBase.New(container)
         End Sub
@@ -1299,11 +1219,6 @@ Namespace DevExpress.XtraBars.Docking
         Public Property SavedIndex As Integer
         Public Property SavedParent As DockPanel
         Public Property SavedSizeFactor As Double
-        Public ReadOnly Property ControlContainer As ControlContainer
-            Get
-                Return Controls.OfType(Of ControlContainer)().FirstOrDefault()
-            End Get
-        End Property
         Public Overrides Property Text As String
             Get
                 Return MyBase.Text
@@ -1427,21 +1342,17 @@ Namespace DevExpress.XtraBars.Docking2010
     End Class
     Public Class WindowsUIButton
         Implements DevExpress.XtraEditors.ButtonPanel.IBaseButton
-        Public Sub New()
-        End Sub
         Public Sub New(caption As String, useCaption As Boolean, imageOptions As WindowsUIButtonImageOptions, style As ButtonStyle, toolTip As String,
                        visibleIndex As Integer, enabled As Boolean, superTip As DevExpress.Utils.SuperToolTip, useImage As Boolean, checked As Boolean,
                        visible As Boolean, tag As Object, groupIndex As Integer, isLeft As Boolean)
             With Properties
-                .Caption = caption : .UseCaption = useCaption : .ToolTip = toolTip : .VisibleIndex = visibleIndex : .Enabled = enabled
-                .UseImage = useImage : .Checked = checked : .Visible = visible : .Tag = tag : .GroupIndex = groupIndex : .IsLeft = isLeft
+                .Caption = caption : .ToolTip = toolTip : .Enabled = enabled : .UseImage = useImage : .Visible = visible : .Tag = tag
             End With
             If imageOptions IsNot Nothing Then Me.ImageOptions = imageOptions
-            Me.Style = style : Me.SuperTip = superTip
+            Me.SuperTip = superTip
         End Sub
         Public ReadOnly Property Properties As New DevExpress.XtraEditors.ButtonPanel.BaseButtonProperties() Implements DevExpress.XtraEditors.ButtonPanel.IBaseButton.Properties
         Public Property ImageOptions As New WindowsUIButtonImageOptions()
-        Public Property Style As ButtonStyle
         Public Property SuperTip As DevExpress.Utils.SuperToolTip
     End Class
     Public Class WindowsUISeparator
@@ -1457,15 +1368,10 @@ Namespace DevExpress.XtraBars.Docking2010
     End Class
     Public Delegate Sub ButtonEventHandler(sender As Object, e As ButtonEventArgs)
     Public Class WindowsUIButtonCollection
-        Inherits System.Collections.ObjectModel.Collection(Of DevExpress.XtraEditors.ButtonPanel.IBaseButton)
+        Inherits CollectionDX(Of DevExpress.XtraEditors.ButtonPanel.IBaseButton)
         Private ReadOnly mPanel As WindowsUIButtonPanel
         Friend Sub New(panel As WindowsUIButtonPanel)
             mPanel = panel
-        End Sub
-        Public Sub AddRange(buttons As DevExpress.XtraEditors.ButtonPanel.IBaseButton())
-            For Each b In buttons
-                Add(b)
-            Next
         End Sub
         Protected Overrides Sub InsertItem(index As Integer, item As DevExpress.XtraEditors.ButtonPanel.IBaseButton)
             MyBase.InsertItem(index, item)

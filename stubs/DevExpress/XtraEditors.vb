@@ -82,7 +82,6 @@ Namespace DevExpress.XtraEditors
         Public Property LineLocation As LineLocation
         Public Property LineOrientation As LabelLineOrientation
         Public Property LineVisible As Boolean
-        Public Property AllowHtmlString As Boolean
 
         Protected Overrides Sub OnTextChanged(e As EventArgs)
             MyBase.OnTextChanged(e)
@@ -200,17 +199,11 @@ Namespace DevExpress.XtraEditors
                 Text = If(value Is Nothing, "", value.ToString())
             End Set
         End Property
-        Public Property ToolTip As String
         Public ReadOnly Property EditorContainsFocus As Boolean
             Get
                 Return ContainsFocus
             End Get
         End Property
-        Public Event EditValueChanged As EventHandler
-        Protected Overrides Sub OnTextChanged(e As EventArgs)
-            MyBase.OnTextChanged(e)
-            RaiseEvent EditValueChanged(Me, EventArgs.Empty)
-        End Sub
         Protected Overrides Sub OnHandleCreated(e As EventArgs)
             MyBase.OnHandleCreated(e)
             Apparence.Appliquer(Properties.Appearance, Me)
@@ -248,19 +241,9 @@ Namespace DevExpress.XtraEditors
         Inherits CheckBox
         Implements ISupportInitialize
         Public ReadOnly Property Properties As New CheckEditProperties(Me)
-        Public Property EditValue As Object
-            Get
-                Return Checked
-            End Get
-            Set(value As Object)
-                Checked = CBool(If(value, False))
-            End Set
-        End Property
-        Public Event EditValueChanged As EventHandler
         Protected Overrides Sub OnCheckedChanged(e As EventArgs)
             MyBase.OnCheckedChanged(e)
             Properties.RaiseCheckedChanged(Me, e)
-            RaiseEvent EditValueChanged(Me, e)
         End Sub
         Private Sub BeginInitDX() Implements ISupportInitialize.BeginInit : End Sub
         Private Sub EndInitDX() Implements ISupportInitialize.EndInit : End Sub
@@ -272,7 +255,7 @@ Namespace DevExpress.XtraEditors
         Friend Sub New(edit As CheckEdit)
             mEdit = edit
         End Sub
-        Public Shadows Property Caption As String
+        Public Property Caption As String
             Get
                 Return mEdit.Text
             End Get
@@ -287,7 +270,6 @@ Namespace DevExpress.XtraEditors
         Implements ISupportInitialize
         Public ReadOnly Property Properties As New RepositoryItemPictureEdit()
         Public Property ToolTip As String
-        Public Event EditValueChanged As EventHandler
         Public Property EditValue As Object
             Get
                 Return Image
@@ -297,7 +279,6 @@ Namespace DevExpress.XtraEditors
                 If octets IsNot Nothing Then value = Image.FromStream(New IO.MemoryStream(octets))
                 Image = TryCast(value, Image)
                 AppliquerTaille()
-                RaiseEvent EditValueChanged(Me, EventArgs.Empty)
             End Set
         End Property
         ''' <summary>Squeeze shows a small image as it is and shrinks a large one to fit.</summary>
@@ -330,7 +311,6 @@ Namespace DevExpress.XtraEditors
         Implements ISupportInitialize
         Private mEditValue As Object
         Public ReadOnly Property Properties As New RepositoryItemComboBox()
-        Public Event EditValueChanged As EventHandler
         Public Property EditValue As Object
             Get
                 Return mEditValue
@@ -339,14 +319,9 @@ Namespace DevExpress.XtraEditors
                 ChargerItems()
                 Dim i = Items.IndexOf(value)
                 If i >= 0 Then SelectedIndex = i Else Text = If(value Is Nothing, "", value.ToString())
-                ChangerValeur(value)
+                mEditValue = value
             End Set
         End Property
-        Private Sub ChangerValeur(value As Object)
-            If Object.Equals(value, mEditValue) Then Return
-            mEditValue = value
-            RaiseEvent EditValueChanged(Me, EventArgs.Empty)
-        End Sub
         ''' <summary>Copies Properties.Items into the list when they differ.</summary>
         Private Sub ChargerItems()
             If Items.Count = Properties.Items.Count AndAlso Properties.Items.Select(Function(o, n) Object.Equals(o, Items(n))).All(Function(b) b) Then Return
@@ -371,12 +346,12 @@ Namespace DevExpress.XtraEditors
         End Sub
         Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
-            If SelectedIndex >= 0 Then ChangerValeur(SelectedItem)
+            If SelectedIndex >= 0 Then mEditValue = SelectedItem
             Properties.RaiseSelectedValueChanged(Me, e)
         End Sub
         Protected Overrides Sub OnTextChanged(e As EventArgs)
             MyBase.OnTextChanged(e)
-            If SelectedIndex < 0 AndAlso Properties.TextEditStyle = TextEditStyles.Standard Then ChangerValeur(Text)
+            If SelectedIndex < 0 AndAlso Properties.TextEditStyle = TextEditStyles.Standard Then mEditValue = Text
         End Sub
         Private Sub BeginInitDX() Implements ISupportInitialize.BeginInit : End Sub
         Private Sub EndInitDX() Implements ISupportInitialize.EndInit : End Sub
@@ -603,7 +578,7 @@ Namespace DevExpress.XtraEditors
         Private Sub EndInitDX() Implements ISupportInitialize.EndInit : End Sub
     End Class
 
-    ''' <summary>A progress bar over Properties.Minimum..Maximum; EditValue is the position (the code adds steps to it).</summary>
+    ''' <summary>A progress bar (0 to 100); EditValue is the position (the code adds steps to it).</summary>
     Public Class ProgressBarControl
         Inherits ProgressBar
         Implements ISupportInitialize
@@ -620,18 +595,12 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
         Public Property MenuManager As Object
-        Public Event EditValueChanged As EventHandler
         Public Property EditValue As Object
             Get
                 Return Value
             End Get
             Set(value As Object)
-                Minimum = Properties.Minimum
-                Maximum = Math.Max(Properties.Minimum, Properties.Maximum)
-                Dim v = CInt(Math.Max(Minimum, Math.Min(Maximum, CDbl(If(value, 0)))))
-                If v = Me.Value Then Return
-                Me.Value = v
-                RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+                Me.Value = CInt(Math.Max(Minimum, Math.Min(Maximum, CDbl(If(value, 0)))))
             End Set
         End Property
         Private Sub BeginInitDX() Implements ISupportInitialize.BeginInit : End Sub
@@ -661,8 +630,6 @@ Namespace DevExpress.XtraEditors
     Public Class GroupControl
         Inherits GroupBox
         Implements ISupportInitialize
-        Public ReadOnly Property Appearance As New AppearanceObject()
-        Public ReadOnly Property AppearanceCaption As New AppearanceObject()
         Private Sub BeginInitDX() Implements ISupportInitialize.BeginInit : End Sub
         Private Sub EndInitDX() Implements ISupportInitialize.EndInit : End Sub
     End Class
@@ -675,12 +642,8 @@ Namespace DevExpress.XtraEditors
             SetStyle(ControlStyles.ResizeRedraw, True)
             TabStop = False
         End Sub
-        Public Property LineColor As Color = Color.Empty
-        Public Property LineThickness As Integer = 1
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
-            Using p As New Pen(If(LineColor = Color.Empty, Color.Silver, LineColor), LineThickness)
-                e.Graphics.DrawLine(p, Padding.Left, Height \ 2, Width - Padding.Right, Height \ 2)
-            End Using
+            e.Graphics.DrawLine(Pens.Silver, Padding.Left, Height \ 2, Width - Padding.Right, Height \ 2)
             MyBase.OnPaint(e)
         End Sub
         Private Sub BeginInitDX() Implements ISupportInitialize.BeginInit : End Sub

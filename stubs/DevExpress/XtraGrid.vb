@@ -156,6 +156,36 @@ Namespace DevExpress.XtraGrid
             Next
             Return res
         End Function
+
+        ''' <summary>The visible columns in their order.</summary>
+        Friend Function ColonnesVisibles(Of T As ColonneBase)(cols As IEnumerable(Of T)) As List(Of T)
+            Return cols.Where(Function(c) c.Visible).OrderBy(Function(c) c.VisibleIndex).ToList()
+        End Function
+        ''' <summary>The columns side by side from x = 0 with their widths (Largeurs); each rectangle's Y and Height are left 0.</summary>
+        Friend Function Cellules(Of T)(cols As List(Of T), souhaits As Integer(), fixes As Boolean(), total As Integer) As List(Of KeyValuePair(Of T, Rectangle))
+            Dim ls = Largeurs(souhaits, fixes, total)
+            Dim res As New List(Of KeyValuePair(Of T, Rectangle))
+            Dim x = 0
+            For i = 0 To cols.Count - 1
+                res.Add(New KeyValuePair(Of T, Rectangle)(cols(i), New Rectangle(x, 0, ls(i), 0)))
+                x += ls(i)
+            Next
+            Return res
+        End Function
+        ''' <summary>A click at p in a cell: on an editor button presses it; on a check cell that may be edited (modifiable is
+        ''' asked last) toggles the row's field. True when the cell took the click.</summary>
+        Friend Function Clic(vue As Object, ed As RepositoryItem, cel As Rectangle, p As Point, ligne As Object, champ As String, valeur As Object, modifiable As Func(Of Boolean)) As Boolean
+            For Each bt In Boutons(ed, cel)
+                If bt.Value.Contains(p) Then
+                    DirectCast(ed, RepositoryItemButtonEdit).PerformButtonClick(vue, bt.Key)
+                    Return True
+                End If
+            Next
+            If TypeOf valeur IsNot Boolean OrElse TypeOf ed Is RepositoryItemButtonEdit OrElse Not modifiable() Then Return False
+            Champs.Ecrire(ligne, champ, Not CBool(valeur))
+            If TypeOf ed Is RepositoryItemCheckEdit Then DirectCast(ed, RepositoryItemCheckEdit).RaiseCheckedChanged(vue, EventArgs.Empty)
+            Return True
+        End Function
     End Module
 
     ''' <summary>A control showing its MainView over the rows of DataSource (a list); the view paints and takes the mouse.</summary>
@@ -253,14 +283,13 @@ Namespace DevExpress.XtraGrid.Columns
     Public Class OptionsColumn
         Public Property AllowEdit As Boolean = True
         Public Property AllowFocus As Boolean = True
-        Public Property AllowSize As Boolean = True
         Public Property AllowSort As DefaultBoolean = DefaultBoolean.Default
         Public Property FixedWidth As Boolean
         Public Property ShowCaption As Boolean = True
     End Class
 
-    ''' <summary>A column: the row field it shows (FieldName), its caption, place and editor.</summary>
-    Public Class GridColumn
+    ''' <summary>What a grid column and a tree list column share: the row field it shows (FieldName), its caption, place and editor.</summary>
+    Public MustInherit Class ColonneBase
         Public Property Caption As String
         Public Property FieldName As String
         Public Property Name As String
@@ -268,11 +297,15 @@ Namespace DevExpress.XtraGrid.Columns
         Public Property VisibleIndex As Integer = -1
         Public Property Width As Integer = 75
         Public Property ColumnEdit As RepositoryItem
+        Public ReadOnly Property AppearanceCell As New AppearanceObject()
+        Public ReadOnly Property AppearanceHeader As New AppearanceObject()
+    End Class
+
+    Public Class GridColumn
+        Inherits ColonneBase
         Public Property ShowButtonMode As ShowButtonModeEnum
         Public Property SortMode As ColumnSortMode
         Public ReadOnly Property ImageOptions As New ImageOptions()
-        Public ReadOnly Property AppearanceCell As New AppearanceObject()
-        Public ReadOnly Property AppearanceHeader As New AppearanceObject()
         Public ReadOnly Property OptionsColumn As New OptionsColumn()
     End Class
 
@@ -302,27 +335,21 @@ Namespace DevExpress.XtraGrid.Views.Base
 
     Public Class CustomDrawEventArgs
         Inherits EventArgs
-        Public Sub New(graphics As Graphics, bounds As Rectangle)
-            Me.Graphics = graphics : Me.Bounds = bounds
+        Public Sub New(graphics As Graphics)
+            Me.Graphics = graphics
         End Sub
         Public ReadOnly Property Graphics As Graphics
-        Public ReadOnly Property Bounds As Rectangle
-        Public Property Handled As Boolean
     End Class
     Public Delegate Sub CustomDrawEventHandler(sender As Object, e As CustomDrawEventArgs)
 
     Public Class CustomColumnSortEventArgs
         Inherits EventArgs
-        Public Sub New(column As GridColumn, value1 As Object, value2 As Object, row1 As Integer, row2 As Integer, sortOrder As DevExpress.Data.ColumnSortOrder)
+        Public Sub New(column As GridColumn, value1 As Object, value2 As Object)
             Me.Column = column : Me.Value1 = value1 : Me.Value2 = value2
-            ListSourceRowIndex1 = row1 : ListSourceRowIndex2 = row2 : Me.SortOrder = sortOrder
         End Sub
         Public ReadOnly Property Column As GridColumn
         Public ReadOnly Property Value1 As Object
         Public ReadOnly Property Value2 As Object
-        Public ReadOnly Property ListSourceRowIndex1 As Integer
-        Public ReadOnly Property ListSourceRowIndex2 As Integer
-        Public ReadOnly Property SortOrder As DevExpress.Data.ColumnSortOrder
         Public Property Result As Integer
         Public Property Handled As Boolean
     End Class
@@ -330,11 +357,6 @@ Namespace DevExpress.XtraGrid.Views.Base
 
     Public Class FocusedRowChangedEventArgs
         Inherits EventArgs
-        Public Sub New(prevFocusedRowHandle As Integer, focusedRowHandle As Integer)
-            Me.PrevFocusedRowHandle = prevFocusedRowHandle : Me.FocusedRowHandle = focusedRowHandle
-        End Sub
-        Public ReadOnly Property PrevFocusedRowHandle As Integer
-        Public ReadOnly Property FocusedRowHandle As Integer
     End Class
     Public Delegate Sub FocusedRowChangedEventHandler(sender As Object, e As FocusedRowChangedEventArgs)
 
@@ -384,9 +406,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Function GetRowCellValue(rowHandle As Integer, column As GridColumn) As Object
             Return If(column Is Nothing, Nothing, Champs.Lire(GetRow(rowHandle), column.FieldName))
         End Function
-        Friend Function ColonnesVisibles() As List(Of GridColumn)
-            Return Columns.Where(Function(c) c.Visible).OrderBy(Function(c) c.VisibleIndex).ToList()
-        End Function
 
         ''' <summary>The focused row; setting it selects that row alone and scrolls it into sight.</summary>
         Public Property FocusedRowHandle As Integer
@@ -412,7 +431,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private Sub Focaliser(h As Integer)
             Dim avant = mFocus
             mFocus = h
-            If avant <> h Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(avant, h))
+            If avant <> h Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs())
             Invalidate()
         End Sub
         Public Function GetSelectedRows() As Integer()
@@ -442,7 +461,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             For Each si In SortInfo
                 Dim v1 = Champs.Lire(Lignes(a), si.Column.FieldName), v2 = Champs.Lire(Lignes(b), si.Column.FieldName)
                 Dim r = 0
-                Dim e As New CustomColumnSortEventArgs(si.Column, v1, v2, a, b, si.SortOrder)
+                Dim e As New CustomColumnSortEventArgs(si.Column, v1, v2)
                 If si.Column.SortMode = ColumnSortMode.Custom Then RaiseEvent CustomColumnSort(Me, e)
                 If e.Handled Then
                     r = e.Result
@@ -487,7 +506,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Friend Sub Dessiner(g As Graphics, client As Rectangle, decalage As Point)
             g.Clear(FondVide)
             If ordre.Count = 0 Then
-                RaiseEvent CustomDrawEmptyForeground(Me, New CustomDrawEventArgs(g, client))
+                RaiseEvent CustomDrawEmptyForeground(Me, New CustomDrawEventArgs(g))
                 Return
             End If
             Dim vu = client
@@ -555,11 +574,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
     Public Class GridViewAppearances
         Public ReadOnly Property Row As New AppearanceObject()
-        Public ReadOnly Property HeaderPanel As New AppearanceObject()
     End Class
     Public Class GridOptionsBehavior
         Public Property [ReadOnly] As Boolean
-        Public Property Editable As Boolean = True
     End Class
     Public Class GridOptionsSelection
         Public Property EnableAppearanceFocusedCell As Boolean = True
@@ -578,11 +595,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
     Public Class RowCellStyleEventArgs
         Inherits EventArgs
-        Public Sub New(rowHandle As Integer, column As GridColumn, appearance As AppearanceObject)
-            Me.RowHandle = rowHandle : Me.Column = column : Me.Appearance = appearance
+        Public Sub New(rowHandle As Integer, appearance As AppearanceObject)
+            Me.RowHandle = rowHandle : Me.Appearance = appearance
         End Sub
         Public ReadOnly Property RowHandle As Integer
-        Public ReadOnly Property Column As GridColumn
         Public ReadOnly Property Appearance As AppearanceObject
     End Class
     Public Delegate Sub RowCellStyleEventHandler(sender As Object, e As RowCellStyleEventArgs)
@@ -605,7 +621,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Me.RowHandle = rowHandle
         End Sub
         Public ReadOnly Property RowHandle As Integer
-        Public Property Handled As Boolean
     End Class
     Public Delegate Sub RowClickEventHandler(sender As Object, e As RowClickEventArgs)
 
@@ -632,20 +647,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Property
         Private ReadOnly Property HautEntete As Integer
             Get
-                Return If(OptionsView.ShowColumnHeaders, Appearance.HeaderPanel.Font.Height + 8, 0)
+                Return If(OptionsView.ShowColumnHeaders, Control.DefaultFont.Height + 8, 0)
             End Get
         End Property
         ''' <summary>The visible columns with their cells' left edges and widths.</summary>
         Private Function Cellules(largeur As Integer) As List(Of KeyValuePair(Of GridColumn, Rectangle))
-            Dim cols = ColonnesVisibles()
-            Dim ls = Dessin.Largeurs(cols.Select(Function(c) c.Width).ToArray(), cols.Select(Function(c) c.OptionsColumn.FixedWidth).ToArray(), largeur)
-            Dim res As New List(Of KeyValuePair(Of GridColumn, Rectangle))
-            Dim x = 0
-            For i = 0 To cols.Count - 1
-                res.Add(New KeyValuePair(Of GridColumn, Rectangle)(cols(i), New Rectangle(x, 0, ls(i), 0)))
-                x += ls(i)
-            Next
-            Return res
+            Dim cols = Dessin.ColonnesVisibles(Columns)
+            Return Dessin.Cellules(cols, cols.Select(Function(c) c.Width).ToArray(), cols.Select(Function(c) c.OptionsColumn.FixedWidth).ToArray(), largeur)
         End Function
         Friend Overrides Function TailleContenu(largeur As Integer) As Size
             Return New Size(0, HautEntete + ordre.Count * HautLigne)
@@ -667,7 +675,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 If kv.Key.AppearanceCell.Options.UseFont Then app.Font = kv.Key.AppearanceCell.Font
                 If kv.Key.AppearanceCell.Options.UseTextOptions Then app.TextOptions.HAlignment = kv.Key.AppearanceCell.TextOptions.HAlignment
                 If app.BackColor.IsEmpty Then app.BackColor = If(choisie AndAlso OptionsSelection.EnableAppearanceFocusedRow, Color.FromArgb(222, 236, 252), Color.White)
-                RaiseEvent RowCellStyle(Me, New RowCellStyleEventArgs(h, kv.Key, app))
+                RaiseEvent RowCellStyle(Me, New RowCellStyleEventArgs(h, app))
                 Using fond As New SolidBrush(app.BackColor)
                     g.FillRectangle(fond, cel)
                 End Using
@@ -683,7 +691,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             For Each kv In Cellules(largeur)
                 Dim r As New Rectangle(kv.Value.X, y, kv.Value.Width, HautEntete)
                 ControlPaint.DrawButton(g, r, ButtonState.Flat)
-                TextRenderer.DrawText(g, If(kv.Key.OptionsColumn.ShowCaption, kv.Key.Caption, ""), Appearance.HeaderPanel.Font, r, Color.Black, TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
+                TextRenderer.DrawText(g, If(kv.Key.OptionsColumn.ShowCaption, kv.Key.Caption, ""), Control.DefaultFont, r, Color.Black, TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
             Next
         End Sub
         Friend Overrides Sub SourisHaut(e As MouseEventArgs, p As Point)
@@ -694,17 +702,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 For Each kv In Cellules(r.Width)
                     Dim cel As New Rectangle(kv.Value.X, r.Y, kv.Value.Width, r.Height)
                     If Not cel.Contains(p) Then Continue For
-                    Dim ed = Editeur(h, kv.Key)
-                    For Each bt In Dessin.Boutons(ed, cel)
-                        If bt.Value.Contains(p) Then
-                            DirectCast(ed, RepositoryItemButtonEdit).PerformButtonClick(Me, bt.Key)
-                            Return
-                        End If
-                    Next
-                    Dim v = GetRowCellValue(h, kv.Key)
-                    If TypeOf v Is Boolean AndAlso TypeOf ed IsNot RepositoryItemButtonEdit AndAlso kv.Key.OptionsColumn.AllowEdit AndAlso OptionsBehavior.Editable AndAlso Not OptionsBehavior.ReadOnly Then
-                        Champs.Ecrire(GetRow(h), kv.Key.FieldName, Not CBool(v))
-                        If TypeOf ed Is RepositoryItemCheckEdit Then DirectCast(ed, RepositoryItemCheckEdit).RaiseCheckedChanged(Me, EventArgs.Empty)
+                    Dim col = kv.Key
+                    If Dessin.Clic(Me, Editeur(h, col), cel, p, GetRow(h), col.FieldName, GetRowCellValue(h, col), Function() col.OptionsColumn.AllowEdit AndAlso Not OptionsBehavior.ReadOnly) Then
                         Invalidate()
                         Return
                     End If
@@ -984,19 +983,17 @@ End Namespace
 
 Namespace DevExpress.XtraGrid.Views.WinExplorer.ViewInfo
     Public Class WinExplorerRowInfo
-        Public Sub New(rowHandle As Integer, rowKey As Object)
-            Me.RowHandle = rowHandle : Me.RowKey = rowKey
+        Public Sub New(rowKey As Object)
+            Me.RowKey = rowKey
         End Sub
-        Public ReadOnly Property RowHandle As Integer
         ''' <summary>The row object itself.</summary>
         Public ReadOnly Property RowKey As Object
     End Class
     Public Class WinExplorerItemViewInfo
-        Public Sub New(row As WinExplorerRowInfo, bounds As Rectangle)
-            Me.Row = row : Me.Bounds = bounds
+        Public Sub New(row As WinExplorerRowInfo)
+            Me.Row = row
         End Sub
         Public ReadOnly Property Row As WinExplorerRowInfo
-        Public ReadOnly Property Bounds As Rectangle
     End Class
     Public Class WinExplorerViewInfoCalculator
         Private ReadOnly vue As WinExplorerView
@@ -1162,7 +1159,7 @@ Namespace DevExpress.XtraGrid.Views.WinExplorer
             End If
         End Sub
         Private Function Info(h As Integer) As ViewInfo.WinExplorerItemViewInfo
-            Return New ViewInfo.WinExplorerItemViewInfo(New ViewInfo.WinExplorerRowInfo(h, GetRow(h)), RectItem(h, If(GridControl Is Nothing, 0, GridControl.ClientSize.Width)))
+            Return New ViewInfo.WinExplorerItemViewInfo(New ViewInfo.WinExplorerRowInfo(GetRow(h)))
         End Function
         Friend Overrides Sub SourisHaut(e As MouseEventArgs, p As Point)
             Dim h = ItemEn(p)

@@ -11,15 +11,10 @@ Namespace DevExpress.XtraTab
     End Class
 
     Public Class XtraTabPageCollection
-        Inherits System.Collections.ObjectModel.Collection(Of XtraTabPage)
+        Inherits DevExpress.Utils.CollectionDX(Of XtraTabPage)
         Private ReadOnly mOwner As XtraTabControl
         Friend Sub New(owner As XtraTabControl)
             mOwner = owner
-        End Sub
-        Public Sub AddRange(pages As XtraTabPage())
-            For Each p In pages
-                Add(p)
-            Next
         End Sub
         Protected Overrides Sub InsertItem(index As Integer, item As XtraTabPage)
             MyBase.InsertItem(index, item)

@@ -41,7 +41,6 @@ Namespace DevExpress.XtraTreeList
         Public Property AllowExpandAnimation As DefaultBoolean = DefaultBoolean.Default
         Public Property EditorShowMode As TreeListEditorShowMode
         Public Property PopulateServiceColumns As Boolean
-        Public Property Editable As Boolean = True
     End Class
     Public Class TreeListOptionsMenu
         Public Property EnableFooterMenu As Boolean = True
@@ -58,7 +57,6 @@ Namespace DevExpress.XtraTreeList
     Public Class TreeListOptionsSelection
         Public Property EnableAppearanceFocusedCell As Boolean = True
         Public Property SelectNodesOnRightClick As Boolean
-        Public Property MultiSelect As Boolean
     End Class
     Public Class TreeListOptionsView
         Public Property FocusRectStyle As DrawFocusRectStyle = DrawFocusRectStyle.CellFocus
@@ -129,8 +127,6 @@ Namespace DevExpress.XtraTreeList
             AutoScroll = True
             BackColor = Color.White
         End Sub
-        Public Property KeyFieldName As String = "ID"
-        Public Property ParentFieldName As String = "ParentID"
         Public ReadOnly Property Columns As New List(Of TreeListColumn)
         Public ReadOnly Property RepositoryItems As New RepositoryItemCollection()
         Public ReadOnly Property Nodes As New TreeListNodes()
@@ -185,11 +181,11 @@ Namespace DevExpress.XtraTreeList
                 Dim n As New TreeListNode(Me, i)
                 n.Expanded = ouverts.Contains(i)
                 tous.Add(n)
-                Dim id = Champs.Lire(liste(i), KeyFieldName)
+                Dim id = Champs.Lire(liste(i), "ID")
                 If id IsNot Nothing AndAlso Not parId.ContainsKey(id) Then parId(id) = n
             Next
             For i = 0 To liste.Count - 1
-                Dim pid = Champs.Lire(liste(i), ParentFieldName)
+                Dim pid = Champs.Lire(liste(i), "ParentID")
                 Dim parent As TreeListNode = Nothing
                 If pid IsNot Nothing AndAlso parId.TryGetValue(pid, parent) AndAlso parent IsNot tous(i) Then
                     tous(i).ParentNode = parent
@@ -263,7 +259,7 @@ Namespace DevExpress.XtraTreeList
             End Get
         End Property
         Friend Function ColonnesVisibles() As List(Of TreeListColumn)
-            Return Columns.Where(Function(c) c.Visible).OrderBy(Function(c) c.VisibleIndex).ToList()
+            Return Dessin.ColonnesVisibles(Columns)
         End Function
         ''' <summary>The nodes in display order whose parents are all expanded.</summary>
         Friend Function Visibles(Optional toutes As Boolean = False) As List(Of TreeListNode)
@@ -280,14 +276,7 @@ Namespace DevExpress.XtraTreeList
         End Function
         Private Function Cellules(largeur As Integer) As List(Of KeyValuePair(Of TreeListColumn, Rectangle))
             Dim cols = ColonnesVisibles()
-            Dim ls = Dessin.Largeurs(cols.Select(Function(c) Math.Max(c.Width, c.MinWidth)).ToArray(), cols.Select(Function(c) c.OptionsColumn.FixedWidth).ToArray(), largeur)
-            Dim res As New List(Of KeyValuePair(Of TreeListColumn, Rectangle))
-            Dim x = 0
-            For i = 0 To cols.Count - 1
-                res.Add(New KeyValuePair(Of TreeListColumn, Rectangle)(cols(i), New Rectangle(x, 0, ls(i), 0)))
-                x += ls(i)
-            Next
-            Return res
+            Return Dessin.Cellules(cols, cols.Select(Function(c) Math.Max(c.Width, c.MinWidth)).ToArray(), cols.Select(Function(c) c.OptionsColumn.FixedWidth).ToArray(), largeur)
         End Function
         Friend Sub Actualiser()
             AutoScrollMinSize = New Size(0, HautEntete + Visibles().Count * HautLigne)
@@ -390,10 +379,7 @@ Namespace DevExpress.XtraTreeList
                     MyBase.OnMouseDown(e)
                     Return
                 End If
-                If ModifierKeys = Keys.Control AndAlso OptionsSelection.MultiSelect Then
-                    If Selection.Contains(n) Then Selection.Remove(n) Else Selection.Add(n)
-                    mFocus = n
-                ElseIf n IsNot mFocus OrElse Selection.Count <> 1 Then
+                If n IsNot mFocus OrElse Selection.Count <> 1 Then
                     mFocus = n
                     Selection.Clear()
                     Selection.Add(n)
@@ -411,25 +397,18 @@ Namespace DevExpress.XtraTreeList
                 Dim c = cels(k).Key
                 Dim r = RectCellule(n, ligne, cels(k).Value, k = 0)
                 If Not r.Contains(e.Location) Then Continue For
-                Dim ed = Editeur(n, c)
-                For Each bt In Dessin.Boutons(ed, r)
-                    If bt.Value.Contains(e.Location) Then
-                        DirectCast(ed, RepositoryItemButtonEdit).PerformButtonClick(Me, bt.Key)
-                        Return True
-                    End If
-                Next
-                Dim v = Valeur(n, c)
-                If TypeOf v Is Boolean AndAlso TypeOf ed IsNot RepositoryItemButtonEdit AndAlso c.OptionsColumn.AllowEdit AndAlso OptionsBehavior.Editable Then
-                    Dim annuler As New CancelEventArgs()
-                    RaiseEvent ShowingEditor(Me, annuler)
-                    If annuler.Cancel Then Return False
-                    Champs.Ecrire(DirectCast(mSource, IList)(n.Id), c.FieldName, Not CBool(v))
-                    If TypeOf ed Is RepositoryItemCheckEdit Then DirectCast(ed, RepositoryItemCheckEdit).RaiseCheckedChanged(Me, EventArgs.Empty)
+                If Dessin.Clic(Me, Editeur(n, c), r, e.Location, DirectCast(mSource, IList)(n.Id), c.FieldName, Valeur(n, c), Function() c.OptionsColumn.AllowEdit AndAlso Not EditionAnnulee()) Then
                     Invalidate()
                     Return True
                 End If
             Next
             Return False
+        End Function
+        ''' <summary>Raises ShowingEditor; True when a handler cancels the edit.</summary>
+        Private Function EditionAnnulee() As Boolean
+            Dim annuler As New CancelEventArgs()
+            RaiseEvent ShowingEditor(Me, annuler)
+            Return annuler.Cancel
         End Function
 
         ''' <summary>Every node in tree order with the printable columns' texts (images left out), for print and export.</summary>
@@ -617,19 +596,10 @@ Namespace DevExpress.XtraTreeList.Columns
         Public Property AllowFilter As Boolean = True
     End Class
 
-    ''' <summary>A column: the row field it shows (FieldName), its caption, place and editor.</summary>
     Public Class TreeListColumn
-        Public Property Caption As String
-        Public Property FieldName As String
-        Public Property Name As String
-        Public Property Visible As Boolean
-        Public Property VisibleIndex As Integer = -1
-        Public Property Width As Integer = 75
+        Inherits DevExpress.XtraGrid.Columns.ColonneBase
         Public Property MinWidth As Integer = 20
-        Public Property ColumnEdit As RepositoryItem
         Public Property ShowButtonMode As ShowButtonModeEnum
-        Public ReadOnly Property AppearanceCell As New AppearanceObject()
-        Public ReadOnly Property AppearanceHeader As New AppearanceObject()
         Public ReadOnly Property OptionsColumn As New TreeListOptionsColumn()
         Public ReadOnly Property OptionsFilter As New TreeListOptionsColumnFilter()
     End Class

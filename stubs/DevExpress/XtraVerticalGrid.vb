@@ -25,7 +25,6 @@ Namespace DevExpress.XtraVerticalGrid
 
     Public Class PGridOptionsBehavior
         Public Property PropertySort As PropertySort = PropertySort.Categorized
-        Public Property Editable As Boolean = True
     End Class
     Public Class PGridOptionsMenu
         Public Property EnableContextMenu As Boolean = True
@@ -46,11 +45,7 @@ Namespace DevExpress.XtraVerticalGrid
 
         Public Sub New()
             Controls.Add(grille)
-            AddHandler grille.PropertyValueChanged,
-                Sub(s, e)
-                    Dim d = TryCast(e.ChangedItem.PropertyDescriptor, DescripteurLigne)
-                    RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(If(d Is Nothing, Nothing, d.Ligne), e.ChangedItem.Value))
-                End Sub
+            AddHandler grille.PropertyValueChanged, Sub(s, e) RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs())
         End Sub
         Public ReadOnly Property Rows As New VGridRows()
         Public ReadOnly Property RepositoryItems As New RepositoryItemCollection()
@@ -96,7 +91,7 @@ Namespace DevExpress.XtraVerticalGrid
                 End If
                 Dim porteur As Object = Nothing
                 Dim m = Champs.Cible(mObjet, l.Properties.FieldName, porteur)
-                If m IsNot Nothing Then props.Add(New DescripteurLigne(l, categorie, Champs.TypeDe(m), Not (l.Properties.AllowEdit AndAlso OptionsBehavior.Editable AndAlso Champs.Modifiable(m))))
+                If m IsNot Nothing Then props.Add(New DescripteurLigne(l, categorie, Champs.TypeDe(m), Not (l.Properties.AllowEdit AndAlso Champs.Modifiable(m))))
                 Ajouter(l.ChildRows, categorie, props)
             Next
         End Sub
@@ -239,11 +234,6 @@ End Namespace
 Namespace DevExpress.XtraVerticalGrid.Events
     Public Class CellValueChangedEventArgs
         Inherits EventArgs
-        Public Sub New(row As BaseRow, value As Object)
-            Me.Row = row : Me.Value = value
-        End Sub
-        Public ReadOnly Property Row As BaseRow
-        Public ReadOnly Property Value As Object
     End Class
     Public Delegate Sub CellValueChangedEventHandler(sender As Object, e As CellValueChangedEventArgs)
 End Namespace
