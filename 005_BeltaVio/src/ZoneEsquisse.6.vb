@@ -390,16 +390,7 @@ Partial Public Class ZoneEsquisse
 
             g_MonPictureEdit.CoordViewerToDocument(g_Echelle_InDrawing.Finish.Coord_X, g_Echelle_InDrawing.Finish.Coord_Y, x2, y2)
             Using f As New frm_Echelle(DistanceBetweenPoints(New Point(pt1, Y1), New Point(x2, y2)))
-                If f.ShowDialog() = DialogResult.OK Then
-                    PlanEnCours.Echelle = f.Echelle
-                    g_Echelle = PlanEnCours.Echelle
-
-                    g_Fenetre_General.bt_group_echelle.ItemAppearance.Normal.BackColor = Color.FromName("0")
-                    AfficherMesures(True)
-
-                    EchelleDefinie = True
-                    Affaire.Modifiee = True
-                End If
+                If f.ShowDialog() = DialogResult.OK Then DefinirEchelle(f.Echelle)
             End Using
 
             ' Reset runs whether the dialog returned OK or not, so cancelling also ends the scale
@@ -416,10 +407,23 @@ Partial Public Class ZoneEsquisse
         Try
             Using fe As New frm_Echelle_Bis(g_MonPictureEdit.PageWidth, g_MonPictureEdit.PageHeight)
                 Dim tmp = g_MonPictureEdit.HorizontalResolution
-                fe.ShowDialog()
+                fe.Resolution = tmp
+                If fe.ShowDialog() = DialogResult.OK Then DefinirEchelle(fe.Echelle)
             End Using
         Catch ex As Exception
         End Try
+    End Sub
+
+    ''' <summary>Gives the plan the scale validated in frm_Echelle or frm_Echelle_Bis.</summary>
+    Private Sub DefinirEchelle(echelle As cls_Echelle)
+        PlanEnCours.Echelle = echelle
+        g_Echelle = PlanEnCours.Echelle
+
+        g_Fenetre_General.bt_group_echelle.ItemAppearance.Normal.BackColor = Color.FromName("0")
+        AfficherMesures(True)
+
+        EchelleDefinie = True
+        Affaire.Modifiee = True
     End Sub
 #End Region
 

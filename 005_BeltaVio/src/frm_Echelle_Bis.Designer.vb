@@ -143,6 +143,7 @@ Partial Class frm_Echelle_Bis
         Me.Controls.Add(Me.lbl_longueur)
         Me.Controls.Add(Me.GroupControlInfoEchelle)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.Name = "frm_Echelle_Bis"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent

@@ -48,6 +48,14 @@ Namespace DevExpress.Skins
             End Get
         End Property
     End Class
+    ''' <summary>The skins the stand-in knows by name, none painted: the default ones, then those BonusSkins.Register adds.</summary>
+    Friend Module Habillages
+        Friend ReadOnly Noms As New List(Of String) From {"DevExpress Style", "DevExpress Dark Style", "Office 2019 Colorful", "Office 2019 Black",
+            "Office 2019 White", "Office 2019 Dark Gray", "Office 2016 Colorful", "Office 2016 Dark", "Office 2016 Black", "Office 2013",
+            "Office 2013 Dark Gray", "Office 2013 Light Gray", "Office 2010 Blue", "Office 2010 Black", "Office 2010 Silver",
+            "Visual Studio 2013 Blue", "Visual Studio 2013 Dark", "Visual Studio 2013 Light", "Seven Classic", "VS2010", "The Bezier",
+            "Basic", "High Contrast"}
+    End Module
     Public NotInheritable Class CommonSkins
         Private Shared ReadOnly mSkins As New Dictionary(Of String, Skin)
         Public Shared Function GetSkin(lookAndFeel As DevExpress.LookAndFeel.UserLookAndFeel) As Skin
@@ -60,8 +68,16 @@ End Namespace
 
 Namespace DevExpress.UserSkins
     Public NotInheritable Class BonusSkins
-        ''' <summary>Adds the bonus skins to the skin list; skins are not painted here, so there is nothing to add.</summary>
-        Public Shared Sub Register() : End Sub
+        ''' <summary>Adds the bonus skins to the skins known (once); they are not painted here.</summary>
+        Public Shared Sub Register()
+            For Each nom In {"Black", "Blue", "Blueprint", "Caramel", "Coffee", "Dark Side", "Darkroom", "Foggy", "Glass Oceans", "iMaginary",
+                             "Lilian", "Liquid Sky", "London Liquid Sky", "McSkin", "Metropolis", "Metropolis Dark", "Money Twins",
+                             "Office 2007 Black", "Office 2007 Blue", "Office 2007 Green", "Office 2007 Pink", "Office 2007 Silver", "Pumpkin",
+                             "Seven", "Sharp", "Sharp Plus", "Springtime", "Stardust", "Summer 2008", "The Asphalt World", "Valentine",
+                             "Whiteprint", "Xmas 2008 Blue"}
+                If Not DevExpress.Skins.Habillages.Noms.Contains(nom) Then DevExpress.Skins.Habillages.Noms.Add(nom)
+            Next
+        End Sub
     End Class
 End Namespace
 

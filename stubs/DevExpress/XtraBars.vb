@@ -476,8 +476,16 @@ Namespace DevExpress.XtraBars
             Return d
         End Function
     End Class
+    ''' <summary>A gallery of the skins known when it is created (bonus skins once BonusSkins.Register has run).</summary>
     Public Class SkinRibbonGalleryBarItem
         Inherits RibbonGalleryBarItem
+        Public Sub New()
+            Dim groupe As New DevExpress.XtraBars.Ribbon.GalleryItemGroup()
+            For Each nom In DevExpress.Skins.Habillages.Noms
+                groupe.Items.Add(New DevExpress.XtraBars.Ribbon.GalleryItem() With {.Caption = nom})
+            Next
+            Gallery.Groups.Add(groupe)
+        End Sub
     End Class
     ''' <summary>A context menu: ShowPopup raises BeforePopup, then lists the links; their clicks raise the items' ItemClick.</summary>
     Public Class PopupMenu

@@ -142,7 +142,7 @@ Namespace DevExpress.XtraTreeList
         Public ReadOnly Property OptionsPrint As New TreeListOptionsPrint()
         Public ReadOnly Property OptionsSelection As New TreeListOptionsSelection()
         Public ReadOnly Property OptionsView As New TreeListOptionsView()
-        Public ReadOnly Property IsFindPanelVisible As Boolean
+        Private WithEvents mRecherche As TextBox
         Public Event NodeCellStyle As GetCustomNodeCellStyleEventHandler
         Public Event CustomNodeCellEdit As GetCustomNodeCellEditEventHandler
         Public Event RowClick As RowClickEventHandler
@@ -237,12 +237,37 @@ Namespace DevExpress.XtraTreeList
             tous.Where(Function(n) n.Level <= level).ToList().ForEach(Sub(n) n.Expanded = True)
             Actualiser()
         End Sub
+        ''' <summary>Shows a search box at the top: typing in it keeps visible only the nodes whose cell text holds the
+        ''' text (any case), and their parents.</summary>
         Public Sub ShowFindPanel()
-            _IsFindPanelVisible = True
+            If mRecherche Is Nothing Then
+                mRecherche = New TextBox() With {.Width = ClientSize.Width, .Anchor = AnchorStyles.Left Or AnchorStyles.Top Or AnchorStyles.Right}
+                Controls.Add(mRecherche)
+                Actualiser()
+            End If
+            mRecherche.Focus()
         End Sub
+        ''' <summary>Removes the search box: every node shows again.</summary>
         Public Sub HideFindPanel()
-            _IsFindPanelVisible = False
+            If mRecherche Is Nothing Then Return
+            mRecherche.Dispose()
+            mRecherche = Nothing
+            Actualiser()
         End Sub
+        Public ReadOnly Property IsFindPanelVisible As Boolean
+            Get
+                Return mRecherche IsNot Nothing
+            End Get
+        End Property
+        Private Sub mRecherche_TextChanged(sender As Object, e As EventArgs) Handles mRecherche.TextChanged
+            AutoScrollPosition = Point.Empty
+            Actualiser()
+        End Sub
+        ''' <summary>True when a cell of the node (images and check boxes aside), or of one of its descendants, holds the text (any case).</summary>
+        Private Function Trouve(n As TreeListNode, texte As String) As Boolean
+            Return ColonnesVisibles().Select(Function(c) Valeur(n, c)).Any(Function(v) TypeOf v IsNot Image AndAlso TypeOf v IsNot Boolean AndAlso Convert.ToString(v).IndexOf(texte, StringComparison.CurrentCultureIgnoreCase) >= 0) OrElse
+                n.Nodes.Any(Function(f) Trouve(f, texte))
+        End Function
         ''' <summary>Nothing to post: a cell edit is written to the row object at once.</summary>
         Public Sub PostEditor()
         End Sub
@@ -253,22 +278,31 @@ Namespace DevExpress.XtraTreeList
                 Return If(RowHeight > 0, RowHeight, Font.Height + 8)
             End Get
         End Property
+        ''' <summary>The search box and the column captions above the rows.</summary>
         Private ReadOnly Property HautEntete As Integer
             Get
-                Return If(OptionsView.ShowColumns, Font.Height + 8, 0)
+                Return HautRecherche + If(OptionsView.ShowColumns, Font.Height + 8, 0)
+            End Get
+        End Property
+        Private ReadOnly Property HautRecherche As Integer
+            Get
+                Return If(mRecherche Is Nothing, 0, mRecherche.Height)
             End Get
         End Property
         Friend Function ColonnesVisibles() As List(Of TreeListColumn)
             Return Dessin.ColonnesVisibles(Columns)
         End Function
-        ''' <summary>The nodes in display order whose parents are all expanded.</summary>
+        ''' <summary>The nodes in display order whose parents are all expanded; while the search box holds a text, the
+        ''' nodes found and their parents.</summary>
         Friend Function Visibles(Optional toutes As Boolean = False) As List(Of TreeListNode)
+            Dim texte = If(mRecherche Is Nothing, "", mRecherche.Text)
             Dim res As New List(Of TreeListNode)
             Dim ajouter As Action(Of TreeListNodes) = Nothing
             ajouter = Sub(ns)
                           For Each n In ns
+                              If texte <> "" AndAlso Not Trouve(n, texte) Then Continue For
                               res.Add(n)
-                              If toutes OrElse n.Expanded Then ajouter(n.Nodes)
+                              If toutes OrElse n.Expanded OrElse texte <> "" Then ajouter(n.Nodes)
                           Next
                       End Sub
             ajouter(Nodes)
@@ -340,9 +374,11 @@ Namespace DevExpress.XtraTreeList
                 Next
                 If OptionsView.ShowHorzLines Then g.DrawLine(Pens.Gainsboro, 0, y + HautLigne - 1, ClientSize.Width, y + HautLigne - 1)
             Next
-            If HautEntete > 0 Then
+            ' The search box stays at the top whatever the scroll.
+            If mRecherche IsNot Nothing Then mRecherche.Location = Point.Empty
+            If OptionsView.ShowColumns Then
                 For Each kv In cels
-                    Dim r As New Rectangle(kv.Value.X, 0, kv.Value.Width, HautEntete)
+                    Dim r As New Rectangle(kv.Value.X, HautRecherche, kv.Value.Width, HautEntete - HautRecherche)
                     ControlPaint.DrawButton(g, r, ButtonState.Flat)
                     TextRenderer.DrawText(g, kv.Key.Caption, Font, r, Color.Black, TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
                 Next

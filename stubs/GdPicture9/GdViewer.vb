@@ -202,7 +202,8 @@ Namespace GdPicture9
             Try
                 Using ms As New MemoryStream(File.ReadAllBytes(chemin)), img As Image = Image.FromStream(ms)
                     Dim bmp As New Bitmap(img)
-                    If img.HorizontalResolution > 0 AndAlso img.VerticalResolution > 0 Then bmp.SetResolution(img.HorizontalResolution, img.VerticalResolution)
+                    ' A file that carries no resolution (libgdiplus writes JPEGs without one) is taken at 96 dpi.
+                    If img.HorizontalResolution > 0 AndAlso img.VerticalResolution > 0 Then bmp.SetResolution(img.HorizontalResolution, img.VerticalResolution) Else bmp.SetResolution(96, 96)
                     Return bmp
                 End Using
             Catch ex As Exception When TypeOf ex Is ArgumentException OrElse TypeOf ex Is IOException OrElse TypeOf ex Is OutOfMemoryException

@@ -195,6 +195,34 @@ Public Class AffaireTests
     End Sub
 
     <Fact>
+    Public Sub LeThemeChoisiDansLaGalerieEstGardeEtRelu()
+        ' As frm_Demarrage does before it creates the main window.
+        DevExpress.UserSkins.BonusSkins.Register()
+        Dim f = Principal()
+        Dim avant = g_Options.Apparence.Skin
+        Try
+            Dim ruban = f.Controls.OfType(Of DevExpress.XtraBars.Ribbon.RibbonControl)().Single()
+            ruban.SelectedPage = ruban.Pages.Single(Function(p) p.Name = "RibbonPageOutils")
+            Attendre()
+            Dim galerie = Tous(ruban).OfType(Of ToolStrip)().SelectMany(Function(t) t.Items.OfType(Of ToolStripDropDownItem)()).Single(Function(i) i.Text = f.g_SRGBI.Caption)
+            galerie.ShowDropDown()
+            Dim themes = galerie.DropDownItems.OfType(Of ToolStripMenuItem)().ToList()
+            Assert.Contains(themes, Function(m) m.Text = "Office 2019 Colorful")
+            themes.Single(Function(m) m.Text = "McSkin").PerformClick()
+            Assert.Equal("McSkin", g_Options.Apparence.Skin)
+            Fermer(f)
+            ' Saved when the window closed; a new window reads it back at its Load.
+            g_Options = New Options.Options_BeltaVio()
+            f = Principal()
+            Assert.Equal("McSkin", g_Options.Apparence.Skin)
+            Assert.Empty(Messages)
+        Finally
+            g_Options.Apparence.Skin = avant
+            Fermer(f)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AnnulerEtRetablirUnAjoutDeSurface()
         Dim f = Principal()
         Try

@@ -110,6 +110,50 @@ Public Class DessinTests
     End Sub
 
     <Fact>
+    Public Sub IndiquerEchelle_RatioSelonLaResolutionDuPlan()
+        Dim f = Principal()
+        Try
+            Dim z = AffaireAvecPlan(f)
+            ' libgdiplus writes JPEGs without a density, where Windows keeps the source's: the imported plan is given
+            ' 254 dpi in its JFIF header (units at byte 13, densities at 14 and 16), then opened again. At 254 dpi a
+            ' pixel is 0.1 mm on paper, so 10 mm on site at 1:100.
+            Dim jpg = Path.Combine(z.Affaire.PathWorkSpace, "Plans", "plan.jpg")
+            Dim octets = File.ReadAllBytes(jpg)
+            octets(13) = 1 : octets(14) = 0 : octets(15) = 254 : octets(16) = 0 : octets(17) = 254
+            File.WriteAllBytes(jpg, octets)
+            Souris(z.GridControl_Plans, "DoubleClick", New Point(20, 20))
+            Attendre()
+            Dim touche = Sub(d As Form, k As Keys) d.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(d, {New KeyEventArgs(k)})
+            ' Enter with no ratio is refused; Escape then cancels.
+            Using Repondre(Of frm_Echelle_Bis)(Sub(d)
+                                                   touche(d, Keys.Enter)
+                                                   touche(d, Keys.Escape)
+                                               End Sub)
+                f.bt_indiquer_echelle.PerformClick()
+            End Using
+            Assert.Equal("Valeur échelle nulle: Veuillez indiquer la valeur de l'échelle", Assert.Single(Messages))
+            Assert.Null(z.PlanEnCours.Echelle)
+            Messages.Clear()
+            Dim montre As String() = Nothing
+            Using Repondre(Of frm_Echelle_Bis)(Sub(d)
+                                                   d.txt_echelle.Text = "100"
+                                                   montre = {d.txt_long_px.Text, d.txt_long_reel.Text, d.txt_large_px.Text, d.txt_large_reel.Text}
+                                                   touche(d, Keys.Enter)
+                                               End Sub)
+                f.bt_indiquer_echelle.PerformClick()
+            End Using
+            ' 800 x 600 px at 10 mm per px: 8 m x 6 m.
+            Assert.Equal({"800 px", "8 m", "600 px", "6 m"}, montre)
+            Assert.Same(z.PlanEnCours.Echelle, g_Echelle)
+            Assert.Equal(5.0!, g_Echelle.ConvertToMetres(500))
+            Assert.True(z.Affaire.Modifiee)
+            Assert.Empty(Messages)
+        Finally
+            Fermer(f)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Surface_RectangleDe400Sur200px()
         Dim f = Principal()
         Try

@@ -211,6 +211,32 @@ Zone B|2|3|13.5
     End Sub
 
     <Fact>
+    Public Sub ArbreDesMesures_RechercherNeMontreQueLesNoeudsTrouves()
+        Dim f = Principal()
+        Try
+            Dim z = Chantier(f)
+            Dim arbre = z.ZoneEsquisseAffaire.GestionnaireMesures.tree_Donnees
+            Dim nom = z.ZoneEsquisseAffaire.GestionnaireMesures.col_Nom
+            Dim montrees = Function() String.Join("|", Enumerable.Range(0, arbre.ClientSize.Height).Select(Function(y) arbre.CalcHitInfo(New Point(60, y)).Node).Where(Function(n) n IsNot Nothing).Distinct().Select(Function(n) CStr(n(nom))))
+            arbre.ExpandAll()
+            Const toutes = "Calque par défaut|Dalle|Séjour|Cloisons|Plinthe|Mur"
+            Assert.Equal(toutes, montrees())
+            f.bt_show_findpanel_arbre.PerformClick()
+            arbre.Controls.OfType(Of TextBox)().Single().Text = "PLINTHE"
+            Attendre()
+            ' The measure found, and its layer above it.
+            Assert.Equal("Cloisons|Plinthe", montrees())
+            f.bt_show_findpanel_arbre.PerformClick()
+            Attendre()
+            Assert.False(arbre.IsFindPanelVisible)
+            Assert.Equal(toutes, montrees())
+            Assert.Empty(Messages)
+        Finally
+            Fermer(f)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Mesure_CompteSesDeductions()
         Dim f = Principal()
         Try
