@@ -450,86 +450,13 @@ Suite:
 
     Sub PeuplerListeCalques(ByVal triChanged As Boolean)
         Try
-            Dim area_principale As Boolean = True
+            ' Layers are merged by name across all plans, as in ListerCalques. Each plan holding a layer of that
+            ' name gets a row, as in ListerAnnexesCalques, with the shapes of all its layers of that name.
             Dim listeCalques As New List(Of String)
-            If GenererAffaireComplete Then
-                ' This follows the same keep-or-rebuild rule as the measure view.
-                If Not triChanged Then
-                    If Me.SourceListe.FindAll(Function(cr) cr.ParentID = -1).Count > 1 Then
-                        area_principale = False
-                        GoTo Suite
-                    End If
-                End If
-                Me.SourceListe = New List(Of cls_Custom_Row)
-                ' Layers are merged by name across all plans, as in ListerCalques.
-                Affaire.Plans.ForEach(Sub(p) p.Calques.ForEach(Sub(c) If Not listeCalques.Contains(c.Nom) Then listeCalques.Add(c.Nom)))
-            Else
-                Me.SourceListe = New List(Of cls_Custom_Row)
-                If SelectionPrincipale <> "" AndAlso Affaire.Plans.Any(Function(p) p.Calques.Any(Function(c) c.Nom = SelectionPrincipale)) Then listeCalques.Add(SelectionPrincipale)
-            End If
-Suite:
-            If area_principale Then
-                Dim idIncrement As Integer = 0
-                For Each nomCalque In listeCalques
-                    Dim idCalque = idIncrement
-                    idIncrement += 1
-                    Dim tot_s As Single = 0
-                    Dim tot_p As Single = 0
-                    Dim totalQt As Integer = 0
-                    ' Each plan holding a layer of that name gets a row, as in ListerAnnexesCalques,
-                    ' with the shapes of all its layers of that name.
-                    For Each p As cls_Plan In Affaire.Plans.FindAll(Function(pl) pl.Calques.Any(Function(c) c.Nom = nomCalque))
-                        Dim idPlan = idIncrement
-                        idIncrement += 1
-                        Dim totSPlan As Single = 0
-                        Dim totPPlan As Single = 0
-                        Dim qtPlan As Integer = 0
-                        For Each calc In p.Calques.FindAll(Function(c) c.Nom = nomCalque)
-                            For Each shape In calc.Formes
-                                ' Rounded before summing, as in the measure view.
-                                Dim surface As Single = Math.Round(shape.FormeSurface, g_Options.Calcul.Precision)
-                                Dim perimetre As Single = Math.Round(shape.FormePerimetre, g_Options.Calcul.Precision)
-                                Me.SourceListe.Add(New cls_Custom_Row With {
-                                                   .Libelle = shape.Description,
-                                                   .Localisation = shape.Localisation,
-                                                   .ID = idIncrement,
-                                                   .ID_Selection = shape.FormeID,
-                                                   .ParentID = idPlan,
-                                                   .Qt = 1,
-                                                   .Perimetre = perimetre,
-                                                   .Surface = surface})
-                                idIncrement += 1
-                                totSPlan += surface
-                                qtPlan += 1
-                                totPPlan += perimetre
-                            Next
-                        Next
-                        tot_s += totSPlan
-                        tot_p += totPPlan
-                        totalQt += qtPlan
-                        Me.SourceListe.Add(New cls_Custom_Row With {.Libelle = p.Nom,
-                                           .ID = idPlan,
-                                           .ParentID = idCalque,
-                                           .Qt = qtPlan,
-                                           .Surface = totSPlan,
-                                           .Perimetre = totPPlan})
-                    Next
-                    Me.SourceListe.Add(New cls_Custom_Row With {.Libelle = nomCalque,
-                                       .ID = idCalque,
-                                       .ParentID = -1,
-                                       .Qt = totalQt,
-                                       .Surface = tot_s,
-                                       .Perimetre = tot_p})
-                Next
-                tree_Liste.DataSource = Me.SourceListe
-                tree_Liste.CollapseAll()
-            End If
-
-            If SelectionPrincipale IsNot Nothing AndAlso Not triChanged Then
-                ' Same lookup as the measure view.
-                tree_Liste.FocusedNode = tree_Liste.FindNodeByID(Me.SourceListe.IndexOf(Me.SourceListe.Find(Function(cr) cr.Libelle = SelectionPrincipale AndAlso cr.ParentID = -1)))
-                If Not tree_Liste.FocusedNode Is Nothing Then tree_Liste.FocusedNode.ExpandAll()
-            End If
+            Affaire.Plans.ForEach(Sub(p) p.Calques.ForEach(Sub(c) If Not listeCalques.Contains(c.Nom) Then listeCalques.Add(c.Nom)))
+            PeuplerListeGroupes(triChanged, listeCalques,
+                                Function(p, nom) p.Calques.Any(Function(c) c.Nom = nom),
+                                Function(c, sh, nom) c.Nom = nom)
         Catch ex As Exception
             MessageErreur(ex.Message, "frm_mesures_Affaire", "PeuplerListeCalques", MessageBoxIcon.Hand, Nothing)
         End Try
@@ -537,88 +464,99 @@ Suite:
 
     Sub PeuplerListeLocalisations(ByVal triChanged As Boolean)
         Try
-            Dim area_principale As Boolean = True
-            Dim listeLocalisations As New List(Of String)
-            If GenererAffaireComplete Then
-                ' This follows the same keep-or-rebuild rule as the measure view.
-                If Not triChanged Then
-                    If Me.SourceListe.FindAll(Function(cr) cr.ParentID = -1).Count > 1 Then
-                        area_principale = False
-                        GoTo Suite
-                    End If
-                End If
-                Me.SourceListe = New List(Of cls_Custom_Row)
-                listeLocalisations = Affaire.Localisations
-            Else
-                Me.SourceListe = New List(Of cls_Custom_Row)
-                If SelectionPrincipale <> "" AndAlso Affaire.Localisations.Contains(SelectionPrincipale) Then listeLocalisations.Add(SelectionPrincipale)
-            End If
-Suite:
-            If area_principale Then
-                Dim idIncrement As Integer = 0
-                For Each _localisation In listeLocalisations
-                    Dim idLocalisation = idIncrement
-                    idIncrement += 1
-                    Dim tot_s As Single = 0
-                    Dim tot_p As Single = 0
-                    Dim totalQt As Integer = 0
-                    ' Only plans holding a shape at this location get a row, as in
-                    ' ListerAnnexesLocalisation.
-                    For Each p As cls_Plan In Affaire.Plans.FindAll(Function(pl) pl.Calques.Any(Function(c) c.Formes.Any(Function(sh) sh.Localisation = _localisation)))
-                        Dim idPlan = idIncrement
-                        idIncrement += 1
-                        Dim totSPlan As Single = 0
-                        Dim totPPlan As Single = 0
-                        Dim qtPlan As Integer = 0
-                        For Each calc In p.Calques
-                            For Each shape In calc.Formes.FindAll(Function(sh) sh.Localisation = _localisation)
-                                ' Rounded before summing, as in the measure view.
-                                Dim surface As Single = Math.Round(shape.FormeSurface, g_Options.Calcul.Precision)
-                                Dim perimetre As Single = Math.Round(shape.FormePerimetre, g_Options.Calcul.Precision)
-                                Me.SourceListe.Add(New cls_Custom_Row With {
-                                                   .Libelle = shape.Description,
-                                                   .Localisation = shape.Localisation,
-                                                   .ID = idIncrement,
-                                                   .ID_Selection = shape.FormeID,
-                                                   .ParentID = idPlan,
-                                                   .Qt = 1,
-                                                   .Perimetre = perimetre,
-                                                   .Surface = surface})
-                                idIncrement += 1
-                                totSPlan += surface
-                                qtPlan += 1
-                                totPPlan += perimetre
-                            Next
-                        Next
-                        tot_s += totSPlan
-                        tot_p += totPPlan
-                        totalQt += qtPlan
-                        Me.SourceListe.Add(New cls_Custom_Row With {.Libelle = p.Nom,
-                                           .ID = idPlan,
-                                           .ParentID = idLocalisation,
-                                           .Qt = qtPlan,
-                                           .Surface = totSPlan,
-                                           .Perimetre = totPPlan})
-                    Next
-                    Me.SourceListe.Add(New cls_Custom_Row With {.Libelle = _localisation,
-                                       .ID = idLocalisation,
-                                       .ParentID = -1,
-                                       .Qt = totalQt,
-                                       .Surface = tot_s,
-                                       .Perimetre = tot_p})
-                Next
-                tree_Liste.DataSource = Me.SourceListe
-                tree_Liste.CollapseAll()
-            End If
-
-            If SelectionPrincipale IsNot Nothing AndAlso Not triChanged Then
-                ' Same lookup as the measure view.
-                tree_Liste.FocusedNode = tree_Liste.FindNodeByID(Me.SourceListe.IndexOf(Me.SourceListe.Find(Function(cr) cr.Libelle = SelectionPrincipale AndAlso cr.ParentID = -1)))
-                If Not tree_Liste.FocusedNode Is Nothing Then tree_Liste.FocusedNode.ExpandAll()
-            End If
+            ' Only plans holding a shape at this location get a row, as in ListerAnnexesLocalisation.
+            PeuplerListeGroupes(triChanged, Affaire.Localisations,
+                                Function(p, lieu) p.Calques.Any(Function(c) c.Formes.Any(Function(sh) sh.Localisation = lieu)),
+                                Function(c, sh, lieu) sh.Localisation = lieu)
         Catch ex As Exception
             MessageErreur(ex.Message, "frm_mesures_Affaire", "PeuplerListeLocalisations", MessageBoxIcon.Hand, Nothing)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' The list by layer or by location: a row per group (every one of groupes, or the selected one alone), under
+    ''' it a row per plan that garderPlan keeps, under that the plan's shapes that garderForme keeps. Same
+    ''' keep-or-rebuild rule, rounding and selection as the measure view.
+    ''' </summary>
+    Private Sub PeuplerListeGroupes(triChanged As Boolean, groupes As List(Of String),
+                                    garderPlan As Func(Of cls_Plan, String, Boolean),
+                                    garderForme As Func(Of cls_Calque, cls_Forme, String, Boolean))
+        Dim area_principale As Boolean = True
+        Dim listeGroupes As New List(Of String)
+        If GenererAffaireComplete Then
+            If Not triChanged Then
+                If Me.SourceListe.FindAll(Function(cr) cr.ParentID = -1).Count > 1 Then
+                    area_principale = False
+                    GoTo Suite
+                End If
+            End If
+            Me.SourceListe = New List(Of cls_Custom_Row)
+            listeGroupes = groupes
+        Else
+            Me.SourceListe = New List(Of cls_Custom_Row)
+            If SelectionPrincipale <> "" AndAlso groupes.Contains(SelectionPrincipale) Then listeGroupes.Add(SelectionPrincipale)
+        End If
+Suite:
+        If area_principale Then
+            Dim idIncrement As Integer = 0
+            For Each groupe In listeGroupes
+                Dim idGroupe = idIncrement
+                idIncrement += 1
+                Dim tot_s As Single = 0
+                Dim tot_p As Single = 0
+                Dim totalQt As Integer = 0
+                For Each p As cls_Plan In Affaire.Plans.FindAll(Function(pl) garderPlan(pl, groupe))
+                    Dim idPlan = idIncrement
+                    idIncrement += 1
+                    Dim totSPlan As Single = 0
+                    Dim totPPlan As Single = 0
+                    Dim qtPlan As Integer = 0
+                    For Each calc In p.Calques
+                        For Each shape In calc.Formes.FindAll(Function(sh) garderForme(calc, sh, groupe))
+                            ' Rounded before summing, as in the measure view.
+                            Dim surface As Single = Math.Round(shape.FormeSurface, g_Options.Calcul.Precision)
+                            Dim perimetre As Single = Math.Round(shape.FormePerimetre, g_Options.Calcul.Precision)
+                            Me.SourceListe.Add(New cls_Custom_Row With {
+                                               .Libelle = shape.Description,
+                                               .Localisation = shape.Localisation,
+                                               .ID = idIncrement,
+                                               .ID_Selection = shape.FormeID,
+                                               .ParentID = idPlan,
+                                               .Qt = 1,
+                                               .Perimetre = perimetre,
+                                               .Surface = surface})
+                            idIncrement += 1
+                            totSPlan += surface
+                            qtPlan += 1
+                            totPPlan += perimetre
+                        Next
+                    Next
+                    tot_s += totSPlan
+                    tot_p += totPPlan
+                    totalQt += qtPlan
+                    Me.SourceListe.Add(New cls_Custom_Row With {.Libelle = p.Nom,
+                                       .ID = idPlan,
+                                       .ParentID = idGroupe,
+                                       .Qt = qtPlan,
+                                       .Surface = totSPlan,
+                                       .Perimetre = totPPlan})
+                Next
+                Me.SourceListe.Add(New cls_Custom_Row With {.Libelle = groupe,
+                                   .ID = idGroupe,
+                                   .ParentID = -1,
+                                   .Qt = totalQt,
+                                   .Surface = tot_s,
+                                   .Perimetre = tot_p})
+            Next
+            tree_Liste.DataSource = Me.SourceListe
+            tree_Liste.CollapseAll()
+        End If
+
+        If SelectionPrincipale IsNot Nothing AndAlso Not triChanged Then
+            ' Same lookup as the measure view.
+            tree_Liste.FocusedNode = tree_Liste.FindNodeByID(Me.SourceListe.IndexOf(Me.SourceListe.Find(Function(cr) cr.Libelle = SelectionPrincipale AndAlso cr.ParentID = -1)))
+            If Not tree_Liste.FocusedNode Is Nothing Then tree_Liste.FocusedNode.ExpandAll()
+        End If
     End Sub
 
 
