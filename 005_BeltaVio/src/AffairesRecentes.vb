@@ -83,6 +83,7 @@ Public Class AffairesRecentes
                 bln_clique_en_cours = False
             End If
         Catch ex As Exception
+            bln_clique_en_cours = False
 
         End Try
     End Sub
@@ -133,9 +134,9 @@ Public Class AffairesRecentes
             ' Nothing and the Catch ends the call.
             Dim bt_checkbutton As CheckContextButton = TryCast(e.Item, CheckContextButton)
             bt_checkbutton.Checked = l_aff.Epingle
-            ' Pinned tiles hide the pin button; unpinned tiles show it as Auto.
+            ' Pinned tiles always show the pin button; unpinned tiles show it as Auto.
             If l_aff.Epingle Then
-                bt_checkbutton.Visibility = DevExpress.Utils.ContextItemVisibility.Hidden
+                bt_checkbutton.Visibility = DevExpress.Utils.ContextItemVisibility.Visible
             Else
                 bt_checkbutton.Visibility = DevExpress.Utils.ContextItemVisibility.Auto
             End If
@@ -151,19 +152,19 @@ Public Class AffairesRecentes
 
     Private Sub Tile_AffairesRecentes_CustomDrawEmptyForeground(sender As Object, e As DevExpress.XtraGrid.Views.Base.CustomDrawEventArgs) Handles Tile_AffairesRecentes.CustomDrawEmptyForeground
         Try
-            Using path As New System.Drawing.Drawing2D.GraphicsPath()
-                Dim sf As New StringFormat()
+            Using path As New System.Drawing.Drawing2D.GraphicsPath(), sf As New StringFormat(), font As New Font("Verdana", 4, FontStyle.Regular)
                 sf.Alignment = StringAlignment.Center
                 sf.LineAlignment = StringAlignment.Center
                 ' Only Width and Height are used, as the centre point. For example, 586 x 429
                 ' gives (293, 214).
                 Dim rectF As New RectangleF(GridControl_AffairesRecentes.Bounds.X, GridControl_AffairesRecentes.Bounds.Y, GridControl_AffairesRecentes.Bounds.Width, GridControl_AffairesRecentes.Bounds.Height)
-                Dim font As New Font("Verdana", 4, FontStyle.Regular)
                 ' The size 4 font only supplies family and style; the text is drawn at 14.
                 path.AddString("- Aucune affaire -", font.FontFamily, font.Style, 14, New Point(CInt(rectF.Width / 2), CInt(rectF.Height / 2)), sf)
                 e.Graphics.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality
                 e.Graphics.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias
-                e.Graphics.FillPath(New SolidBrush(Color.FromArgb(180, Color.Black)), path)
+                Using brush As New SolidBrush(Color.FromArgb(180, Color.Black))
+                    e.Graphics.FillPath(brush, path)
+                End Using
 
 
 
