@@ -152,6 +152,7 @@ Public Class cls_Noeud
             End Select
         End Get
     End Property
+    Private Shared ReadOnly mApercuForme As New Bitmap(10, 10)
     Public ReadOnly Property Apercu As Image
         Get
             Select Case mType
@@ -162,8 +163,8 @@ Public Class cls_Noeud
                     Dim img As Image = g_Image_Calque
                     Return img
                 Case TypeNoeud.Forme
-                    ' Shapes get a blank 10 by 10 bitmap, created anew on every read.
-                    Dim img As New Bitmap(10, 10)
+                    ' Shapes get a blank 10 by 10 bitmap, shared by every shape node.
+                    Dim img As Image = mApercuForme
                     Return img
                 Case Else
                     Dim img As New Bitmap(10, 10)
@@ -180,7 +181,7 @@ Public Class cls_Noeud
                         Using path As New System.Drawing.Drawing2D.GraphicsPath
                             ' Draws a horizontal line at y 6 from x 2 to x 8 on a 10 by 11 bitmap.
                             path.AddLine(2, 6, 8, 6)
-                            g.DrawPath(New Pen(Color.Black, 1), path)
+                            g.DrawPath(Pens.Black, path)
                         End Using
                     End Using
 
