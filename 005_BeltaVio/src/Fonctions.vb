@@ -376,14 +376,14 @@ Public Module Fonctions
         ' Any exception ends in the empty Catch and returns (0,0).
         Try
             ' The first matching Case wins, so ±25 and ±155 snap horizontal and ±65 and ±115 snap
-            ' vertical. Fractional angles between ranges, such as 25.5 or 64.5, match nothing and
-            ' the point is returned unsnapped.
+            ' vertical. Fractional angles between those bounds, such as 25.5 or 64.5, fall in the
+            ' diagonal ranges.
             Select Case angle
                 Case -25 To 25, -180 To -155, 155 To 180
                     Return New Point(localPoint.X, ptOrigin.Y)
                 Case 65 To 115, -115 To -65
                     Return New Point(ptOrigin.X, localPoint.Y)
-                Case 26 To 64
+                Case 25 To 65
                     ' GetCoordinate works in screen coordinates with Y growing downward, so each
                     ' diagonal takes the opposite sign of its case range.
                     Return GetCoordinate(-45, ptOrigin, localPoint)
@@ -450,7 +450,7 @@ Public Module Fonctions
             ' The total angle should be 2 * PI or -2 * PI if
             ' the point is in the polygon and close to zero
             ' if the point is outside the polygon.
-            Return Math.Abs(total_angle) > 0.000001
+            Return Math.Abs(total_angle) > Math.PI
         Catch ex As Exception
             Return False
         End Try
@@ -510,9 +510,8 @@ Public Module Fonctions
             Area = PolygonAreaViewer(points)
             CX /= (6 * Area)
             CY /= (6 * Area)
-            ' Negating both undoes the sign of a clockwise order, which relies on the centroid
-            ' having X of at least 0.
-            If CX < 0 Then
+            ' Negating both undoes the sign of a clockwise order, read from the signed area.
+            If SignedPolygonAreaViewer(points) > 0 Then
                 CX = -CX
                 CY = -CY
             End If
