@@ -140,6 +140,8 @@ Public Class frm_Coller_Vers
                     Using frm As New frm_Nouvelle_Mesure(frm_Nouvelle_Mesure.EnumModeCreation.Surface, Nothing)
                         If frm.ShowDialog = DialogResult.OK Then
                             Me.ZoneMere.AjoutMesure(frm.Surface)
+                        Else
+                            Exit Sub
                         End If
                     End Using
 
@@ -147,6 +149,8 @@ Public Class frm_Coller_Vers
                     Using frm As New frm_Nouvelle_Mesure(frm_Nouvelle_Mesure.EnumModeCreation.Perimetre, Nothing)
                         If frm.ShowDialog = DialogResult.OK Then
                             Me.ZoneMere.AjoutMesure(frm.Perimetre)
+                        Else
+                            Exit Sub
                         End If
                     End Using
 
@@ -154,13 +158,15 @@ Public Class frm_Coller_Vers
                     Using frm As New frm_Nouvelle_Mesure(frm_Nouvelle_Mesure.EnumModeCreation.Distance, Nothing)
                         If frm.ShowDialog = DialogResult.OK Then
                             Me.ZoneMere.AjoutMesure(frm.Distance)
+                        Else
+                            Exit Sub
                         End If
                     End Using
 
             End Select
             Me.selection_Mesure.Properties.DataSource = Me.SourceMesures
-            ' This runs even when the creation dialog is cancelled, so the last existing measure
-            ' is then selected. A Nothing source throws, and the error is swallowed.
+            ' This runs only after a measure was added, so the new last measure is selected.
+            ' A Nothing source throws, and the error is swallowed.
             Me.selection_Mesure.EditValue = Me.SourceMesures.Last.Nom
 
         Catch ex As Exception
