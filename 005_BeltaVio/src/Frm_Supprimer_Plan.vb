@@ -8,7 +8,7 @@ Public Class frm_Supprimer_Plan
             ' Ajoutez une initialisation quelconque après l'appel InitializeComponent().
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     Private Sub bt_Save_Click(sender As Object, e As EventArgs) Handles bt_Save.Click
