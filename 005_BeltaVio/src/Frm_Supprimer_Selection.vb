@@ -9,7 +9,7 @@ Public Class frm_Supprimer_Selection
             ' Ajoutez une initialisation quelconque après l'appel InitializeComponent().
 
         Catch ex As Exception
-
+            Throw
             End Try
         End Sub
 
