@@ -347,6 +347,18 @@ Public Class GestionnaireMesures
 
     End Sub
 
+    Private ReadOnly _PolicesCache As New Dictionary(Of String, Font)
+
+    Private Function GetPolice(famille As String, taille As Single, style As FontStyle) As Font
+        Dim cle As String = famille & "|" & taille.ToString(Globalization.CultureInfo.InvariantCulture) & "|" & CInt(style)
+        Dim police As Font = Nothing
+        If Not Me._PolicesCache.TryGetValue(cle, police) Then
+            police = New Font(famille, taille, style)
+            Me._PolicesCache.Add(cle, police)
+        End If
+        Return police
+    End Function
+
     ''' <summary>
     ''' Layer rows use a 9 pt font. The active layer gets a darker background unless it is focused,
     ''' and the other layers a light grey one. The focus colour is applied afterwards, so it
@@ -355,7 +367,7 @@ Public Class GestionnaireMesures
     Private Sub tree_Donnees_NodeCellStyle(sender As Object, e As DevExpress.XtraTreeList.GetCustomNodeCellStyleEventArgs) Handles tree_Donnees.NodeCellStyle
         Try
             If Me.MonAbre.Noeuds(e.Node.Id).InfoTypeNoeud = GetType(cls_Calque) Then
-                e.Appearance.Font = New Font(e.Appearance.Font.FontFamily, 9, FontStyle.Regular)
+                e.Appearance.Font = Me.GetPolice(e.Appearance.Font.FontFamily.Name, 9, FontStyle.Regular)
 
                 If MonAbre.Noeuds(e.Node.Id).Calque.ActiveCalque Then
                     If e.Node IsNot Me.tree_Donnees.FocusedNode Then
@@ -374,7 +386,7 @@ Public Class GestionnaireMesures
             ' Shape rows show their name and location in grey italics.
             If e.Column Is col_Loc Or e.Column Is col_Nom Then
                 If MonAbre.Noeuds(e.Node.Id).InfoTypeNoeud = GetType(cls_Forme) Then
-                    e.Appearance.Font = New System.Drawing.Font("Verdana", e.Appearance.Font.Size, FontStyle.Italic)
+                    e.Appearance.Font = Me.GetPolice("Verdana", e.Appearance.Font.Size, FontStyle.Italic)
                     e.Appearance.ForeColor = Color.Gray
                 End If
             End If
