@@ -40,7 +40,7 @@ Public Class MonHatch
             ' Stores the HatchStyle's numeric enum value.
             Index = m_Hatch
             ' Only the foreground follows the chosen colour; the background is always white.
-            Dim brush As New HatchBrush(m_Hatch, col, Color.White)
+            Using brush As New HatchBrush(m_Hatch, col, Color.White)
             Using bmp As New Bitmap(100, 20)
                 Using g As Graphics = Graphics.FromImage(bmp)
                     g.FillRectangle(brush, 0, 0, 100, 20)
@@ -48,6 +48,7 @@ Public Class MonHatch
                 ' Cloned because the bitmap is disposed at End Using; the preview keeps its own
                 ' copy.
                 Apercu = bmp.Clone
+            End Using
             End Using
         Catch ex As Exception
             ' On failure Nom and Index may already be set while Apercu stays Nothing.
