@@ -1105,11 +1105,11 @@ Public Class ZoneEdition
     Friend Sub DrawZonePlansVide(g As System.Drawing.Graphics)
         Try
             Using path As New System.Drawing.Drawing2D.GraphicsPath
-                Dim sf_robot As New StringFormat With {.Alignment = StringAlignment.Center,
+                Using sf_robot As New StringFormat With {.Alignment = StringAlignment.Center,
                         .LineAlignment = StringAlignment.Center}
 
                 Dim rect_robot = New RectangleF(GridControl_Plans.Bounds.X, GridControl_Plans.Bounds.Y, GridControl_Plans.Bounds.Width, GridControl_Plans.Bounds.Height)
-                Dim fo As New System.Drawing.Font("Verdana", 14, FontStyle.Regular)
+                Using fo As New System.Drawing.Font("Verdana", 14, FontStyle.Regular)
                 ' The font only supplies the family and style. The text is drawn at 20 em units,
                 ' centred on half the grid size. For example, a 1062 x 619 grid gives the point
                 ' (531, 310).
@@ -1117,7 +1117,11 @@ Public Class ZoneEdition
                 g.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
                 g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias
                 ' Black at alpha 180 out of 255 draws the message semi-transparent.
-                g.FillPath(New SolidBrush(Color.FromArgb(180, Color.Black)), path)
+                Using br As New SolidBrush(Color.FromArgb(180, Color.Black))
+                    g.FillPath(br, path)
+                End Using
+                End Using
+                End Using
             End Using
         Catch ex As Exception
             MessageErreur(ex.Message, "Zone Edition", "DrawZonePlansVide", MessageBoxIcon.Hand, Nothing)
@@ -1430,6 +1434,8 @@ Public Class ZoneEdition
             End If
 
         Catch ex As Exception
+            If Splash_Handle IsNot Nothing Then CloseOverlayForm(Splash_Handle)
+            WorkSpaceCursor = Cursors.Arrow
             MessageErreur(ex.Message, "Zone Edition", "RotateDroit", MessageBoxIcon.Hand, Nothing)
         End Try
     End Sub
@@ -1454,6 +1460,8 @@ Public Class ZoneEdition
             End If
 
         Catch ex As Exception
+            If Splash_Handle IsNot Nothing Then CloseOverlayForm(Splash_Handle)
+            WorkSpaceCursor = Cursors.Arrow
             MessageErreur(ex.Message, "Zone Edition", "RotateGauche", MessageBoxIcon.Hand, Nothing)
         End Try
     End Sub
@@ -1536,11 +1544,12 @@ Public Class ZoneEdition
     End Sub
 
     Friend Sub CopierPlanEnCours()
+        Dim Splash_Handle As IOverlaySplashScreenHandle = Nothing
         Try
             If Not PlanEnCours Is Nothing Then
                 ' This local handle hides the Splash_Handle property, so the overlay opened here
                 ' is closed through this variable only.
-                Dim Splash_Handle As IOverlaySplashScreenHandle = ShowOverlayForm(Me)
+                Splash_Handle = ShowOverlayForm(Me)
 
                 Dim pageWidth As Double = g_MonPictureEdit.PageWidth
                 Dim pageHeight As Double = g_MonPictureEdit.PageHeight
@@ -1568,7 +1577,8 @@ Public Class ZoneEdition
             End If
 
         Catch ex As Exception
-
+            If Splash_Handle IsNot Nothing Then CloseOverlayForm(Splash_Handle)
+            MessageErreur(ex.Message, "Zone Edition", "CopierPlanEnCours", MessageBoxIcon.Hand, Nothing)
         End Try
 
     End Sub
