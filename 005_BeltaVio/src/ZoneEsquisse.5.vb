@@ -463,6 +463,7 @@ Partial Public Class ZoneEsquisse
                     PolygoneDeduitEnCours = Nothing
                     ModeDessinEnCours = ModeDessin.Null
                     Cursor.Clip = Nothing
+                    Affaire.Modifiee = True
                     PrendreInstantannePlan("Ajout déduction")
                 End If
                 g_MonPictureEdit.Refresh()
