@@ -139,7 +139,7 @@ Partial Public Class ZoneEsquisse
                 ' After a mouse move, MesPts is the copy built by DrawingContour and its last
                 ' element is the cursor preview point. Removing it keeps only clicked points, and
                 ' more than 2 beforehand leaves the 2 that FermetureZonePerimetreEnCours requires.
-                ContourEnCours.MesPts.Remove(ContourEnCours.MesPts.Last)
+                If ContourEnCours.MesPts IsNot PointsContourEnCours Then ContourEnCours.MesPts.Remove(ContourEnCours.MesPts.Last)
                 FermetureZonePerimetreEnCours()
             End If
 
@@ -480,6 +480,7 @@ Partial Public Class ZoneEsquisse
                         Exit For
                     End If
                 Next
+                If objectTrouve Then Exit For
 
                 If CalqueEnCours.Formes(i).Contains(e.Location) Then
                     If My.Computer.Keyboard.CtrlKeyDown Then
