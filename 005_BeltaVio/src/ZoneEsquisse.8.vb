@@ -40,7 +40,11 @@ Partial Public Class ZoneEsquisse
                 g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
 
                 ' An alpha of 180 out of 255 draws the text at about 70 percent opaque black.
-                g.FillPath(New SolidBrush(Color.FromArgb(180, Color.Black)), gp)
+                Using br As New SolidBrush(Color.FromArgb(180, Color.Black))
+                    g.FillPath(br, gp)
+                End Using
+                format.Dispose()
+                sf.Dispose()
             End Using
         Catch ex As Exception
             MessageErreur(ex.Message, "Zone Edition", "DrawChargementEnCours", MessageBoxIcon.Error, Nothing)
@@ -123,7 +127,9 @@ Partial Public Class ZoneEsquisse
                     g.DrawPath(pen, gp)
                     ' An alpha of 20 out of 255 gives a very light fill, about 8 percent, so
                     ' shapes under the selection stay visible.
-                    g.FillPath(New SolidBrush(Color.FromArgb(20, Color.Black)), gp)
+                    Using br As New SolidBrush(Color.FromArgb(20, Color.Black))
+                        g.FillPath(br, gp)
+                    End Using
                 End Using
             End Using
 
@@ -154,7 +160,11 @@ Partial Public Class ZoneEsquisse
                 g.SmoothingMode = SmoothingMode.HighQuality
                 g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
 
-                g.FillPath(New SolidBrush(Color.FromArgb(180, Color.Black)), gp)
+                Using br As New SolidBrush(Color.FromArgb(180, Color.Black))
+                    g.FillPath(br, gp)
+                End Using
+                format.Dispose()
+                sf.Dispose()
             End Using
         Catch ex As Exception
             MessageErreur(ex.Message, "Zone Edition", "DrawEmptyPlans", MessageBoxIcon.Error, Nothing)
@@ -585,7 +595,11 @@ Partial Public Class ZoneEsquisse
                 g.SmoothingMode = SmoothingMode.HighQuality
                 g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
 
-                g.FillPath(New SolidBrush(Color.FromArgb(180, Color.Black)), gp)
+                Using br As New SolidBrush(Color.FromArgb(180, Color.Black))
+                    g.FillPath(br, gp)
+                End Using
+                format.Dispose()
+                sf.Dispose()
             End Using
         Catch ex As Exception
             MessageErreur(ex.Message, "Zone Edition", "DrawZonePlansVide", MessageBoxIcon.Error, Nothing)
