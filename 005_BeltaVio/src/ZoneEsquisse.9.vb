@@ -71,10 +71,12 @@ Partial Public Class ZoneEsquisse
         Try
 
             'maj Localisations 
+            Dim nouvellesLocalisations As ICollection = CType(Me.Affaire.Localisations, ICollection)
             Me.GestionnaireMesures.rep_Localisations.Items.Clear()
-            Me.GestionnaireMesures.rep_Localisations.Items.AddRange(CType(Me.Affaire.Localisations, ICollection))
+            Me.GestionnaireMesures.rep_Localisations.Items.AddRange(nouvellesLocalisations)
 
         Catch ex As Exception
+            MessageErreur(ex.Message, "ZoneEsquisse", "ChargerCompletion", MessageBoxIcon.Hand, Nothing)
 
         End Try
     End Sub
