@@ -127,8 +127,10 @@ Public Class cls_Compteur
                             ' A 25 px circle at 38 gives a centre of about 50, the middle of the
                             ' 100×100 image.
                             path.AddEllipse(New RectangleF(New Point(38, 38), New Size(25, 25)))
-                            g.DrawPath(New Pen(Color.Black), path)
-                            g.FillPath(New SolidBrush(Color.FromArgb(220, Me.Color_Remplissage)), path)
+                            Using myPen As New Pen(Color.Black), myFillBrush As New SolidBrush(Color.FromArgb(220, Me.Color_Remplissage))
+                                g.DrawPath(myPen, path)
+                                g.FillPath(myFillBrush, path)
+                            End Using
                         End Using
                     End Using
                     ' A clone is returned because the Using block disposes bmp.
@@ -152,10 +154,11 @@ Public Class cls_Compteur
                             ' An 8 px circle at 4 is centred in the 16×16 icon.
                             path.AddEllipse(New RectangleF(New Point(4, 4), New Size(8, 8)))
 
-                            Dim myBrush As Brush = New SolidBrush(Color.FromArgb(220, Me.Color_Remplissage))
+                            Using myBrush As Brush = New SolidBrush(Color.FromArgb(220, Me.Color_Remplissage)), myPen As New Pen(Color.FromArgb(220, Color.Black), 1)
 
-                            g.DrawPath(New Pen(Color.FromArgb(220, Color.Black), 1), path)
-                            g.FillPath(myBrush, path)
+                                g.DrawPath(myPen, path)
+                                g.FillPath(myBrush, path)
+                            End Using
                         End Using
                     End Using
                     Return bmp.Clone
