@@ -379,11 +379,11 @@ Partial Public Class cls_Contour
         ''' </summary>
         Public Sub DessinerContourPlein(g As Graphics, selectionne As Boolean, premierPointSpecial As Boolean)
             Try
-                Dim MonStylo As New Pen(Color.FromArgb(PerimetrePere.Opacity_Contour, PerimetrePere.Color_Contour), PerimetrePere.Size)
+                Using MonStylo As New Pen(Color.FromArgb(PerimetrePere.Opacity_Contour, PerimetrePere.Color_Contour), PerimetrePere.Size)
                 Dim dottedDashPattern As Single() = {1, 3, 1}   '*** visible_X px, invisible_Y px
                 ' Sides holding an opening use the same colour at alpha 80 with a dash-dot-dot
                 ' pattern, so the left-out parts stay visible but read as excluded.
-                Dim MonStyloOuverture As New Pen(Color.FromArgb(80, PerimetrePere.Color_Contour), PerimetrePere.Size)
+                Using MonStyloOuverture As New Pen(Color.FromArgb(80, PerimetrePere.Color_Contour), PerimetrePere.Size)
                 MonStyloOuverture.DashStyle = DashStyle.DashDotDot
                 Dim Legendes As New List(Of cls_Legende)
                 Dim strLongueur As String = ""
@@ -471,7 +471,9 @@ Partial Public Class cls_Contour
                         If OptionsDessinerRectangleSelection() Then
                             Using PathRectangle = New GraphicsPath
                                 PathRectangle.AddRectangle(RectangleSelection)
-                                g.DrawPath(New Pen(Color.Black, 2), PathRectangle)
+                                Using StyloRectangle As New Pen(Color.Black, 2)
+                                    g.DrawPath(StyloRectangle, PathRectangle)
+                                End Using
                             End Using
                         End If
                     End If
@@ -485,13 +487,16 @@ Partial Public Class cls_Contour
                     If MesPts.Count > 2 AndAlso DistanceBetweenPoints(MesPts.First.Pt, g_Point_Tracage_Contour.Pt) < 16 Then
                         Using g_Path = New GraphicsPath
                             g_Path.AddEllipse(New RectangleF(New Point(MesPts.First.Pt.X - 12, MesPts.First.Pt.Y - 12), New Size(24, 24)))
-                            Dim StyloCercle As New Pen(Color.Black)
-                            g.DrawPath(StyloCercle, g_Path)
+                            Using StyloCercle As New Pen(Color.Black)
+                                g.DrawPath(StyloCercle, g_Path)
+                            End Using
                         End Using
 
                     End If
                 End If
 
+                End Using
+                End Using
             Catch ex As Exception
                 MessageErreur(ex.Message, "cls_Contour", "DessinerContourPlein", MessageBoxIcon.Error)
             End Try
@@ -554,9 +559,9 @@ Partial Public Class cls_Contour
                         ListePts.Add(New Point(pt.x_Position_Document, pt.y_Position_Document))
                     Next
                     g.SmoothingMode = SmoothingMode.HighQuality
-                    Dim MonStyloOuverture As New Pen(Color.FromArgb(80, PerimetrePere.Color_Contour), PerimetrePere.Size)
+                    Using MonStyloOuverture As New Pen(Color.FromArgb(80, PerimetrePere.Color_Contour), PerimetrePere.Size)
                     MonStyloOuverture.DashStyle = DashStyle.DashDotDot
-                    Dim MonStylo As New Pen(Color.FromArgb(PerimetrePere.Opacity_Contour, PerimetrePere.Color_Contour), PerimetrePere.Size)
+                    Using MonStylo As New Pen(Color.FromArgb(PerimetrePere.Opacity_Contour, PerimetrePere.Color_Contour), PerimetrePere.Size)
                     For i As Integer = 0 To ListePts.Count - 2
                         Using g_Path = New GraphicsPath
                             Dim monStyloPath As Pen = Nothing
@@ -575,6 +580,8 @@ Partial Public Class cls_Contour
                             g.DrawPath(MonStylo, g_Path)
                         End Using
                     End If
+                    End Using
+                    End Using
                 End If
             Catch ex As Exception
                 MsgBox("Erreur lors de la copie du plan")
@@ -689,9 +696,11 @@ Partial Public Class cls_Contour
 
                         g_path.AddLine(MesPts(i).Pt, MesPts(i + 1).Pt)
                         Dim sz As Integer = CInt(IIf(PerimetrePere.Size > 10, PerimetrePere.Size, 10))
-                        If g_path.IsOutlineVisible(pt, New Pen(Color.Red, sz)) Then
-                            Return True
-                        End If
+                        Using StyloTest As New Pen(Color.Red, sz)
+                            If g_path.IsOutlineVisible(pt, StyloTest) Then
+                                Return True
+                            End If
+                        End Using
 
                     End Using
                 Next
@@ -701,9 +710,11 @@ Partial Public Class cls_Contour
                     Using g_path = New GraphicsPath
                         g_path.AddLine(MesPts.First.Pt, MesPts.Last.Pt)
                         Dim sz As Integer = CInt(IIf(PerimetrePere.Size > 10, PerimetrePere.Size, 10))
-                        If g_path.IsOutlineVisible(pt, New Pen(Color.Red, sz)) Then
-                            Return True
-                        End If
+                        Using StyloTest As New Pen(Color.Red, sz)
+                            If g_path.IsOutlineVisible(pt, StyloTest) Then
+                                Return True
+                            End If
+                        End Using
                     End Using
 
                 End If
