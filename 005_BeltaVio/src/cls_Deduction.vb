@@ -131,10 +131,11 @@ Public Class cls_Deduction
                     gpDeduction.CloseFigure()
                     Dim pattern As Single() = {1F, 3F, 1F}
 
-                    Dim pen As New Pen(Color.Black, 1F)
-                    pen.DashPattern = pattern
-                    g.DrawPath(pen, gpDeduction)
-                    g.FillPath(New System.Drawing.Drawing2D.HatchBrush(System.Drawing.Drawing2D.HatchStyle.BackwardDiagonal, Color.Black, Color.Transparent), gpDeduction)
+                    Using pen As New Pen(Color.Black, 1F), brush As New System.Drawing.Drawing2D.HatchBrush(System.Drawing.Drawing2D.HatchStyle.BackwardDiagonal, Color.Black, Color.Transparent)
+                        pen.DashPattern = pattern
+                        g.DrawPath(pen, gpDeduction)
+                        g.FillPath(brush, gpDeduction)
+                    End Using
                 End Using
                 Dim MesLegendes As New List(Of cls_Legende)
                 Dim texte As String = ""
@@ -192,8 +193,9 @@ Public Class cls_Deduction
 
                         Using gpSelect As New Drawing2D.GraphicsPath()
                             gpSelect.AddEllipse(New RectangleF(New Point(MesPts.First.Pt.X - 12, MesPts.First.Pt.Y - 12), New Size(24, 24)))
-                            Dim pen As New Pen(Color.Black)
-                            g.DrawPath(pen, gpSelect)
+                            Using pen As New Pen(Color.Black)
+                                g.DrawPath(pen, gpSelect)
+                            End Using
                         End Using
                     End If
 
@@ -209,7 +211,9 @@ Public Class cls_Deduction
                 Next
                 PolygoneGp.CloseFigure()
 
-                g.DrawPath(New Pen(Color.FromArgb(Polygone.SurfaceMere.Opacity_Contour, Polygone.SurfaceMere.Color_Contour), 1), PolygoneGp)
+                Using pen As New Pen(Color.FromArgb(Polygone.SurfaceMere.Opacity_Contour, Polygone.SurfaceMere.Color_Contour), 1)
+                    g.DrawPath(pen, PolygoneGp)
+                End Using
 
 
             End If
