@@ -117,7 +117,9 @@ Public Class cls_Distance : Inherits cls_Mesure
                             ' The pen is at least 10 wide: Size 4 draws at 10 and Size 12 at 12.
                             ' An Opacity_Contour outside 0 to 255 makes FromArgb throw, and the
                             ' getter then returns Nothing.
-                            g.DrawPath(New Pen(Color.FromArgb(Opacity_Contour, Color_Contour), IIf(Me.Size > 9, Me.Size, 10)), myPath)
+                            Using myPen As New Pen(Color.FromArgb(Opacity_Contour, Color_Contour), IIf(Me.Size > 9, Me.Size, 10))
+                                g.DrawPath(myPen, myPath)
+                            End Using
                         End Using
                     End Using
                     ' The clone outlives the Using block that disposes bt.
