@@ -86,8 +86,8 @@ Public Class cls_Legende
     ''' <param name="g">Objet Graphics</param>
     Public Sub Draw(g As Graphics)
         Try
-            Dim fnt As Font = New Font("Verdana", Me.Size, FontStyle.Regular)
-            Dim sf As New StringFormat(StringFormat.GenericDefault)
+            Using fnt As Font = New Font("Verdana", Me.Size, FontStyle.Regular)
+            Using sf As New StringFormat(StringFormat.GenericDefault)
             sf.Alignment = StringAlignment.Center
             sf.LineAlignment = StringAlignment.Center
             ' Measured again with the drawing Graphics, so the drawn box follows the current Size
@@ -97,7 +97,7 @@ Public Class cls_Legende
             Dim H As Integer = mSizeF.ToSize().Height
 
             ' One matrix rotates both the box and the text about Origin, which keeps them aligned.
-            Dim mTransformationMatrix As New System.Drawing.Drawing2D.Matrix()
+            Using mTransformationMatrix As New System.Drawing.Drawing2D.Matrix()
 
             Using gp As New GraphicsPath()
                 Dim MonRec As New Rectangle(Origin.X - (W / 2), Origin.Y - (H / 2), W, H)
@@ -108,13 +108,18 @@ Public Class cls_Legende
                 If Not Me.LegendeSpeciale Then
                     ' Ordinary labels get a light grey fill with a dotted black outline; special
                     ' ones get a salmon fill and no outline.
-                    g.FillPath(New SolidBrush(Color.FromArgb(220, Color.FromArgb(239, 239, 239))), gp)
+                    Using br As New SolidBrush(Color.FromArgb(220, Color.FromArgb(239, 239, 239)))
+                        g.FillPath(br, gp)
+                    End Using
                     Dim dashValues As Single() = {1, 3, 1}
-                    Dim pn As Pen = New Pen(Color.Black, 1)
+                    Using pn As Pen = New Pen(Color.Black, 1)
                     pn.DashPattern = dashValues
                     g.DrawPath(pn, gp)
+                    End Using
                 Else
-                    g.FillPath(New SolidBrush(Color.FromArgb(220, Color.Salmon)), gp)
+                    Using br As New SolidBrush(Color.FromArgb(220, Color.Salmon))
+                        g.FillPath(br, gp)
+                    End Using
                 End If
             End Using
 
@@ -126,7 +131,12 @@ Public Class cls_Legende
                 myPath.Transform(mTransformationMatrix)
 
                 ' Dessine l'objet GraphicsPath à l'écran.
-                g.FillPath(New SolidBrush(Color.Black), myPath)
+                Using br As New SolidBrush(Color.Black)
+                    g.FillPath(br, myPath)
+                End Using
+            End Using
+            End Using
+            End Using
             End Using
         Catch ex As Exception
             MessageErreur(ex.Message, "cls_Legende", "Draw", MessageBoxIcon.Error)
