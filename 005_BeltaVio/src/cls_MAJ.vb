@@ -8,9 +8,12 @@ Public Class cls_MAJ
             Evolutions = New List(Of cls_Evolution)
             If maj.HasElements Then
                 Version = maj.Element("Version")
-                ' DateTime.Parse uses the current culture; if it throws, Evolutions stays the
-                ' empty list created above.
-                DateMAJ = DateTime.Parse(maj.Element("Date"))
+                ' The date is read with the current culture, then the invariant culture; if neither
+                ' parses it, DateMAJ keeps its default value and the evolutions are still read.
+                Dim dateLue As DateTime
+                If DateTime.TryParse(CStr(maj.Element("Date")), dateLue) OrElse DateTime.TryParse(CStr(maj.Element("Date")), Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, dateLue) Then
+                    DateMAJ = dateLue
+                End If
                 Dim nodes = maj.Element("Elements").Nodes
                 For Each node In nodes
                     Dim evol As XElement = XElement.Parse(node.ToString)
