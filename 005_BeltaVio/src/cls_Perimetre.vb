@@ -93,7 +93,9 @@ Public Class cls_Perimetre
                             path.AddLine(85, 15, 85, 65)
                             path.AddLine(85, 65, 65, 65)
                             path.AddLine(65, 65, 65, 85)
-                            g.DrawPath(New System.Drawing.Pen(System.Drawing.Color.FromArgb(Opacity_Contour, Color_Contour), 6), path)
+                            Using pen As New System.Drawing.Pen(System.Drawing.Color.FromArgb(Opacity_Contour, Color_Contour), 6)
+                                g.DrawPath(pen, path)
+                            End Using
                         End Using
                     End Using
                     ' bmp is disposed when its Using block ends, so a clone is returned to outlive
@@ -132,7 +134,9 @@ Public Class cls_Perimetre
                             path.AddLine(14, 2, 14, 11)
                             path.AddLine(14, 11, 11, 11)
                             path.AddLine(11, 11, 11, 14)
-                            g.DrawPath(New System.Drawing.Pen(System.Drawing.Color.FromArgb(Opacity_Contour, Color_Contour), 1), path)
+                            Using pen As New System.Drawing.Pen(System.Drawing.Color.FromArgb(Opacity_Contour, Color_Contour), 1)
+                                g.DrawPath(pen, path)
+                            End Using
                         End Using
                     End Using
                     Return bmp.Clone
