@@ -100,7 +100,7 @@ Public Class cls_Plan
             ' The stored thumbnail is never drawn on; visible layers are painted onto a working
             ' copy, and a further copy is returned, so each read yields a new image the caller
             ' owns.
-            Using _newthumb = CType(m_ThumbNailPlan.Clone, Image)
+            Using _newthumb As Image = New Bitmap(m_ThumbNailPlan)
                 Using g As Graphics = Graphics.FromImage(_newthumb)
                     For Each c As cls_Calque In Calques
                         If c.Visible Then
@@ -112,6 +112,7 @@ Public Class cls_Plan
             End Using
         End Get
         Set(value As Image)
+            If m_ThumbNailPlan IsNot Nothing AndAlso m_ThumbNailPlan IsNot value Then m_ThumbNailPlan.Dispose()
             m_ThumbNailPlan = value
         End Set
     End Property
@@ -170,7 +171,7 @@ Public Class cls_Plan
     ''' </summary>
     Public ReadOnly Property CanUndo As Boolean
         Get
-            ' Requires BackUp to be set; both constructors create it unless they fail earlier.
+            ' Requires BackUp to be set; both constructors create it, the first unless it fails earlier.
             Return BackUp.CanUndo
         End Get
     End Property
@@ -234,8 +235,8 @@ Public Class cls_Plan
             If MonPlan.HasAttributes Then
                 Nom = MonPlan.Attribute("Nom")
                 FileName = MonPlan.Attribute("FileName")
-                ' The Boolean conversion throws if ActivePlan is absent, which aborts the
-                ' constructor before the layers and BackUp are created.
+                ' The Boolean conversion throws if ActivePlan is absent, which aborts loading
+                ' before the layers are read; an empty BackUp is then created in the handler.
                 ActivePlan = MonPlan.Attribute("ActivePlan")
                 If MonPlan.Attribute("Gamma") Is Nothing Then
                     Gamma = 10
@@ -261,6 +262,7 @@ Public Class cls_Plan
             BackUp = New cls_GoBack
             Updated("Initial", "")
         Catch ex As Exception
+            If BackUp Is Nothing Then BackUp = New cls_GoBack
             MessageErreur(ex.message, "cls_Plan", "Constructeur", MessageBoxIcon.Error, Nothing)
         End Try
     End Sub
@@ -280,8 +282,10 @@ Public Class cls_Plan
 
                 If origH < 256 AndAlso origW < 256 Then
                     ' The source image is disposed when the Using block ends, so a copy is kept;
-                    ' on this path the thumbnail ratios are not updated.
+                    ' on this path the thumbnail keeps the original size, so both ratios are 1.
                     ThumbPlan = imgFromImage.Clone
+                    width_ThumbRatio = 1
+                    height_ThumbRatio = 1
                     Exit Sub
                 End If
 
