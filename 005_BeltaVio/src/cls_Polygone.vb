@@ -370,6 +370,8 @@ Partial Public Class cls_Polygone
                     Next
                 End If
             End Using
+            calameContour.Dispose()
+            brush.Dispose()
             'Draws the various legends. First the sides' , next the total
             'surface
             If selectionne Then
@@ -427,7 +429,7 @@ Partial Public Class cls_Polygone
                             If dessinerTotal Then
                                 ' The centroid can fall outside a concave shape, and the total is
                                 ' only drawn when it lies inside.
-                                If Me.Contains(Middle) Then .Draw(g)
+                                If Fonctions.PointInPolygon(MesPts.ToArray(), Middle.X, Middle.Y) Then .Draw(g)
                             End If
                         End If
                     End With
@@ -445,7 +447,9 @@ Partial Public Class cls_Polygone
                     If Fonctions.OptionsDessinerRectangleSelection Then
                         Using selpath As New GraphicsPath
                             selpath.AddRectangle(RectangleSelection)
-                            g.DrawPath(New Pen(Color.Black, 2), selpath)
+                            Using selPen As New Pen(Color.Black, 2)
+                                g.DrawPath(selPen, selpath)
+                            End Using
                         End Using
                     End If
                 End If
@@ -463,8 +467,9 @@ Partial Public Class cls_Polygone
                                 If Fonctions.DistanceBetweenPoints(MesPts.First.Pt, g_Point_Tracage_Polygone.Pt) < 16 Then
                                     Using closingPath As New GraphicsPath
                                         closingPath.AddEllipse(New RectangleF(New Point(MesPts.First.Pt.X - 12, MesPts.First.Pt.Y - 12), New Size(24, 24)))
-                                        Dim pen As New Pen(Color.Black)
-                                        g.DrawPath(pen, closingPath)
+                                        Using pen As New Pen(Color.Black)
+                                            g.DrawPath(pen, closingPath)
+                                        End Using
                                     End Using
                                 End If
                             End If
@@ -508,7 +513,9 @@ Partial Public Class cls_Polygone
                                 path.AddLines(New PointF() {New cls_Point(New Point(pt.x_Position_Document * p.width_ThumbRatio, pt.y_Position_Document * p.height_ThumbRatio)).Pt})
                             Next
                             path.CloseFigure()
-                            g.DrawPath(New Pen(Color.FromArgb(SurfaceMere.Opacity_Contour, SurfaceMere.Color_Contour), 1), path)
+                            Using penDeduction As New Pen(Color.FromArgb(SurfaceMere.Opacity_Contour, SurfaceMere.Color_Contour), 1)
+                                g.DrawPath(penDeduction, path)
+                            End Using
                         End With
                     Next
                     ' This needs at least two points. With only one, the exception is swallowed
@@ -527,8 +534,11 @@ Partial Public Class cls_Polygone
                     Else
                         myBrush = New SolidBrush(Color.FromArgb(SurfaceMere.Opacity_Remplissage, SurfaceMere.Color_Remplissage))
                     End If
-                    g.DrawPath(New Pen(Color.FromArgb(SurfaceMere.Opacity_Contour, SurfaceMere.Color_Contour), 1), path)
+                    Using penContour As New Pen(Color.FromArgb(SurfaceMere.Opacity_Contour, SurfaceMere.Color_Contour), 1)
+                        g.DrawPath(penContour, path)
+                    End Using
                     g.FillPath(myBrush, path)
+                    myBrush.Dispose()
                 End Using
             End If
             listePts.Clear()
@@ -557,7 +567,9 @@ Partial Public Class cls_Polygone
                                 path.AddLines(New PointF() {New Point(pt.x_Position_Document, pt.y_Position_Document)})
                             Next
                             path.CloseFigure()
-                            g.DrawPath(New Pen(Color.FromArgb(SurfaceMere.Opacity_Contour, SurfaceMere.Color_Contour), 1), path)
+                            Using penDeduction As New Pen(Color.FromArgb(SurfaceMere.Opacity_Contour, SurfaceMere.Color_Contour), 1)
+                                g.DrawPath(penDeduction, path)
+                            End Using
                         End With
                     Next
                     path.AddLine(listePts(0), listePts(1))
@@ -574,8 +586,11 @@ Partial Public Class cls_Polygone
                     Else
                         myBrush = New SolidBrush(Color.FromArgb(SurfaceMere.Opacity_Remplissage, SurfaceMere.Color_Remplissage))
                     End If
-                    g.DrawPath(New Pen(Color.FromArgb(SurfaceMere.Opacity_Contour, SurfaceMere.Color_Contour), SurfaceMere.Size), path)
+                    Using penContour As New Pen(Color.FromArgb(SurfaceMere.Opacity_Contour, SurfaceMere.Color_Contour), SurfaceMere.Size)
+                        g.DrawPath(penContour, path)
+                    End Using
                     g.FillPath(myBrush, path)
+                    myBrush.Dispose()
                 End Using
             End If
             listePts.Clear()
