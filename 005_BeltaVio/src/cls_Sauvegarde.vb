@@ -354,8 +354,8 @@ Public Class cls_Sauvegarde
 
    Public Sub OuvrirAffaire(ByVal path As String)
       Try
-         ' This is set before extraction and fires the window-title update, so it keeps the chosen
-         ' path even if opening fails.
+         ' This is set before extraction and fires the window-title update. It is cleared again
+         ' below if opening fails.
          Me.PathSauvegarde = path
          Dim nom As String = IO.Path.GetFileNameWithoutExtension(path)
          Dim dir As IO.DirectoryInfo = New IO.DirectoryInfo(g_WorkSpaceDirectory.FullName & "\" & nom)
@@ -371,8 +371,7 @@ Public Class cls_Sauvegarde
          dir.Create()
          Using ExtractZip As New Chilkat.Zip
             ' The archive is checked before anything is extracted. If any entry would land outside
-            ' the folder, nothing is written, PathWorkSpace stays unset and the folder created
-            ' above is left empty.
+            ' the folder, nothing is written and the open is reported as failed.
             If ExtractZip.OpenZip(path) = True AndAlso EntreesDansDossier(ExtractZip, dir.FullName) Then
                If ExtractZip.Extract(dir.FullName) = True Then
                   Me.PathWorkSpace = dir.FullName
@@ -384,6 +383,13 @@ Public Class cls_Sauvegarde
                End If
             End If
          End Using
+         If Me.PathWorkSpace <> dir.FullName Then
+            ' The affair falls back to the empty folder and to no saved location, so that a later
+            ' save asks for a location instead of writing over the archive.
+            Me.PathWorkSpace = dir.FullName
+            Me.PathSauvegarde = String.Empty
+            Throw New IO.InvalidDataException("Impossible d'ouvrir l'affaire " & path)
+         End If
       Catch ex As Exception
          Fonctions.MessageErreur(ex.Message, "cls_Sauvegarde", "OuvrirProjet", MessageBoxIcon.Hand, Nothing)
       End Try
@@ -416,7 +422,8 @@ Public Class cls_Sauvegarde
       Try
          If MaSauvegarde.HasAttributes Then
             'récupération de la date du fichier xml de sauvegarde
-            Me.MaDate = Date.Parse(CType(MaSauvegarde.Attribute("Date"), String))
+            Dim dateLue As Date
+            If Date.TryParse(CType(MaSauvegarde.Attribute("Date"), String), dateLue) Then Me.MaDate = dateLue
             'récupération du nom de l'affaire sauvegardée
             Me.NomAffaire = CType(MaSauvegarde.Attribute("NomAffaire"), String)
             'récupération de la version de Quantiplan utilisée pour la création de la sauvegarde.
@@ -491,7 +498,7 @@ Public Class cls_Sauvegarde
    ''' <param name="_path">Chemin du fichier à importer.</param>
    Public Sub AjouterPlan(_path As String)
       Try
-         Select Case New IO.FileInfo(_path).Extension
+         Select Case New IO.FileInfo(_path).Extension.ToLowerInvariant()
             Case ".pdf"
                Using FormImportPdf As New BeltaVio.frm_ImportPDF(_path, PathDossierPlans)
                   If FormImportPdf.ShowDialog(Declarations.g_Fenetre_General) = Windows.Forms.DialogResult.OK Then
@@ -619,24 +626,35 @@ Public Class cls_Sauvegarde
          ' the folder as it stands on disk. LastWorker is set first so that the file records it.
          Me.ToXML.Save(Me.PathDonnees)
          Me.Zipper()
+         If Not m_ZipReussi Then
+            Declarations.g_Fenetre_General.ChargementWorkSpaceEnCours = False
+            Return False
+         End If
          If showInRecent Then Declarations.g_Fenetre_General.AjouterAffaireRecente(Me.PathSauvegarde)
          Declarations.g_Fenetre_General.ChargementWorkSpaceEnCours = False
          Me.Modifiee = False
          Return True
       Catch ex As Exception
+         Declarations.g_Fenetre_General.ChargementWorkSpaceEnCours = False
          Fonctions.MessageErreur(ex.Message, "cls_Sauvegarde", "EnregistrerSauvegarde", MessageBoxIcon.Hand, Nothing)
          Return False
       End Try
    End Function
 
+   Private m_ZipReussi As Boolean
+
    Sub Zipper()
       Try
+         m_ZipReussi = False
          Using zip As New Chilkat.Zip
             zip.NewZip(Me.PathSauvegarde)
             ' The whole workspace goes into the .plex, subfolders included. OuvrirAffaire expects
             ' Donnees.xml at the root of the extracted folder and the images under Plans.
             zip.AppendFiles(Me.PathWorkSpace & "\*", True)
-            zip.WriteZipAndClose()
+            If Not zip.WriteZipAndClose() Then
+               Throw New IO.IOException("Echec de l'écriture de l'archive " & Me.PathSauvegarde)
+            End If
+            m_ZipReussi = True
          End Using
       Catch ex As Exception
          Fonctions.MessageErreur(ex.Message, "cls_Sauvegarde", "Zipper", MessageBoxIcon.Hand, Nothing)
@@ -670,7 +688,7 @@ Public Class cls_Sauvegarde
          If Me.Modifiee Then
             Using FenetreEnregistrement As New frm_Enregistrer_Affaire()
                If FenetreEnregistrement.ShowDialog = Windows.Forms.DialogResult.Yes Then
-                  Me.EnregistrerSauvegarde(False)
+                  If Not Me.EnregistrerSauvegarde(False) Then Return
                End If
             End Using
          End If

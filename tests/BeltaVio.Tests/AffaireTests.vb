@@ -89,6 +89,22 @@ Public Class AffaireTests
             Assert.Equal(2.5F, poly.FormeSurface)
             Assert.Equal(7.0F, poly.FormePerimetre)
             Assert.Empty(Messages)
+
+            ' The .plex's folder is gone: saving in place fails, the job stays modified, and closing it with "save"
+            ' keeps its workspace on disk.
+            Directory.Delete(Path.GetDirectoryName(plex), True)
+            a.Modifiee = True
+            f.bt_enregistrer.PerformClick()
+            Attendre()
+            Assert.StartsWith("cls_Sauvegarde [Zipper]", Assert.Single(Messages))
+            Assert.True(a.Modifiee)
+            Using Repondre(Of frm_Enregistrer_Affaire)(Sub(q) q.bt_Save.PerformClick())
+                f.bt_fermer_affaire.PerformClick()
+                Attendre()
+            End Using
+            Assert.False(f.AffaireEnCours)
+            Assert.True(Directory.Exists(a.PathWorkSpace))
+            Directory.Delete(a.PathWorkSpace, True)
         Finally
             Fermer(f)
         End Try
