@@ -372,11 +372,11 @@ Public Class cls_Segment
 
                 ' Viewer box grown by Size + 15 on every side. For corners (100,50) and (300,150)
                 ' with Size 5, the result is X=80, Y=30, width 240, height 140.
-                Dim wid As Integer = CInt(Fonctions.DistanceBetweenPoints(New Point(MargeX1, MargeY1), New Point(MargeX2, MargeY1)) + Me.DistanceMere.Size * 2 + 30)
-                Dim hei As Integer = CInt(Fonctions.DistanceBetweenPoints(New Point(MargeX1, MargeY1), New Point(MargeX1, MargeY2)) + Me.DistanceMere.Size * 2 + 30)
+                Dim wid As Integer = CInt(Fonctions.DistanceBetweenPoints(New Point(MargeX1, MargeY1), New Point(MargeX2, MargeY1)) + Me.Size * 2 + 30)
+                Dim hei As Integer = CInt(Fonctions.DistanceBetweenPoints(New Point(MargeX1, MargeY1), New Point(MargeX1, MargeY2)) + Me.Size * 2 + 30)
 
                 'Ajout de distance bandeau sur la gauche & haut
-                Return New Rectangle(MargeX1 - Me.DistanceMere.Size - 15, MargeY1 - Me.DistanceMere.Size - 15, wid, hei)
+                Return New Rectangle(MargeX1 - Me.Size - 15, MargeY1 - Me.Size - 15, wid, hei)
             Catch ex As Exception
             End Try
 
@@ -510,7 +510,9 @@ Public Class cls_Segment
                     _pathContour.AddLine(Start.Pt, Finish.Pt)
                     ' An opacity outside 0 to 255 throws here, and the silent Catch then skips the
                     ' whole drawing.
-                    g.DrawPath(New Pen(Color.FromArgb(OpacityDraw, ColorDraw), Size), _pathContour)
+                    Using _penContour As New Pen(Color.FromArgb(OpacityDraw, ColorDraw), Size)
+                        g.DrawPath(_penContour, _pathContour)
+                    End Using
                 End Using
 
                 'Légende
@@ -532,8 +534,7 @@ Public Class cls_Segment
                         Me.Finish.Draw(g, False)
 
                         If Fonctions.OptionsDessinerRectangleSelection() Then
-                            ' RectangleSelection needs DistanceMere.Size, so the rectangle is
-                            ' drawn only when a parent exists.
+                            ' The rectangle is drawn only when a parent exists.
                             If Me.DistanceMere IsNot Nothing Then
                                 '3) Rectangle de sélection
                                 'Dessin du rectangle
@@ -589,9 +590,9 @@ Public Class cls_Segment
             'Tracé
             Using _pathContour = New GraphicsPath()
                 _pathContour.AddLine(_Start, _Finish)
-                ' The width comes from DistanceMere.Size, so without a parent this throws and
-                ' shows the copy error message.
-                g.DrawPath(New Pen(Color.FromArgb(OpacityDraw, ColorDraw), DistanceMere.Size), _pathContour)
+                ' The width comes from Size, which falls back to the stored size without a
+                ' parent.
+                g.DrawPath(New Pen(Color.FromArgb(OpacityDraw, ColorDraw), Size), _pathContour)
             End Using
 
         Catch ex As Exception
