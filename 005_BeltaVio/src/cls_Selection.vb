@@ -342,6 +342,8 @@ Public Class cls_Selection
 
 #Region "Méthodes"
 
+    Private m_selectionVidee As Boolean
+
     ''' <summary>
     ''' Ajouter une forme à la sélection
     ''' </summary>
@@ -441,6 +443,7 @@ Public Class cls_Selection
             ' This is cleared first so that only the single-measure handlers set it again. It
             ' stays Nothing when the selected shapes belong to several measures.
             MesureSelectionnee = Nothing
+            m_selectionVidee = False
             If Not WorkSpace Is Nothing Then
                 Select Case Count
                     Case 0
@@ -453,6 +456,7 @@ Public Class cls_Selection
                         WorkSpace.row_DescriptionForme.Visible = True
                     Case Else
                         SelectionMultiple()
+                        If m_selectionVidee Then Exit Sub
                         ' Buttons are enabled here because the mixed-measure branch of
                         ' SelectionMultiple does not enable them.
                         g_Fenetre_General.bt_Copier.Enabled = True
@@ -677,6 +681,7 @@ Public Class cls_Selection
     Public Sub SelectionVide()
         Try
             If Not WorkSpace Is Nothing Then
+                m_selectionVidee = True
                 ' Clearing SelectedObject empties the grid before the categories are hidden.
                 WorkSpace.PropertyGridMesures.SelectedObject = Nothing
                 WorkSpace.m_category_Mesure.Visible = False
