@@ -118,8 +118,11 @@ Public Class cls_Surface
 
                             ' The outline is drawn first, so the fill paints over its inner half.
                             ' The pen width comes from Size.
-                            g.DrawPath(New Pen(Color.FromArgb(Opacity_Contour, Color_Contour), CType(Size, Single)), gp)
+                            Using pn As New Pen(Color.FromArgb(Opacity_Contour, Color_Contour), CType(Size, Single))
+                                g.DrawPath(pn, gp)
+                            End Using
                             g.FillPath(br, gp)
+                            br.Dispose()
                         End Using
                     End Using
 
@@ -197,6 +200,7 @@ Public Class cls_Surface
                             End If
 
                             g.FillPath(br, gp)
+                            br.Dispose()
                         End Using
                     End Using
 
