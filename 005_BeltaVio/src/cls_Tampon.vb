@@ -202,9 +202,13 @@ Public Class cls_Tampon
 
 
                     path.AddEllipse(New RectangleF(New Point(PointCentre.Pt.X - (Taille / 2), PointCentre.Pt.Y - (Taille / 2)), New Size(Taille, Taille)))
-                    g.DrawPath(New Pen(Color.Black, 2), path)
+                    Using crayonContour As New Pen(Color.Black, 2)
+                        g.DrawPath(crayonContour, path)
+                    End Using
                     ' The fill is painted after the outline and covers its inner half.
-                    g.FillPath(New SolidBrush(Color.FromArgb(220, CompteurPere.Color_Remplissage)), path)
+                    Using pinceauRemplissage As New SolidBrush(Color.FromArgb(220, CompteurPere.Color_Remplissage))
+                        g.FillPath(pinceauRemplissage, path)
+                    End Using
 
                     If Not g_Selected_Forms Is Nothing Then
                         If g_Selected_Forms.Formes.Contains(Me) Then
@@ -214,7 +218,9 @@ Public Class cls_Tampon
                                 g_MonPictureEdit.CoordDocumentToViewer(PointCentre.x_Position_Document + Me.TailleTampon + 3, PointCentre.y_Position_Document, newX, newY)
                                 Taille = DistanceBetweenPoints(PointCentre.Pt, New Point(newX, newY))
                                 path2.AddRectangle(New RectangleF(New Point(PointCentre.Pt.X - (Taille / 2), PointCentre.Pt.Y - (Taille / 2)), New Size(Taille, Taille)))
-                                g.DrawPath(New Pen(Color.Red, 2), path2)
+                                Using crayonSelection As New Pen(Color.Red, 2)
+                                    g.DrawPath(crayonSelection, path2)
+                                End Using
                             End Using
 
 
@@ -231,12 +237,16 @@ Public Class cls_Tampon
                                 g_MonPictureEdit.CoordDocumentToViewer(p_botleft.X, p_botleft.Y, p_botleft.X, p_botleft.Y)
 
                                 path3.AddLine(p_topleft, p_botright)
-                                g.DrawPath(New Pen(Color.Black, 1), path3)
+                                Using crayonCroix As New Pen(Color.Black, 1)
+                                    g.DrawPath(crayonCroix, path3)
+                                End Using
                                 ' CloseFigure keeps the two strokes separate, so the path does not
                                 ' join p_botright to p_topright.
                                 path3.CloseFigure()
                                 path3.AddLine(p_topright, p_botleft)
-                                g.DrawPath(New Pen(Color.Black, 1), path3)
+                                Using crayonCroix As New Pen(Color.Black, 1)
+                                    g.DrawPath(crayonCroix, path3)
+                                End Using
                             End Using
                         End If
                     End If
