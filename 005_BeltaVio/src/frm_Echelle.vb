@@ -45,7 +45,7 @@ Public Class frm_Echelle
                     Me.Close()
             End Select
         Catch ex As Exception
-
+            MessageErreur(ex.Message, "frm_Echelle", "ButtonClick", MessageBoxIcon.Error, Nothing)
         End Try
     End Sub
 
@@ -88,8 +88,10 @@ Public Class frm_Echelle
             '//Calcul du ratio
             Dim distanceEnPixels As Single = DistanceBetweenPoints(New Point(xStart, yStart), New Point(xFinish, yFinish))
             ' Millimetres per document pixel, e.g. 500 mm over 250 px gives 2. If both points
-            ' coincide the divisor is 0 and Single division gives Infinity or NaN rather than
-            ' throwing.
+            ' coincide the divisor is 0, so Echelle keeps whatever value it had before.
+            If distanceEnPixels = 0 Then
+                Exit Sub
+            End If
             Dim ratio As Single = distanceReelleMM / distanceEnPixels
 
             Dim uneEchelle As New cls_Echelle(ratio)
