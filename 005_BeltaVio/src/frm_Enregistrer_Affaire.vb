@@ -9,7 +9,7 @@ Public Class frm_Enregistrer_Affaire
             pic_Poubelle.BackColor = PanelBot.BackColor
 #Enable Warning BC42016 ' Conversion implicite de 'System.Drawing.Color' en 'System.Drawing.Color?'.
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     Private Sub bt_Save_Click(sender As Object, e As EventArgs) Handles bt_Save.Click
