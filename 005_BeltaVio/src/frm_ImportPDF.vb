@@ -10,6 +10,7 @@ Public Class frm_ImportPDF
     ''' run first.
     ''' </summary>
     Dim mConverter As New GdViewer
+    Dim mDocumentPDF As GdPicturePDF
 
 #Region "Propriété"
 
@@ -73,7 +74,13 @@ Public Class frm_ImportPDF
         End Try
     End Sub
     Private Sub frm_ImportPDF_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-
+        mConverter.CloseDocument()
+        If mDocumentPDF IsNot Nothing Then
+            mDocumentPDF.CloseDocument()
+            mDocumentPDF.Dispose()
+            mDocumentPDF = Nothing
+        End If
+        mConverter.Dispose()
     End Sub
     Public Sub LoadPdf()
         Try
@@ -85,6 +92,7 @@ Public Class frm_ImportPDF
             Dim prog As Double = 0.0
             Me.MesPagesPdf = New Pages()
             Dim LocDocumentPDF As New GdPicturePDF()
+            mDocumentPDF = LocDocumentPDF
             If LocDocumentPDF.LoadFromFile(PathfilePDF, False) = GdPictureStatus.OK Then
                 mConverter.DisplayFromGdPicturePDF(LocDocumentPDF)
                 mConverter.DisplayPage(1)
@@ -229,8 +237,8 @@ Public Class frm_ImportPDF
             Return False
         Catch ex As System.Exception
             MessageErreur(ex.Message, "frm_ImportPdf", "PlanDansWorkSpace", MessageBoxIcon.Error, Nothing)
-            ' Any error while reading the folder is reported and the name is treated as taken.
-            Return True
+            ' Any error while reading the folder is reported and the name is treated as free.
+            Return False
         End Try
 
     End Function

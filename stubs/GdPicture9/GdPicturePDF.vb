@@ -66,6 +66,7 @@ Namespace GdPicture9
 
     ''' <summary>A PDF file whose pages a GdViewer shows (DisplayFromGdPicturePDF).</summary>
     Public Class GdPicturePDF
+        Implements IDisposable
         ''' <summary>Resolution of the rendered pages, in dots per inch.</summary>
         Private Const Resolution As Integer = 150
 
@@ -87,6 +88,16 @@ Namespace GdPicture9
             mChemin = chemin
             Return GdPictureStatus.OK
         End Function
+
+        ''' <summary>Forgets the file: no page is rendered until the next LoadFromFile.</summary>
+        Public Sub CloseDocument()
+            mChemin = Nothing
+            _PageCount = 0
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            CloseDocument()
+        End Sub
 
         ''' <summary>Renders page n (1-based) with pdftoppm; Nothing when it fails. The temporary PNG is deleted.</summary>
         Friend Function RendrePage(n As Integer) As Bitmap
