@@ -125,12 +125,12 @@ Partial Public Class frm_Mesures_Affaire
         Try
             ' Paint errors are swallowed, so nothing is drawn and no message appears.
             Using gpath As New GraphicsPath()
-                Dim format As New StringFormat() With {
+                Using format As New StringFormat() With {
                 .Alignment = StringAlignment.Center,
                 .LineAlignment = StringAlignment.Center
             }
                 Dim r As New RectangleF(PanelFill.Bounds.X, PanelFill.Bounds.Y, PanelFill.Bounds.Width, PanelFill.Bounds.Height)
-                Dim font As Font = New Font("Verdana", 14, FontStyle.Regular)
+                Using font As Font = New Font("Verdana", 14, FontStyle.Regular)
                 Dim s As String = ""
 
                 Select Case Me.MonTri
@@ -150,7 +150,11 @@ Partial Public Class frm_Mesures_Affaire
                 e.Graphics.SmoothingMode = SmoothingMode.HighQuality
                 e.Graphics.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias
                 ' Alpha 180 of 255 draws the hint text in semi-transparent black.
-                e.Graphics.FillPath(New SolidBrush(Color.FromArgb(180, Color.Black)), gpath)
+                Using brush As New SolidBrush(Color.FromArgb(180, Color.Black))
+                    e.Graphics.FillPath(brush, gpath)
+                End Using
+                End Using
+                End Using
             End Using
         Catch ex As Exception
         End Try
@@ -189,6 +193,7 @@ Partial Public Class frm_Mesures_Affaire
             System.Diagnostics.Process.Start(_Chemin)
 
         Catch ex As Exception
+            MessageErreur(ex.Message, "frm_Mesures_Affaire", "bt_export_excel_ItemClick", MessageBoxIcon.Hand, Nothing)
 
         End Try
 
