@@ -10,6 +10,8 @@ Partial Public Class frm_Mesures_Affaire
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
 #Region "Panel Détails Liste"
+    Private Shared ReadOnly ApercuVide As New Bitmap(10, 10)
+
     Public Sub ListerDetailsCalques(ByVal nomPlan As String)
         Try
             ' Récupération du plan
@@ -45,10 +47,10 @@ Partial Public Class frm_Mesures_Affaire
                     tot_p += f.FormePerimetre
                     tot_s += f.FormeSurface
                     totQt += 1
-                    ' Shape rows get an empty 10x10 bitmap of their own. Only measure rows carry
+                    ' Shape rows share one empty 10x10 bitmap. Only measure rows carry
                     ' the measure's preview.
                     Me.SourceDescription.Add(New cls_Custom_Row With {
-                                             .Apercu = New Bitmap(10, 10),
+                                             .Apercu = ApercuVide,
                                              .ID = idIncrement,
                                              .ParentID = idMesure,
                                              .Libelle = f.Description,
@@ -100,7 +102,7 @@ Partial Public Class frm_Mesures_Affaire
                         tot_s += f.FormeSurface
                         totQt += 1
                         Me.SourceCalques.Add(New cls_Custom_Row With {
-                                             .Apercu = New Bitmap(10, 10),
+                                             .Apercu = ApercuVide,
                                              .Libelle = f.Description,
                                              .ID = idIncrement,
                                              .ParentID = idMesure,
@@ -160,11 +162,11 @@ Partial Public Class frm_Mesures_Affaire
                 envoi.Unite = "M"
             End If
             ' The tooltip is shown only if sending returns without error. Any exception ends the
-            ' call with no message.
+            ' call with an error message.
             envoi.EnvoyerVersMultidoc()
             ShowToolTipMultidoc(qt)
         Catch ex As Exception
-
+            MessageErreur(ex.Message, "frm_Mesures_Affaire", "ExportMultidoc", MessageBoxIcon.Hand, Nothing)
         End Try
     End Sub
 #End Region
@@ -174,7 +176,7 @@ Partial Public Class frm_Mesures_Affaire
         Try
             ShowToolTipCopy(CopierQuantites(qt))
         Catch ex As Exception
-
+            MessageErreur(ex.Message, "frm_Mesures_Affaire", "CopierDonnees", MessageBoxIcon.Hand, Nothing)
         End Try
     End Sub
 
