@@ -191,8 +191,10 @@ Suivant:
                 Dim scale = 35
                 path.AddEllipse(New RectangleF(New Point(point.X - (scale / 2), point.Y - (scale / 2)), New Size(scale, scale)))
 
-                g.DrawPath(New Pen(Color.Black, 2), path)
-                g.FillPath(New SolidBrush(Color.FromArgb(220, ColorPickEdit_Mesure.Color)), path)
+                Using pen As New Pen(Color.Black, 2), brush As New SolidBrush(Color.FromArgb(220, ColorPickEdit_Mesure.Color))
+                    g.DrawPath(pen, path)
+                    g.FillPath(brush, path)
+                End Using
             End Using
         Catch ex As Exception
         End Try
