@@ -287,12 +287,17 @@ ctrl.Text.Length
                     b = New SolidBrush(Color.FromArgb(60, ColorPickEdit_Mesure.Color))
                 End If
                 ' The outline is drawn before the fill, so the fill covers its inner half.
-                g.DrawPath(New Pen(Color.FromArgb(120, ColorPickEdit_Mesure.Color), zoom_trackbar_size.EditValue), g_path)
+                Using p As New Pen(Color.FromArgb(120, ColorPickEdit_Mesure.Color), zoom_trackbar_size.EditValue)
+                    g.DrawPath(p, g_path)
+                End Using
                 If Not IndexRemplissage = -1 Then
-                    g.FillPath(TBrush(TryCast(b, System.Drawing.Drawing2D.HatchBrush), ScaleRemplissage), g_path)
+                    Using tb As Brush = TBrush(TryCast(b, System.Drawing.Drawing2D.HatchBrush), ScaleRemplissage)
+                        g.FillPath(tb, g_path)
+                    End Using
                 Else
                     g.FillPath(b, g_path)
                 End If
+                b.Dispose()
 
             End Using
         Catch ex As Exception
@@ -315,7 +320,9 @@ ctrl.Text.Length
                 g_path.AddLine(95, 85, 95, 110)
 
 
-                g.DrawPath(New Pen(Color.FromArgb(120, ColorPickEdit_Mesure.Color), zoom_trackbar_size.EditValue), g_path)
+                Using p As New Pen(Color.FromArgb(120, ColorPickEdit_Mesure.Color), zoom_trackbar_size.EditValue)
+                    g.DrawPath(p, g_path)
+                End Using
             End Using
         Catch ex As Exception
             MessageErreur(ex.Message, "Nouvelle Mesure", "DrawPerimetre", MessageBoxIcon.Hand, Nothing)
@@ -327,7 +334,9 @@ ctrl.Text.Length
             Using g_path As New System.Drawing.Drawing2D.GraphicsPath
                 g_path.AddLine(15, 73, 135, 73)
 
-                g.DrawPath(New Pen(Color.FromArgb(160, ColorPickEdit_Mesure.Color), zoom_trackbar_size.EditValue), g_path)
+                Using p As New Pen(Color.FromArgb(160, ColorPickEdit_Mesure.Color), zoom_trackbar_size.EditValue)
+                    g.DrawPath(p, g_path)
+                End Using
             End Using
         Catch ex As Exception
         End Try
