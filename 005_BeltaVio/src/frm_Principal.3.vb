@@ -364,6 +364,22 @@ Partial Public Class frm_Principal
 
             g_MonPictureEdit.Refresh()
         Catch ex As Exception
+            If ChargementWorkSpaceEnCours Then
+                MasquerProgressPanel()
+                ChargementWorkSpaceEnCours = False
+                ' A workspace built for a project that failed to load is removed so a later open
+                ' can start again.
+                If zEdition IsNot Nothing AndAlso Not AffaireOuverte Then
+                    If Splash_Handle IsNot Nothing Then
+                        CloseOverlayForm(Splash_Handle)
+                        Splash_Handle = Nothing
+                    End If
+                    If PanelContainer.Controls.Contains(zEdition) Then PanelContainer.Controls.Remove(zEdition)
+                    zEdition.Dispose()
+                    zEdition = Nothing
+                    RibbonPageCategoryWorkSpace.Visible = False
+                End If
+            End If
             MessageErreur(ex.Message, "frm_Principal", "OuvrirWorkSpace", MessageBoxIcon.Error, Nothing)
         Finally
             ' This runs on success and on error, so the overlay opened over zEdition is always
