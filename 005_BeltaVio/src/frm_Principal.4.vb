@@ -27,18 +27,20 @@ Partial Public Class frm_Principal
     ''' </summary>
     Private Sub DrawEmpty(ByVal g As Graphics, ByVal mesure As String, ByVal x As Integer, ByVal y As Integer, ByVal w As Integer, ByVal h As Integer)
         Try
-            Using gp As New GraphicsPath()
-                Dim sFormat As New StringFormat()
+            Using gp As New GraphicsPath(), sFormat As New StringFormat()
                 sFormat.Alignment = StringAlignment.Center
                 sFormat.LineAlignment = StringAlignment.Center
 
                 Dim rect As New RectangleF(x, y, w, h)
-                Dim font As New Font("Verdana", 4, FontStyle.Regular)
-                gp.AddString(mesure, font.FontFamily, CType(font.Style, Integer), 14, New Point(CInt(rect.Width / 2), CInt(rect.Height / 2)), sFormat)
+                Using font As New Font("Verdana", 4, FontStyle.Regular)
+                    gp.AddString(mesure, font.FontFamily, CType(font.Style, Integer), 14, New Point(CInt(rect.Width / 2), CInt(rect.Height / 2)), sFormat)
+                End Using
                 g.SmoothingMode = SmoothingMode.HighQuality
                 g.TextRenderingHint = TextRenderingHint.AntiAlias
                 ' An alpha of 180 out of 255 gives a partly transparent black fill.
-                g.FillPath(New SolidBrush(Color.FromArgb(180, Color.Black)), gp)
+                Using brush As New SolidBrush(Color.FromArgb(180, Color.Black))
+                    g.FillPath(brush, gp)
+                End Using
 
 
             End Using
@@ -127,7 +129,7 @@ Partial Public Class frm_Principal
         Try
             ' This is the reverse of the popup mapping. An unrecognised value falls back to 2
             ' decimals.
-            Select Case Me.barEdit_Precision.EditValue
+            Select Case DirectCast(sender, DevExpress.XtraEditors.BaseEdit).EditValue
 
                 Case "1"
                     g_Options.Calcul.Precision = 0

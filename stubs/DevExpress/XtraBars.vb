@@ -341,8 +341,9 @@ Namespace DevExpress.XtraBars
                 Return tb
             ElseIf TypeOf edit Is RepositoryItemComboBox Then
                 Dim rc = CType(edit, RepositoryItemComboBox)
-                Dim cb As New ComboBox With {.DropDownStyle = If(rc.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.Standard, ComboBoxStyle.DropDown, ComboBoxStyle.DropDownList)}
+                Dim cb As New DevExpress.XtraEditors.ComboBoxEdit With {.DropDownStyle = If(rc.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.Standard, ComboBoxStyle.DropDown, ComboBoxStyle.DropDownList)}
                 cb.Items.AddRange(rc.Items.ToArray())
+                cb.Properties.Items.AddRange(rc.Items)
                 AddHandler cb.SelectedIndexChanged, Sub(s, e)
                                                          If mMaj Then Return
                                                          Poster(cb.SelectedItem)

@@ -305,13 +305,18 @@ Namespace DevExpress.XtraEditors
         Private Sub EndInitDX() Implements ISupportInitialize.EndInit : End Sub
     End Class
 
+    ''' <summary>The editor that raises its repository item's events, as their sender.</summary>
+    Public Interface BaseEdit
+        ReadOnly Property EditValue As Object
+    End Interface
+
     ''' <summary>A drop-down list of Properties.Items; EditValue is the chosen item (or the typed text).</summary>
     Public Class ComboBoxEdit
         Inherits ComboBox
-        Implements ISupportInitialize
+        Implements ISupportInitialize, BaseEdit
         Private mEditValue As Object
         Public ReadOnly Property Properties As New RepositoryItemComboBox()
-        Public Property EditValue As Object
+        Public Property EditValue As Object Implements BaseEdit.EditValue
             Get
                 Return mEditValue
             End Get
@@ -345,8 +350,8 @@ Namespace DevExpress.XtraEditors
             MyBase.OnKeyPress(e)
         End Sub
         Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
-            MyBase.OnSelectedIndexChanged(e)
             If SelectedIndex >= 0 Then mEditValue = SelectedItem
+            MyBase.OnSelectedIndexChanged(e)
             Properties.RaiseSelectedValueChanged(Me, e)
         End Sub
         Protected Overrides Sub OnTextChanged(e As EventArgs)
