@@ -116,6 +116,7 @@ Public Class frm_Proprietes_Plan
             End If
 
         Catch ex As Exception
+            MessageErreur(ex.Message, "frm_Proprietes_Plan", "Valider", MessageBoxIcon.Hand, Nothing)
         End Try
     End Sub
 
