@@ -320,10 +320,10 @@ Partial Public Class ZoneEsquisse
             If TracerRectangle Then Exit Sub
             'On clic sur le bouton droit de la souris
             If PolygoneEnCours Is Nothing Then Exit Sub
-            ' The last point is dropped as the trailing preview point. More than 3 are required so
-            ' at least 3 remain, for example 3 clicks plus the preview gives 4, then 3.
+            ' After a mouse move the last point is the trailing preview point, and it is dropped.
+            ' More than 3 are required, for example 3 clicks plus the preview gives 4, then 3.
             If PolygoneEnCours.MesPts.Count > 3 Then
-                PolygoneEnCours.MesPts.Remove(PolygoneEnCours.MesPts.Last)
+                If PolygoneEnCours.MesPts IsNot PointsPolygoneEnCours Then PolygoneEnCours.MesPts.Remove(PolygoneEnCours.MesPts.Last)
                 FermetureZoneSurfaceEnCours()
             End If
             g_MonPictureEdit.Refresh()
@@ -454,7 +454,7 @@ Partial Public Class ZoneEsquisse
                 ' As in ValidateSurface, the trailing preview point is removed and at least 3
                 ' points must remain.
                 If DeductionEnCours.MesPts.Count > 3 Then
-                    DeductionEnCours.MesPts.Remove(DeductionEnCours.MesPts.Last)
+                    If DeductionEnCours.MesPts IsNot PointsDeductionEnCours Then DeductionEnCours.MesPts.Remove(DeductionEnCours.MesPts.Last)
                     PolygoneDeduitEnCours.Deductions.Add(DeductionEnCours)
                     PointsDeductionEnCours = Nothing
                     NouveauPointDeductionEnCours = Nothing

@@ -14,6 +14,11 @@ Public Class DessinTests
         Souris(g_MonPictureEdit, "Up", p)
     End Sub
 
+    ''' <summary>Enter pressed on the plan, with the pointer still on the last point clicked.</summary>
+    Private Shared Sub Entree()
+        g_MonPictureEdit.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(g_MonPictureEdit, {New KeyEventArgs(Keys.Enter)})
+    End Sub
+
     ''' <summary>A press at (x1, y1), a drag to (x2, y2) and the release there.</summary>
     Private Shared Sub Glisser(x1 As Integer, y1 As Integer, x2 As Integer, y2 As Integer)
         Souris(g_MonPictureEdit, "Down", Vue(x1, y1))
@@ -166,6 +171,14 @@ Public Class DessinTests
             Dim s = Assert.Single(f.zEdition.Affaire.Surfaces)
             Assert.Equal("Dalle", s.Nom)
             Assert.Equal(8.0, s.MesurePrincipale)
+            ' Four corners clicked, then Enter with no move: all four stay, 2 m x 1 m = 2 m².
+            For Each p In {New Point(100, 400), New Point(300, 400), New Point(300, 500), New Point(100, 500)}
+                Clic(p.X, p.Y)
+            Next
+            Entree()
+            Dim clique = Assert.IsType(Of cls_Polygone)(f.zEdition.CalqueEnCours.Formes(1))
+            Assert.Equal(4, clique.MesPts.Count)
+            Assert.Equal(2.0!, clique.SurfaceBrute)
             Assert.Empty(Messages)
         Finally
             Fermer(f)
@@ -189,6 +202,16 @@ Public Class DessinTests
             Assert.Equal(7.0!, poly.SurfaceNette)
             Assert.Equal(7.0, f.zEdition.Affaire.Surfaces(0).MesurePrincipale)
             Assert.Equal(ModeDessin.Null, f.zEdition.ModeDessinEnCours)
+            ' A second square, its four corners clicked, then Enter with no move: 1 m² more, and the job is modified.
+            f.zEdition.Affaire.Modifiee = False
+            f.zEdition.ZoneEsquisseAffaire.bt_add_deduction.PerformClick()
+            For Each p In {New Point(350, 150), New Point(450, 150), New Point(450, 250), New Point(350, 250)}
+                Clic(p.X, p.Y)
+            Next
+            Entree()
+            Assert.Equal(4, poly.Deductions(1).MesPts.Count)
+            Assert.Equal(6.0!, poly.SurfaceNette)
+            Assert.True(f.zEdition.Affaire.Modifiee)
             Assert.Empty(Messages)
         Finally
             Fermer(f)
@@ -209,6 +232,14 @@ Public Class DessinTests
             Assert.Equal(4, c.MesPts.Count)
             Assert.Equal(12.0!, c.PerimetreBrut)
             Assert.Equal(12.0, Assert.Single(z.Affaire.Perimetres).MesurePrincipale)
+            ' Three points clicked, then Enter with no move: an open line of 4 + 1 = 5 m through all three.
+            For Each p In {New Point(100, 400), New Point(500, 400), New Point(500, 500)}
+                Clic(p.X, p.Y)
+            Next
+            Entree()
+            Dim ouvert = Assert.IsType(Of cls_Contour)(z.CalqueEnCours.Formes(1))
+            Assert.Equal(3, ouvert.MesPts.Count)
+            Assert.Equal(5.0!, ouvert.PerimetreBrut)
             Assert.Empty(Messages)
         Finally
             Fermer(f)
