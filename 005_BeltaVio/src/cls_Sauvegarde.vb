@@ -673,8 +673,8 @@ Public Class cls_Sauvegarde
          result = dir.EnumerateFiles.Any(Function(fic) System.IO.Path.GetFileNameWithoutExtension(fic.FullName) = nom)
       Catch ex As Exception
          Fonctions.MessageErreur(ex.Message, "cls_Sauvegarde", "PlanDansWorkSpace", MessageBoxIcon.Hand, Nothing)
-         ' An error counts as the name being taken.
-         result = True
+         ' An error counts as the name being free, so the callers' suffix loops end.
+         result = False
       End Try
       Return result
    End Function
