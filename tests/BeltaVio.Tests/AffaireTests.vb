@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>Issue 7 item 5, the job file and editing: save as .plex and reopen, the recent jobs, the options,
+''' <summary>The job file and editing: save as .plex and reopen, the recent jobs, the options,
 ''' undo / redo and the quantities copied to the clipboard, each driven through frm_Principal's ribbon.</summary>
 Public Class AffaireTests
 

@@ -1,6 +1,6 @@
 Imports DevExpress.XtraBars.Ribbon
 
-''' <summary>Issue 6 item 8: the main window, created behind the licence check as frm_Demarrage does.</summary>
+''' <summary>The main window, created behind the licence check as frm_Demarrage does.</summary>
 Public Class DemarrageTests
 
     <Fact>

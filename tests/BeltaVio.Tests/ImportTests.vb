@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>Issue 8 item 2: a PDF or DWG plan imported into the job through frm_ImportPDF.</summary>
+''' <summary>A PDF or DWG plan imported into the job through frm_ImportPDF.</summary>
 Public Class ImportTests
 
     <Fact>

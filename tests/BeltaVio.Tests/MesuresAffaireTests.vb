@@ -6,7 +6,7 @@ Imports DevExpress.XtraTreeList.Columns
 Imports DevExpress.XtraTreeList.Nodes
 
 ''' <summary>
-''' Issue 8: the job summary window (frm_Mesures_Affaire), opened by the ribbon's "Quantités" (bt_mesures), on a job the
+''' The job summary window (frm_Mesures_Affaire), opened by the ribbon's "Quantités" (bt_mesures), on a job the
 ''' test builds and loads as the program opens a saved one (cls_Sauvegarde.PreparerSauvegarde, then zEdition.Affaire):
 ''' plans RDC and Etage (scale 10 mm per px, so 100 px = 1 m), a surface measure "Dalle" (Séjour 4 x 3 m less 1 m² on
 ''' RDC, Chambre 2 x 2 m less 1 m² on Etage) and a perimeter measure "Plinthe" (Mur, 5 m + 0.5 m open, layer Cloisons).

@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Issue 8 item 3, the exchange with MultiDoc: the orders it posts to frm_Demarrage (message &amp;H750, one character a
+''' The exchange with MultiDoc: the orders it posts to frm_Demarrage (message &amp;H750, one character a
 ''' message, 0 ends the string) select shapes by their GUIDs; a send finds no "Multidoc 12" window here and sends nothing.
 ''' </summary>
 Public Class MultidocTests
