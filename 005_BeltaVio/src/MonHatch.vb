@@ -41,14 +41,14 @@ Public Class MonHatch
             Index = m_Hatch
             ' Only the foreground follows the chosen colour; the background is always white.
             Using brush As New HatchBrush(m_Hatch, col, Color.White)
-            Using bmp As New Bitmap(100, 20)
-                Using g As Graphics = Graphics.FromImage(bmp)
-                    g.FillRectangle(brush, 0, 0, 100, 20)
+                Using bmp As New Bitmap(100, 20)
+                    Using g As Graphics = Graphics.FromImage(bmp)
+                        g.FillRectangle(brush, 0, 0, 100, 20)
+                    End Using
+                    ' Cloned because the bitmap is disposed at End Using; the preview keeps its own
+                    ' copy.
+                    Apercu = bmp.Clone
                 End Using
-                ' Cloned because the bitmap is disposed at End Using; the preview keeps its own
-                ' copy.
-                Apercu = bmp.Clone
-            End Using
             End Using
         Catch ex As Exception
             ' On failure Nom and Index may already be set while Apercu stays Nothing.

@@ -1108,19 +1108,19 @@ Public Class ZoneEdition
                 Using sf_robot As New StringFormat With {.Alignment = StringAlignment.Center,
                         .LineAlignment = StringAlignment.Center}
 
-                Dim rect_robot = New RectangleF(GridControl_Plans.Bounds.X, GridControl_Plans.Bounds.Y, GridControl_Plans.Bounds.Width, GridControl_Plans.Bounds.Height)
-                Using fo As New System.Drawing.Font("Verdana", 14, FontStyle.Regular)
-                ' The font only supplies the family and style. The text is drawn at 20 em units,
-                ' centred on half the grid size. For example, a 1062 x 619 grid gives the point
-                ' (531, 310).
-                path.AddString("- Aucun plan -", fo.FontFamily, CType(fo.Style, Integer), 20, New Point(CInt(rect_robot.Width / 2), CInt(rect_robot.Height / 2)), sf_robot)
-                g.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
-                g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias
-                ' Black at alpha 180 out of 255 draws the message semi-transparent.
-                Using br As New SolidBrush(Color.FromArgb(180, Color.Black))
-                    g.FillPath(br, path)
-                End Using
-                End Using
+                    Dim rect_robot = New RectangleF(GridControl_Plans.Bounds.X, GridControl_Plans.Bounds.Y, GridControl_Plans.Bounds.Width, GridControl_Plans.Bounds.Height)
+                    Using fo As New System.Drawing.Font("Verdana", 14, FontStyle.Regular)
+                        ' The font only supplies the family and style. The text is drawn at 20 em units,
+                        ' centred on half the grid size. For example, a 1062 x 619 grid gives the point
+                        ' (531, 310).
+                        path.AddString("- Aucun plan -", fo.FontFamily, CType(fo.Style, Integer), 20, New Point(CInt(rect_robot.Width / 2), CInt(rect_robot.Height / 2)), sf_robot)
+                        g.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
+                        g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias
+                        ' Black at alpha 180 out of 255 draws the message semi-transparent.
+                        Using br As New SolidBrush(Color.FromArgb(180, Color.Black))
+                            g.FillPath(br, path)
+                        End Using
+                    End Using
                 End Using
             End Using
         Catch ex As Exception

@@ -380,122 +380,122 @@ Partial Public Class cls_Contour
         Public Sub DessinerContourPlein(g As Graphics, selectionne As Boolean, premierPointSpecial As Boolean)
             Try
                 Using MonStylo As New Pen(Color.FromArgb(PerimetrePere.Opacity_Contour, PerimetrePere.Color_Contour), PerimetrePere.Size)
-                Dim dottedDashPattern As Single() = {1, 3, 1}   '*** visible_X px, invisible_Y px
-                ' Sides holding an opening use the same colour at alpha 80 with a dash-dot-dot
-                ' pattern, so the left-out parts stay visible but read as excluded.
-                Using MonStyloOuverture As New Pen(Color.FromArgb(80, PerimetrePere.Color_Contour), PerimetrePere.Size)
-                MonStyloOuverture.DashStyle = DashStyle.DashDotDot
-                Dim Legendes As New List(Of cls_Legende)
-                Dim strLongueur As String = ""
-                ' With no openings the whole outline is drawn as one path, which gives joined
-                ' corners. Otherwise each side is drawn alone so it can take its own pen.
-                If Ouvertures.Count = 0 Then
-                    Using g_Path = New GraphicsPath
-                        For Each pt In MesPts
-                            g_Path.AddLines(New PointF() {pt.Pt})
-                        Next
-                        g.DrawPath(MonStylo, g_Path)
-                    End Using
-                End If
-                For i As Integer = 0 To MesPts.Count - 2
-                    Dim ouv As Boolean = False
-                    If Ouvertures.Count > 0 Then
-                        Using g_Path = New GraphicsPath
-                            g_Path.AddLine(MesPts(i).Pt, MesPts(i + 1).Pt)
-                            If CoteOuverture(MesPts(i), MesPts(i + 1)) Then
-                                g.DrawPath(MonStyloOuverture, g_Path)
-                                ouv = True
-                            Else
+                    Dim dottedDashPattern As Single() = {1, 3, 1}   '*** visible_X px, invisible_Y px
+                    ' Sides holding an opening use the same colour at alpha 80 with a dash-dot-dot
+                    ' pattern, so the left-out parts stay visible but read as excluded.
+                    Using MonStyloOuverture As New Pen(Color.FromArgb(80, PerimetrePere.Color_Contour), PerimetrePere.Size)
+                        MonStyloOuverture.DashStyle = DashStyle.DashDotDot
+                        Dim Legendes As New List(Of cls_Legende)
+                        Dim strLongueur As String = ""
+                        ' With no openings the whole outline is drawn as one path, which gives joined
+                        ' corners. Otherwise each side is drawn alone so it can take its own pen.
+                        If Ouvertures.Count = 0 Then
+                            Using g_Path = New GraphicsPath
+                                For Each pt In MesPts
+                                    g_Path.AddLines(New PointF() {pt.Pt})
+                                Next
                                 g.DrawPath(MonStylo, g_Path)
-                            End If
-                        End Using
-                    End If
-
-                    If Echelle IsNot Nothing Then
-                        strLongueur = Math.Round(Echelle.ConvertToMetres(DistanceBetweenPoints(New Point(MesPts(i).x_Position_Document, MesPts(i).y_Position_Document), New Point(MesPts(i + 1).x_Position_Document, MesPts(i + 1).y_Position_Document))), g_Options.Calcul.Precision) & " m"
-                    Else
-                        strLongueur = "?"
-                    End If
-
-                    Dim maLegende As New cls_Legende(strLongueur, MilieuSegment(MesPts(i).Pt, MesPts(i + 1).Pt), GetAngleDegrees_Droite(MesPts(i).Pt.X, MesPts(i).Pt.Y, MesPts(i + 1).Pt.X, MesPts(i + 1).Pt.Y), ouv)
-                    ' A label is kept only when it fits along its side with 10 px to spare, so
-                    ' short sides are left unlabelled.
-                    If maLegende.Width + 10 < DistanceBetweenPoints(MesPts(i).Pt, MesPts(i + 1).Pt) Then
-                        Legendes.Add(maLegende)
-                    End If
-                Next
-
-                ' The closing side is drawn only with more than two points. With two it would
-                ' overlap the single existing side.
-                If MesPts.Count > 0 AndAlso ContourClos AndAlso MesPts.Count > 2 Then
-
-                    Using g_Path = New GraphicsPath
-                        g_Path.AddLines(New PointF() {MesPts.First.Pt, MesPts.Last.Pt})
-                        g.DrawPath(MonStylo, g_Path)
-                    End Using
-
-                    If Echelle IsNot Nothing Then
-                        strLongueur = Math.Round(Echelle.ConvertToMetres(DistanceBetweenPoints(New Point(MesPts.First.x_Position_Document, MesPts.First.y_Position_Document), New Point(MesPts.Last.x_Position_Document, MesPts.Last.y_Position_Document))), g_Options.Calcul.Precision) & " m"
-                    Else
-                        strLongueur = "?"
-                    End If
-
-                    ' The closing side is always drawn with the solid pen and its label is never
-                    ' marked as an opening.
-                    Dim maLegende As New cls_Legende(strLongueur, MilieuSegment(MesPts.First.Pt, MesPts.Last.Pt), GetAngleDegrees_Droite(MesPts.First.Pt.X, MesPts.First.Pt.Y, MesPts.Last.Pt.X, MesPts.Last.Pt.Y), False)
-                    If maLegende.Width + 10 < DistanceBetweenPoints(MesPts.First.Pt, MesPts.Last.Pt) Then
-                        Legendes.Add(maLegende)
-                    End If
-
-                End If
-
-                ' Labels, handles and the selection box appear only while the outline is selected.
-                If selectionne Then
-                    If PerimetrePere.AfficherLegende Then
-                        For Each Legende As cls_Legende In Legendes
-                            Legende.Draw(g)
-
-                        Next
-                    End If
-                    ' While tracing, the first point is drawn differently so the user can see
-                    ' where the outline may be closed.
-                    If premierPointSpecial Then
-                        For Each pt As cls_Point In MesPts
-                            pt.Draw(g, pt Is MesPts.First)
-                        Next
-                    Else
-                        For Each pt As cls_Point In MesPts
-                            pt.Draw(g, False)
-                        Next
-
-                        If OptionsDessinerRectangleSelection() Then
-                            Using PathRectangle = New GraphicsPath
-                                PathRectangle.AddRectangle(RectangleSelection)
-                                Using StyloRectangle As New Pen(Color.Black, 2)
-                                    g.DrawPath(StyloRectangle, PathRectangle)
-                                End Using
                             End Using
                         End If
-                    End If
+                        For i As Integer = 0 To MesPts.Count - 2
+                            Dim ouv As Boolean = False
+                            If Ouvertures.Count > 0 Then
+                                Using g_Path = New GraphicsPath
+                                    g_Path.AddLine(MesPts(i).Pt, MesPts(i + 1).Pt)
+                                    If CoteOuverture(MesPts(i), MesPts(i + 1)) Then
+                                        g.DrawPath(MonStyloOuverture, g_Path)
+                                        ouv = True
+                                    Else
+                                        g.DrawPath(MonStylo, g_Path)
+                                    End If
+                                End Using
+                            End If
 
+                            If Echelle IsNot Nothing Then
+                                strLongueur = Math.Round(Echelle.ConvertToMetres(DistanceBetweenPoints(New Point(MesPts(i).x_Position_Document, MesPts(i).y_Position_Document), New Point(MesPts(i + 1).x_Position_Document, MesPts(i + 1).y_Position_Document))), g_Options.Calcul.Precision) & " m"
+                            Else
+                                strLongueur = "?"
+                            End If
 
-                End If
-                ' While this outline is being traced, a 24 px circle appears around the first
-                ' point once the cursor is within 16 px of it and there are more than two points,
-                ' showing that the next click can close the outline.
-                If g_Contour_InDrawing IsNot Nothing AndAlso g_Contour_InDrawing Is Me AndAlso g_Point_Tracage_Contour IsNot Nothing Then
-                    If MesPts.Count > 2 AndAlso DistanceBetweenPoints(MesPts.First.Pt, g_Point_Tracage_Contour.Pt) < 16 Then
-                        Using g_Path = New GraphicsPath
-                            g_Path.AddEllipse(New RectangleF(New Point(MesPts.First.Pt.X - 12, MesPts.First.Pt.Y - 12), New Size(24, 24)))
-                            Using StyloCercle As New Pen(Color.Black)
-                                g.DrawPath(StyloCercle, g_Path)
+                            Dim maLegende As New cls_Legende(strLongueur, MilieuSegment(MesPts(i).Pt, MesPts(i + 1).Pt), GetAngleDegrees_Droite(MesPts(i).Pt.X, MesPts(i).Pt.Y, MesPts(i + 1).Pt.X, MesPts(i + 1).Pt.Y), ouv)
+                            ' A label is kept only when it fits along its side with 10 px to spare, so
+                            ' short sides are left unlabelled.
+                            If maLegende.Width + 10 < DistanceBetweenPoints(MesPts(i).Pt, MesPts(i + 1).Pt) Then
+                                Legendes.Add(maLegende)
+                            End If
+                        Next
+
+                        ' The closing side is drawn only with more than two points. With two it would
+                        ' overlap the single existing side.
+                        If MesPts.Count > 0 AndAlso ContourClos AndAlso MesPts.Count > 2 Then
+
+                            Using g_Path = New GraphicsPath
+                                g_Path.AddLines(New PointF() {MesPts.First.Pt, MesPts.Last.Pt})
+                                g.DrawPath(MonStylo, g_Path)
                             End Using
-                        End Using
 
-                    End If
-                End If
+                            If Echelle IsNot Nothing Then
+                                strLongueur = Math.Round(Echelle.ConvertToMetres(DistanceBetweenPoints(New Point(MesPts.First.x_Position_Document, MesPts.First.y_Position_Document), New Point(MesPts.Last.x_Position_Document, MesPts.Last.y_Position_Document))), g_Options.Calcul.Precision) & " m"
+                            Else
+                                strLongueur = "?"
+                            End If
 
-                End Using
+                            ' The closing side is always drawn with the solid pen and its label is never
+                            ' marked as an opening.
+                            Dim maLegende As New cls_Legende(strLongueur, MilieuSegment(MesPts.First.Pt, MesPts.Last.Pt), GetAngleDegrees_Droite(MesPts.First.Pt.X, MesPts.First.Pt.Y, MesPts.Last.Pt.X, MesPts.Last.Pt.Y), False)
+                            If maLegende.Width + 10 < DistanceBetweenPoints(MesPts.First.Pt, MesPts.Last.Pt) Then
+                                Legendes.Add(maLegende)
+                            End If
+
+                        End If
+
+                        ' Labels, handles and the selection box appear only while the outline is selected.
+                        If selectionne Then
+                            If PerimetrePere.AfficherLegende Then
+                                For Each Legende As cls_Legende In Legendes
+                                    Legende.Draw(g)
+
+                                Next
+                            End If
+                            ' While tracing, the first point is drawn differently so the user can see
+                            ' where the outline may be closed.
+                            If premierPointSpecial Then
+                                For Each pt As cls_Point In MesPts
+                                    pt.Draw(g, pt Is MesPts.First)
+                                Next
+                            Else
+                                For Each pt As cls_Point In MesPts
+                                    pt.Draw(g, False)
+                                Next
+
+                                If OptionsDessinerRectangleSelection() Then
+                                    Using PathRectangle = New GraphicsPath
+                                        PathRectangle.AddRectangle(RectangleSelection)
+                                        Using StyloRectangle As New Pen(Color.Black, 2)
+                                            g.DrawPath(StyloRectangle, PathRectangle)
+                                        End Using
+                                    End Using
+                                End If
+                            End If
+
+
+                        End If
+                        ' While this outline is being traced, a 24 px circle appears around the first
+                        ' point once the cursor is within 16 px of it and there are more than two points,
+                        ' showing that the next click can close the outline.
+                        If g_Contour_InDrawing IsNot Nothing AndAlso g_Contour_InDrawing Is Me AndAlso g_Point_Tracage_Contour IsNot Nothing Then
+                            If MesPts.Count > 2 AndAlso DistanceBetweenPoints(MesPts.First.Pt, g_Point_Tracage_Contour.Pt) < 16 Then
+                                Using g_Path = New GraphicsPath
+                                    g_Path.AddEllipse(New RectangleF(New Point(MesPts.First.Pt.X - 12, MesPts.First.Pt.Y - 12), New Size(24, 24)))
+                                    Using StyloCercle As New Pen(Color.Black)
+                                        g.DrawPath(StyloCercle, g_Path)
+                                    End Using
+                                End Using
+
+                            End If
+                        End If
+
+                    End Using
                 End Using
             Catch ex As Exception
                 MessageErreur(ex.Message, "cls_Contour", "DessinerContourPlein", MessageBoxIcon.Error)
@@ -560,27 +560,27 @@ Partial Public Class cls_Contour
                     Next
                     g.SmoothingMode = SmoothingMode.HighQuality
                     Using MonStyloOuverture As New Pen(Color.FromArgb(80, PerimetrePere.Color_Contour), PerimetrePere.Size)
-                    MonStyloOuverture.DashStyle = DashStyle.DashDotDot
-                    Using MonStylo As New Pen(Color.FromArgb(PerimetrePere.Opacity_Contour, PerimetrePere.Color_Contour), PerimetrePere.Size)
-                    For i As Integer = 0 To ListePts.Count - 2
-                        Using g_Path = New GraphicsPath
-                            Dim monStyloPath As Pen = Nothing
-                            g_Path.AddLine(ListePts(i), ListePts(i + 1))
-                            If Not CoteOuverture(MesPts(i), MesPts(i + 1)) Then
-                                monStyloPath = MonStylo
-                            Else
-                                monStyloPath = MonStyloOuverture
+                        MonStyloOuverture.DashStyle = DashStyle.DashDotDot
+                        Using MonStylo As New Pen(Color.FromArgb(PerimetrePere.Opacity_Contour, PerimetrePere.Color_Contour), PerimetrePere.Size)
+                            For i As Integer = 0 To ListePts.Count - 2
+                                Using g_Path = New GraphicsPath
+                                    Dim monStyloPath As Pen = Nothing
+                                    g_Path.AddLine(ListePts(i), ListePts(i + 1))
+                                    If Not CoteOuverture(MesPts(i), MesPts(i + 1)) Then
+                                        monStyloPath = MonStylo
+                                    Else
+                                        monStyloPath = MonStyloOuverture
+                                    End If
+                                    g.DrawPath(monStyloPath, g_Path)
+                                End Using
+                            Next
+                            If ContourClos Then
+                                Using g_Path = New GraphicsPath
+                                    g_Path.AddLine(ListePts.First, ListePts.Last)
+                                    g.DrawPath(MonStylo, g_Path)
+                                End Using
                             End If
-                            g.DrawPath(monStyloPath, g_Path)
                         End Using
-                    Next
-                    If ContourClos Then
-                        Using g_Path = New GraphicsPath
-                            g_Path.AddLine(ListePts.First, ListePts.Last)
-                            g.DrawPath(MonStylo, g_Path)
-                        End Using
-                    End If
-                    End Using
                     End Using
                 End If
             Catch ex As Exception

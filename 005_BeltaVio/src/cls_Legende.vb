@@ -87,56 +87,56 @@ Public Class cls_Legende
     Public Sub Draw(g As Graphics)
         Try
             Using fnt As Font = New Font("Verdana", Me.Size, FontStyle.Regular)
-            Using sf As New StringFormat(StringFormat.GenericDefault)
-            sf.Alignment = StringAlignment.Center
-            sf.LineAlignment = StringAlignment.Center
-            ' Measured again with the drawing Graphics, so the drawn box follows the current Size
-            ' even when ZoneLegende does not.
-            Dim mSizeF As SizeF = g.MeasureString(Text, fnt, Origin, sf)
-            Dim W As Integer = mSizeF.ToSize().Width
-            Dim H As Integer = mSizeF.ToSize().Height
+                Using sf As New StringFormat(StringFormat.GenericDefault)
+                    sf.Alignment = StringAlignment.Center
+                    sf.LineAlignment = StringAlignment.Center
+                    ' Measured again with the drawing Graphics, so the drawn box follows the current Size
+                    ' even when ZoneLegende does not.
+                    Dim mSizeF As SizeF = g.MeasureString(Text, fnt, Origin, sf)
+                    Dim W As Integer = mSizeF.ToSize().Width
+                    Dim H As Integer = mSizeF.ToSize().Height
 
-            ' One matrix rotates both the box and the text about Origin, which keeps them aligned.
-            Using mTransformationMatrix As New System.Drawing.Drawing2D.Matrix()
+                    ' One matrix rotates both the box and the text about Origin, which keeps them aligned.
+                    Using mTransformationMatrix As New System.Drawing.Drawing2D.Matrix()
 
-            Using gp As New GraphicsPath()
-                Dim MonRec As New Rectangle(Origin.X - (W / 2), Origin.Y - (H / 2), W, H)
-                gp.AddRectangle(MonRec)
-                mTransformationMatrix.RotateAt(Me.Angle, Origin, System.Drawing.Drawing2D.MatrixOrder.Append)
-                gp.Transform(mTransformationMatrix)
-                ' Nous utiliserons un objet myPath pour dessiner.
-                If Not Me.LegendeSpeciale Then
-                    ' Ordinary labels get a light grey fill with a dotted black outline; special
-                    ' ones get a salmon fill and no outline.
-                    Using br As New SolidBrush(Color.FromArgb(220, Color.FromArgb(239, 239, 239)))
-                        g.FillPath(br, gp)
+                        Using gp As New GraphicsPath()
+                            Dim MonRec As New Rectangle(Origin.X - (W / 2), Origin.Y - (H / 2), W, H)
+                            gp.AddRectangle(MonRec)
+                            mTransformationMatrix.RotateAt(Me.Angle, Origin, System.Drawing.Drawing2D.MatrixOrder.Append)
+                            gp.Transform(mTransformationMatrix)
+                            ' Nous utiliserons un objet myPath pour dessiner.
+                            If Not Me.LegendeSpeciale Then
+                                ' Ordinary labels get a light grey fill with a dotted black outline; special
+                                ' ones get a salmon fill and no outline.
+                                Using br As New SolidBrush(Color.FromArgb(220, Color.FromArgb(239, 239, 239)))
+                                    g.FillPath(br, gp)
+                                End Using
+                                Dim dashValues As Single() = {1, 3, 1}
+                                Using pn As Pen = New Pen(Color.Black, 1)
+                                    pn.DashPattern = dashValues
+                                    g.DrawPath(pn, gp)
+                                End Using
+                            Else
+                                Using br As New SolidBrush(Color.FromArgb(220, Color.Salmon))
+                                    g.FillPath(br, gp)
+                                End Using
+                            End If
+                        End Using
+
+                        Using myPath As New GraphicsPath()
+
+                            ' Ajoute le tecte à l'objet GraphicsPath.
+                            myPath.AddString(Text, fnt.FontFamily, fnt.Style, fnt.SizeInPoints, Origin, sf)
+                            ' Effectue la transformation sur objet GraphicsPath.
+                            myPath.Transform(mTransformationMatrix)
+
+                            ' Dessine l'objet GraphicsPath à l'écran.
+                            Using br As New SolidBrush(Color.Black)
+                                g.FillPath(br, myPath)
+                            End Using
+                        End Using
                     End Using
-                    Dim dashValues As Single() = {1, 3, 1}
-                    Using pn As Pen = New Pen(Color.Black, 1)
-                    pn.DashPattern = dashValues
-                    g.DrawPath(pn, gp)
-                    End Using
-                Else
-                    Using br As New SolidBrush(Color.FromArgb(220, Color.Salmon))
-                        g.FillPath(br, gp)
-                    End Using
-                End If
-            End Using
-
-            Using myPath As New GraphicsPath()
-
-                ' Ajoute le tecte à l'objet GraphicsPath.
-                myPath.AddString(Text, fnt.FontFamily, fnt.Style, fnt.SizeInPoints, Origin, sf)
-                ' Effectue la transformation sur objet GraphicsPath.
-                myPath.Transform(mTransformationMatrix)
-
-                ' Dessine l'objet GraphicsPath à l'écran.
-                Using br As New SolidBrush(Color.Black)
-                    g.FillPath(br, myPath)
                 End Using
-            End Using
-            End Using
-            End Using
             End Using
         Catch ex As Exception
             MessageErreur(ex.Message, "cls_Legende", "Draw", MessageBoxIcon.Error)

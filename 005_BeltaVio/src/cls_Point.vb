@@ -108,23 +108,23 @@ Public Class cls_Point
             If Not Visible = 0 Then
                 g.SmoothingMode = SmoothingMode.HighQuality
                 Using myGraphPath As New GraphicsPath
-                ' Size / 2 is floating-point division, so with Size 7 and Pt.X = 10 the corner is
-                ' 6.5, which becomes 6 under round-half-to-even. The hit box in Contains uses the
-                ' same formula.
-                myGraphPath.AddEllipse(New RectangleF(New Point(Pt.X - Size / 2, Pt.Y - Size / 2), New Size(Size, Size)))
+                    ' Size / 2 is floating-point division, so with Size 7 and Pt.X = 10 the corner is
+                    ' 6.5, which becomes 6 under round-half-to-even. The hit box in Contains uses the
+                    ' same formula.
+                    myGraphPath.AddEllipse(New RectangleF(New Point(Pt.X - Size / 2, Pt.Y - Size / 2), New Size(Size, Size)))
 
-                Using myPen As New Pen(Color.White)
-                    g.DrawPath(myPen, myGraphPath)
-                End Using
-                If Special = True Then
-                    Using myBrush As New SolidBrush(Color.FromArgb(220, Color.Red))
-                        g.FillPath(myBrush, myGraphPath)
+                    Using myPen As New Pen(Color.White)
+                        g.DrawPath(myPen, myGraphPath)
                     End Using
-                Else
-                    Using myBrush As New SolidBrush(Color.FromArgb(220, Color.DimGray))
-                        g.FillPath(myBrush, myGraphPath)
-                    End Using
-                End If
+                    If Special = True Then
+                        Using myBrush As New SolidBrush(Color.FromArgb(220, Color.Red))
+                            g.FillPath(myBrush, myGraphPath)
+                        End Using
+                    Else
+                        Using myBrush As New SolidBrush(Color.FromArgb(220, Color.DimGray))
+                            g.FillPath(myBrush, myGraphPath)
+                        End Using
+                    End If
                 End Using
 
             End If

@@ -129,31 +129,31 @@ Partial Public Class frm_Mesures_Affaire
                 .Alignment = StringAlignment.Center,
                 .LineAlignment = StringAlignment.Center
             }
-                Dim r As New RectangleF(PanelFill.Bounds.X, PanelFill.Bounds.Y, PanelFill.Bounds.Width, PanelFill.Bounds.Height)
-                Using font As Font = New Font("Verdana", 14, FontStyle.Regular)
-                Dim s As String = ""
+                    Dim r As New RectangleF(PanelFill.Bounds.X, PanelFill.Bounds.Y, PanelFill.Bounds.Width, PanelFill.Bounds.Height)
+                    Using font As Font = New Font("Verdana", 14, FontStyle.Regular)
+                        Dim s As String = ""
 
-                Select Case Me.MonTri
-                    Case Tri.Mesures
-                        s = "- Sélectionnez une mesure -"
-                    Case Tri.Plans
-                        s = "- Sélectionnez un plan -"
-                    Case Tri.Calques
-                        s = "- Sélectionnez un calque -"
-                    Case Tri.Localisations
-                        s = "- Sélectionnez une localisation -"
-                End Select
-                ' The font only supplies family and style; the path is drawn at size 20, not 14.
-                ' The point is the panel centre in its own coordinates (600x400 gives 300,200),
-                ' and the centred format places the text around it.
-                gpath.AddString(s, font.FontFamily, font.Style, 20, New Point(CInt(r.Width / 2), CInt(r.Height / 2)), format)
-                e.Graphics.SmoothingMode = SmoothingMode.HighQuality
-                e.Graphics.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias
-                ' Alpha 180 of 255 draws the hint text in semi-transparent black.
-                Using brush As New SolidBrush(Color.FromArgb(180, Color.Black))
-                    e.Graphics.FillPath(brush, gpath)
-                End Using
-                End Using
+                        Select Case Me.MonTri
+                            Case Tri.Mesures
+                                s = "- Sélectionnez une mesure -"
+                            Case Tri.Plans
+                                s = "- Sélectionnez un plan -"
+                            Case Tri.Calques
+                                s = "- Sélectionnez un calque -"
+                            Case Tri.Localisations
+                                s = "- Sélectionnez une localisation -"
+                        End Select
+                        ' The font only supplies family and style; the path is drawn at size 20, not 14.
+                        ' The point is the panel centre in its own coordinates (600x400 gives 300,200),
+                        ' and the centred format places the text around it.
+                        gpath.AddString(s, font.FontFamily, font.Style, 20, New Point(CInt(r.Width / 2), CInt(r.Height / 2)), format)
+                        e.Graphics.SmoothingMode = SmoothingMode.HighQuality
+                        e.Graphics.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias
+                        ' Alpha 180 of 255 draws the hint text in semi-transparent black.
+                        Using brush As New SolidBrush(Color.FromArgb(180, Color.Black))
+                            e.Graphics.FillPath(brush, gpath)
+                        End Using
+                    End Using
                 End Using
             End Using
         Catch ex As Exception
