@@ -406,8 +406,7 @@ Partial Public Class ZoneEsquisse
     Public Sub IndiquerEchelle()
         Try
             Using fe As New frm_Echelle_Bis(g_MonPictureEdit.PageWidth, g_MonPictureEdit.PageHeight)
-                Dim tmp = g_MonPictureEdit.HorizontalResolution
-                fe.Resolution = tmp
+                fe.Resolution = g_MonPictureEdit.HorizontalResolution
                 If fe.ShowDialog() = DialogResult.OK Then DefinirEchelle(fe.Echelle)
             End Using
         Catch ex As Exception
