@@ -625,8 +625,7 @@ Public Class cls_Sauvegarde
          ' Donnees.xml must be written into the workspace before zipping, because Zipper archives
          ' the folder as it stands on disk. LastWorker is set first so that the file records it.
          Me.ToXML.Save(Me.PathDonnees)
-         Me.Zipper()
-         If Not m_ZipReussi Then
+         If Not Me.Zipper() Then
             Declarations.g_Fenetre_General.ChargementWorkSpaceEnCours = False
             Return False
          End If
@@ -641,11 +640,11 @@ Public Class cls_Sauvegarde
       End Try
    End Function
 
-   Private m_ZipReussi As Boolean
-
-   Sub Zipper()
+   ''' <summary>
+   ''' Ecrit l'archive .plex ; renvoie False, après un message, si elle n'a pas pu être écrite.
+   ''' </summary>
+   Function Zipper() As Boolean
       Try
-         m_ZipReussi = False
          Using zip As New Chilkat.Zip
             zip.NewZip(Me.PathSauvegarde)
             ' The whole workspace goes into the .plex, subfolders included. OuvrirAffaire expects
@@ -654,12 +653,13 @@ Public Class cls_Sauvegarde
             If Not zip.WriteZipAndClose() Then
                Throw New IO.IOException("Echec de l'écriture de l'archive " & Me.PathSauvegarde)
             End If
-            m_ZipReussi = True
          End Using
+         Return True
       Catch ex As Exception
          Fonctions.MessageErreur(ex.Message, "cls_Sauvegarde", "Zipper", MessageBoxIcon.Hand, Nothing)
+         Return False
       End Try
-   End Sub
+   End Function
 
    ''' <summary>
    ''' Detecte si le plan selon son nom est déjà existant dans l'affaire.
