@@ -14,9 +14,9 @@ Public Class DessinTests
         Souris(g_MonPictureEdit, "Up", p)
     End Sub
 
-    ''' <summary>Enter pressed on the plan, with the pointer still on the last point clicked.</summary>
-    Private Shared Sub Entree()
-        g_MonPictureEdit.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(g_MonPictureEdit, {New KeyEventArgs(Keys.Enter)})
+    ''' <summary>A key pressed on a control (the plan, a dialog), as Windows raises it for the user.</summary>
+    Private Shared Sub Touche(c As Control, k As Keys)
+        c.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {New KeyEventArgs(k)})
     End Sub
 
     ''' <summary>A press at (x1, y1), a drag to (x2, y2) and the release there.</summary>
@@ -128,11 +128,10 @@ Public Class DessinTests
             File.WriteAllBytes(jpg, octets)
             Souris(z.GridControl_Plans, "DoubleClick", New Point(20, 20))
             Attendre()
-            Dim touche = Sub(d As Form, k As Keys) d.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(d, {New KeyEventArgs(k)})
             ' Enter with no ratio is refused; Escape then cancels.
             Using Repondre(Of frm_Echelle_Bis)(Sub(d)
-                                                   touche(d, Keys.Enter)
-                                                   touche(d, Keys.Escape)
+                                                   Touche(d, Keys.Enter)
+                                                   Touche(d, Keys.Escape)
                                                End Sub)
                 f.bt_indiquer_echelle.PerformClick()
             End Using
@@ -143,7 +142,7 @@ Public Class DessinTests
             Using Repondre(Of frm_Echelle_Bis)(Sub(d)
                                                    d.txt_echelle.Text = "100"
                                                    montre = {d.txt_long_px.Text, d.txt_long_reel.Text, d.txt_large_px.Text, d.txt_large_reel.Text}
-                                                   touche(d, Keys.Enter)
+                                                   Touche(d, Keys.Enter)
                                                End Sub)
                 f.bt_indiquer_echelle.PerformClick()
             End Using
@@ -175,7 +174,7 @@ Public Class DessinTests
             For Each p In {New Point(100, 400), New Point(300, 400), New Point(300, 500), New Point(100, 500)}
                 Clic(p.X, p.Y)
             Next
-            Entree()
+            Touche(g_MonPictureEdit, Keys.Enter)
             Dim clique = Assert.IsType(Of cls_Polygone)(f.zEdition.CalqueEnCours.Formes(1))
             Assert.Equal(4, clique.MesPts.Count)
             Assert.Equal(2.0!, clique.SurfaceBrute)
@@ -208,7 +207,7 @@ Public Class DessinTests
             For Each p In {New Point(350, 150), New Point(450, 150), New Point(450, 250), New Point(350, 250)}
                 Clic(p.X, p.Y)
             Next
-            Entree()
+            Touche(g_MonPictureEdit, Keys.Enter)
             Assert.Equal(4, poly.Deductions(1).MesPts.Count)
             Assert.Equal(6.0!, poly.SurfaceNette)
             Assert.True(f.zEdition.Affaire.Modifiee)
@@ -236,7 +235,7 @@ Public Class DessinTests
             For Each p In {New Point(100, 400), New Point(500, 400), New Point(500, 500)}
                 Clic(p.X, p.Y)
             Next
-            Entree()
+            Touche(g_MonPictureEdit, Keys.Enter)
             Dim ouvert = Assert.IsType(Of cls_Contour)(z.CalqueEnCours.Formes(1))
             Assert.Equal(3, ouvert.MesPts.Count)
             Assert.Equal(5.0!, ouvert.PerimetreBrut)
