@@ -891,6 +891,7 @@ Public Class ZoneEdition
                         PlanEnCours = plan
                         ' Vérification que le calque testé est bien VISIBLE
                         PlanEnCours.SetCalqueActif(calque)
+                        ZoneEsquisseAffaire.GestionnaireMesures.ActiveCalqueChanged()
                         ' The layer is forced visible so the selected shapes can actually be seen.
                         calque.Visible = True
                         ZoneEsquisseAffaire.FormesSelectionnees.NouvelleSelection(l_Formes, True)

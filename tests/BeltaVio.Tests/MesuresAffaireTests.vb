@@ -161,22 +161,34 @@ Zone B|2|3|13.5
         Try
             Dim z = Chantier(f)
             Assert.Equal("RDC", z.PlanEnCours.Nom)
-            Recapitulatif(f, Sub(m)
-                                 m.bt_Plans.PerformClick()
-                                 m.bt_niveau3.PerformClick()
-                                 Attendre()
-                                 Dim arbre = m.tree_Liste
-                                 ' The row of "Chambre" (plan Etage): the user clicks it, then double-clicks.
-                                 Cliquer(arbre, m.tree_liste_libelle, "Chambre")
-                                 arbre.GetType().GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(arbre, {EventArgs.Empty})
-                                 ' A double-click that selects nothing leaves the window open: the test closes it, then fails.
-                                 If m.DialogResult = DialogResult.None Then m.Close()
-                             End Sub)
-            Attendre()
+            Dim choisir = Sub(libelle As String)
+                              Recapitulatif(f, Sub(m)
+                                                   m.bt_Plans.PerformClick()
+                                                   m.bt_niveau3.PerformClick()
+                                                   Attendre()
+                                                   Dim arbre = m.tree_Liste
+                                                   ' The shape's row: the user clicks it, then double-clicks.
+                                                   Cliquer(arbre, m.tree_liste_libelle, libelle)
+                                                   arbre.GetType().GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(arbre, {EventArgs.Empty})
+                                                   ' A double-click that selects nothing leaves the window open: the test closes it, then fails.
+                                                   If m.DialogResult = DialogResult.None Then m.Close()
+                                               End Sub)
+                              Attendre()
+                          End Sub
+            choisir("Chambre")
             ' The window closed on the double-click, and the shape is selected on its plan, now shown.
             Assert.Empty(Application.OpenForms.OfType(Of frm_Mesures_Affaire)())
             Assert.Equal("Etage", z.PlanEnCours.Nom)
             Assert.Equal(Chambre, Assert.Single(z.ZoneEsquisseAffaire.FormesSelectionnees.Formes).FormeID)
+            Assert.Empty(Messages)
+            ' RDC was left with its second calque, Cloisons, active. Picking "Séjour" makes its first calque active, so
+            ' the measure panel's Supprimer, which spares the first calque, is off and a click on it does nothing.
+            Dim rdc = z.Affaire.Plans.First(Function(p) p.Nom = "RDC")
+            rdc.SetCalqueActif(rdc.Calques(1))
+            choisir("Séjour")
+            Assert.Same(rdc.Calques(0), z.CalqueEnCours)
+            z.ZoneEsquisseAffaire.GestionnaireMesures.bt_suppr_calque_actif.PerformClick()
+            Assert.Equal(2, rdc.Calques.Count)
             Assert.Empty(Messages)
         Finally
             Fermer(f)
