@@ -362,6 +362,7 @@ Partial Public Class ZoneEsquisse
                     ' The plan drops the calque only after the tree is cleaned. AfficherMesures
                     ' then rebuilds the tree without it.
                     PlanEnCours.SupprimerCalque(c)
+                    GestionnaireMesures.ActiveCalqueChanged()
                     AfficherMesures()
 
                     'Sauvegarde de l'état du plan, pour annulation ultérieure (CTRL + Z)

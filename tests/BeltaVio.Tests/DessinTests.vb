@@ -185,6 +185,41 @@ Public Class DessinTests
     End Sub
 
     <Fact>
+    Public Sub Calques_AjouteParLeRubanSupprimeParLeMenuDuPlan()
+        Dim f = Principal()
+        Try
+            Dim z = AffaireAvecPlan(f)
+            Dim plan = z.PlanEnCours
+            f.bt_ajouter_calque.PerformClick()
+            Assert.Equal({"Calque par défaut", "Calque 1"}, plan.Calques.Select(Function(c) c.Nom))
+            Assert.Same(plan.Calques(1), z.CalqueEnCours)
+            ' A right click on the plan opens its menu, whose calque list has a Supprimer button on each row but the first.
+            Dim ze = z.ZoneEsquisseAffaire
+            Souris(g_MonPictureEdit, "Down", Vue(700, 50), MouseButtons.Right)
+            Souris(g_MonPictureEdit, "Up", Vue(700, 50), MouseButtons.Right)
+            Attendre()
+            ze.popup_Vide.HidePopup()
+            Dim grille = ze.GridControl_PopUpCalques, lignes = ze.GridView_PopUpCalques
+            Dim y = Enumerable.Range(0, grille.ClientSize.Height).First(Function(i)
+                                                                          Souris(grille, "Down", New Point(5, i))
+                                                                          Return lignes.GetSelectedRows().SequenceEqual({1})
+                                                                      End Function) + 5
+            Dim ok = DevExpress.XtraEditors.XtraMessageBox.Reponse
+            DevExpress.XtraEditors.XtraMessageBox.Reponse = Function(texte, titre) If(titre = "[ Supprimer le calque ]", DialogResult.Yes, ok(texte, titre))
+            Souris(grille, "Down", New Point(grille.ClientSize.Width - 3, y))
+            Souris(grille, "Up", New Point(grille.ClientSize.Width - 3, y))
+            Assert.Same(Assert.Single(plan.Calques), z.CalqueEnCours)
+            Assert.True(z.Affaire.Modifiee)
+            ' The first calque, now active, is spared: the measure panel's Supprimer does nothing.
+            ze.GestionnaireMesures.bt_suppr_calque_actif.PerformClick()
+            Assert.Single(plan.Calques)
+            Assert.Empty(Messages)
+        Finally
+            Fermer(f)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Deduction_CarreDe1m2DansLaSurface()
         Dim f = Principal()
         Try
